@@ -1,0 +1,63 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents mnuAudioRemoveSelectedItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents TabAnnouncements As System.Windows.Forms.TabControl
+    Friend WithEvents TabPageAnnouncementPrimaryLang As System.Windows.Forms.TabPage
+    Friend WithEvents TabPageAnnouncementSecondaryLang As System.Windows.Forms.TabPage
+    Friend WithEvents txtAnnouncementPrimaryLanguage As System.Windows.Forms.TextBox
+    Friend WithEvents txtAnnouncementSecondaryLanguage As System.Windows.Forms.TextBox
+    Friend WithEvents cmdAnnouncementAddToCue As System.Windows.Forms.Button
+    Friend WithEvents cmdAnnouncementShowNow As System.Windows.Forms.Button
+    Friend WithEvents tsAnnouncementOptions As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdAnnouncementTextBoxOptions As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuAnnouncementSelectDisplayTemplates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAnnouncementSelectTransitions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator20 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents pnlAnnouncementLineLengthIndicator As System.Windows.Forms.Panel
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents pnlAnnouncementLineLengthOuter As System.Windows.Forms.Panel
+    Friend WithEvents lblMeasure As System.Windows.Forms.Label
+    Friend WithEvents pnlSpontLineLengthOuter As System.Windows.Forms.Panel
+    Friend WithEvents pnlSpontLineLength As System.Windows.Forms.Panel
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents txtAnnouncementTitle As System.Windows.Forms.TextBox
+    Friend WithEvents cmdAnnouncementClear As System.Windows.Forms.Button
+    Friend WithEvents cmdAlarmTimer As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuAlarmOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator21 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTimerPause As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTimerStart As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTimerReset As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblRecordingLength As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents mnuAnnouncementOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbAnnouncementTextBoxOptions As System.Windows.Forms.GroupBox
+    Friend WithEvents optAnnouncementBoxNone As System.Windows.Forms.RadioButton
+    Friend WithEvents optAnnouncementBoxFramed As System.Windows.Forms.RadioButton
+    Friend WithEvents optAnnouncementBoxPlain As System.Windows.Forms.RadioButton
+    Friend WithEvents optAnnouncementBoxShadowed As System.Windows.Forms.RadioButton
+    Friend WithEvents cboAnnouncementRegion As System.Windows.Forms.ComboBox
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents lblFeed1Alarm As System.Windows.Forms.Label
+    Friend WithEvents lblFeed2Alarm As System.Windows.Forms.Label
+    Friend WithEvents lblFeed3Alarm As System.Windows.Forms.Label
+    Friend WithEvents lblFeed4Alarm As System.Windows.Forms.Label
+    Friend WithEvents lblFeed5Alarm As System.Windows.Forms.Label
+    Friend WithEvents lblTimer As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents RapidSpellAsYouTypePrimary As Keyoti.RapidSpell.RapidSpellAsYouType
+    Friend WithEvents RapidSpellAsYouTypeAlternate As Keyoti.RapidSpell.RapidSpellAsYouType
+    Friend WithEvents tsSpontaneousPreviousTexts As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdSpontaneousPreviousTexts As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents tsMessage As System.Windows.Forms.ToolStrip
+    Friend WithEvents tsMessagePrevious As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents ToolStrip3 As System.Windows.Forms.ToolStrip
+    Friend WithEvents cmdClearTransitions As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents cmdClearToBlackTransitions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdClearToBackgroundTransitions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator22 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdShowLogoTransitions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdLogoOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents tsSongTools As System.Windows.Forms.ToolStrip
+
+End Class

@@ -1,0 +1,63 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents tsSongOptions As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents cmdSongSelectDefaultPRJs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdSongSelectDefaultTemplates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdMoreSongOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPackSuitcase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUnpackSuitcase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator24 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator23 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAutorunCueList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblAutorunInProgress As System.Windows.Forms.Label
+    Friend WithEvents mnuCueListSep5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSetCueListAutorunTime As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSongControllerTextBox As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuSongControllerClearTextBoxes As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents CueListAutoRunSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuMacros As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMacroPlay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMacroRecord As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuMacroHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents lblMacroPlayInProgress As System.Windows.Forms.Label
+    Friend WithEvents lblMacroRecordInProgress As System.Windows.Forms.Label
+    Friend WithEvents mnuCueListRenameItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents chkMessageShowIndef As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdAnnouncementCancelEdit As System.Windows.Forms.Button
+    Friend WithEvents cmdAnnouncementEdit As System.Windows.Forms.Button
+    Friend WithEvents mnuCueListAddMacro As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents vscCDVolume As System.Windows.Forms.VScrollBar
+    Friend WithEvents picCDVolume As System.Windows.Forms.PictureBox
+    Friend WithEvents vscDVDVolume As System.Windows.Forms.VScrollBar
+    Friend WithEvents mnuNetworkRemoteControl As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNetworkRemoteControlStartSlaveMode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuNetworkRemoteControlHelp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NetworkRemoteSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTutorials As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpGettingStarted As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuHelpContents As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator27 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuPlayOrder As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuPlayOrderClear As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPlayOrderResetToTop As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbDVDMustBeInDrive As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdDVDMessageClose As System.Windows.Forms.Button
+    Friend WithEvents lblDVDPlayerNotes As System.Windows.Forms.Label
+    Friend WithEvents chkDVDDontShowMessage As System.Windows.Forms.CheckBox
+    Friend WithEvents cmdGetNow As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuPurchase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuEnterKey As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuControlAutoRunCueList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MacrosSeparator2 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents CueListAutorunSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCueToolsPackSuitcaseForCurrentCueList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueToolsUnpackASuitcase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AudioListContextMenuStrip As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents AudioListMenuSelectItems As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AudioListMenuRemoveSelectedItems As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator30 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents AudioListMenuLoopSelectedItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AudioListMenuLoopList As System.Windows.Forms.ToolStripMenuItem
+
+End Class

@@ -1,0 +1,57 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents AudioListMenuShuffleList As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueListImportSong As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueListImportSongSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ResetAllSecondaryWindowPositionsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator32 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents OtherPage As System.Windows.Forms.TabPage
+    Friend WithEvents lblLaunchOther As System.Windows.Forms.Label
+    Friend WithEvents cmdOtherHelp As System.Windows.Forms.Button
+    Friend WithEvents cmdOtherCreateNew As System.Windows.Forms.Button
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents lstOtherRunning As System.Windows.Forms.ListBox
+    Friend WithEvents lstOtherConfigured As System.Windows.Forms.ListBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents cmdOtherClose As System.Windows.Forms.Button
+    Friend WithEvents cmdOtherLaunch As System.Windows.Forms.Button
+    Friend WithEvents cmdOtherDelete As System.Windows.Forms.Button
+    Friend WithEvents mnuGettingStartedManual As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator33 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTimerCountdownVideos As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator34 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSelectProjectorDisplayTemplatesForHighlightedSongs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSelectTransitionsForHighlightedSongs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuTitleauthorcopyrightDisplayOptionsForHighlightedSongs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator35 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuVJMode As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents VJModeSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdRestoreVJ As System.Windows.Forms.ToolStripButton
+    Friend WithEvents mnuVideoTutorials As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cboBibleVersionsSource As System.Windows.Forms.ComboBox
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents lblNoDVDNavButtons As System.Windows.Forms.Label
+    Friend WithEvents cmdDVDHelp As System.Windows.Forms.Button
+    Friend WithEvents picDVDMute As System.Windows.Forms.PictureBox
+    Friend WithEvents chkMessageTranspBack As System.Windows.Forms.CheckBox
+    Friend WithEvents ToolStripSeparator38 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuFeedStatusDisplay As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuResetAllOptions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddMacroToCueToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddAudioPlaypauseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddVideoPlaypauseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents MacroToolStripSeparator As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuAddAudioPlaypauseToCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAddVideoPlaypauseToCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddDVDPlaypauseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents AddCDPlaypauseToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAddDVDPlayPauseToCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuAddCDPlayPauseToCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueListSaveCueAs As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpgradeToPowerEdition As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuPowerUpgradeInfo As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuUpgradeDivider As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuTrialRunsAs As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,66 @@
+Partial Class frmMain
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents BackgroundWorker4 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents BackgroundWorker5 As System.ComponentModel.BackgroundWorker
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents Panel1 As System.Windows.Forms.Panel
+    Friend WithEvents cmdNewCue As System.Windows.Forms.Button
+    Friend WithEvents pnlTextViewOuter1 As System.Windows.Forms.Panel
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents picMiniProjView1 As System.Windows.Forms.PictureBox
+    Friend WithEvents picMiniProjView2 As System.Windows.Forms.PictureBox
+    Friend WithEvents picMiniProjView3 As System.Windows.Forms.PictureBox
+    Friend WithEvents picMiniProjView4 As System.Windows.Forms.PictureBox
+    Friend WithEvents picMiniProjView5 As System.Windows.Forms.PictureBox
+    Friend WithEvents picMiniProjView0 As System.Windows.Forms.PictureBox
+    Friend WithEvents AxVideoCapX1Recorder As AxVIDEOCAPXLib.AxVideoCapX
+    Friend WithEvents AxVideoCapX2VideoPlayer As AxVIDEOCAPXLib.AxVideoCapX
+    Friend WithEvents AxVideoCapX3AudioPlayer As AxVIDEOCAPXLib.AxVideoCapX
+    Friend WithEvents cmdOpenCue As System.Windows.Forms.Button
+    Friend WithEvents cmdSave As System.Windows.Forms.Button
+    Friend WithEvents mnuImportGraphics As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSongList As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents MnuSongListAddToCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSongListEdit As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuSongListSelectProjectorDisplayTemplates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSongListSelectTransitions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueList As System.Windows.Forms.ContextMenuStrip
+    Friend WithEvents mnuCueListSaveCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueListOpenCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueListSep3 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuCueListSelectTemplates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuCueListSelectTransitions As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SpontTextPage As System.Windows.Forms.TabPage
+    Friend WithEvents mnuWirelessPresenterMode As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents WirelessPresenterModeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuFile As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuOpenCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuSaveCue As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuBackupSongFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuRestoreSongFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator5 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuEditProjectorDisplayTemplates As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents mnuImportSongsFromAnotherPridaTiaSongFile As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdBibleAddToCue As System.Windows.Forms.Button
+    Friend WithEvents cmdBibleDisplayOptions As System.Windows.Forms.Button
+    Friend WithEvents lblSongControllerTitle As System.Windows.Forms.ToolStripLabel
+    Friend WithEvents mnuHelp As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents mnuAbout As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator7 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents mnuWebsite As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents gbBibleCopyPaste As System.Windows.Forms.GroupBox
+    Friend WithEvents cmdBibleCopyPasteSelect As System.Windows.Forms.Button
+    Friend WithEvents cmdBibleCopyPasteClose As System.Windows.Forms.Button
+    Friend WithEvents cmdBibleCopyPasteClear As System.Windows.Forms.Button
+    Friend WithEvents gbBibleSearchResults As System.Windows.Forms.GroupBox
+    Friend WithEvents lbBibleSearchResults As System.Windows.Forms.ListBox
+    Friend WithEvents cmdBibleSearchResultsClose As System.Windows.Forms.Button
+    Friend WithEvents MessagePage As System.Windows.Forms.TabPage
+    Friend WithEvents SongDatabaseStatsToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ToolStripSeparator9 As System.Windows.Forms.ToolStripSeparator
+
+End Class

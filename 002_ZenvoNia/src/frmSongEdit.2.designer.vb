@@ -1,0 +1,55 @@
+Partial Class frmSongEdit
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents txtPrimaryLanguageLyrics As System.Windows.Forms.TextBox
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents txtTitle As System.Windows.Forms.TextBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents txtAuthor As System.Windows.Forms.TextBox
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtCategory As System.Windows.Forms.TextBox
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents txtHymnalNumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents txtCCLINumber As System.Windows.Forms.TextBox
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents txtCopyright As System.Windows.Forms.TextBox
+    Friend WithEvents txtPublisher As System.Windows.Forms.TextBox
+    Friend WithEvents txtKey As System.Windows.Forms.TextBox
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents txtCustom2 As System.Windows.Forms.TextBox
+    Friend WithEvents txtCustom1 As System.Windows.Forms.TextBox
+    Friend WithEvents cmdApply As System.Windows.Forms.Button
+    Friend WithEvents cmdOK As System.Windows.Forms.Button
+    Friend WithEvents cmdCancel As System.Windows.Forms.Button
+    Friend WithEvents pnlSongControllerVerses As System.Windows.Forms.Panel
+    Friend WithEvents pnlSongControllerOthers As System.Windows.Forms.Panel
+    Friend WithEvents lblPreviewTitle As System.Windows.Forms.Label
+    Friend WithEvents ToolStrip1 As System.Windows.Forms.ToolStrip
+    Friend WithEvents TabControl1 As System.Windows.Forms.TabControl
+    Friend WithEvents PrimaryLanguagePage As System.Windows.Forms.TabPage
+    Friend WithEvents AlternateLanguagePage As System.Windows.Forms.TabPage
+    Friend WithEvents txtAlternateLanguageLyrics As System.Windows.Forms.TextBox
+    Friend WithEvents VScrollBar1 As System.Windows.Forms.VScrollBar
+    Friend WithEvents VScrollBar2 As System.Windows.Forms.VScrollBar
+    Friend WithEvents cmdNewSong As System.Windows.Forms.ToolStripButton
+    Friend WithEvents gbPlayOrder As System.Windows.Forms.GroupBox
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Timer1 As System.Windows.Forms.Timer
+    Friend WithEvents cmdDeleteSong As System.Windows.Forms.ToolStripButton
+    Friend WithEvents ToolStripButton1 As System.Windows.Forms.ToolStripSeparator
+    Friend WithEvents cmdPreviousSong As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdBrowse As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdNextSong As System.Windows.Forms.ToolStripButton
+    Friend WithEvents cmdFile As System.Windows.Forms.ToolStripDropDownButton
+    Friend WithEvents cmdBackup As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdRestoreSongDatabase As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdImportCCLI As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents cmdImportWH As System.Windows.Forms.ToolStripMenuItem
+End Class
