@@ -23,29 +23,6 @@ Partial Public Class clsProjector
 		Dim Width As Integer
 	End Structure
 
-	Friend Cleared As Boolean
-	Friend ShowingClock As Boolean
-	''' <summary>
-	''' Set while a picture is being put on screen. Every Show routine clears it at the end, even
-	''' when the screen is not visible.
-	''' </summary>
-	Friend Busy As Boolean
-
-	'outternally available status's
-	Friend Visible As Boolean
-	'points to the settings
-	Friend Settings As clsFeedSettings
-	'the available forms (projector screens)
-	Friend VideoForm As frmVideo
-	Friend frmStill As frmTextOverlay
-	Friend frmMessage As frmNurseryMessage
-
-	Friend ScrollMessage As Boolean
-	Friend FlashMessage As Boolean
-
-	Friend frmTrans As frmTransition
-	Private MessageLineSpacing As Single
-	Private InternalCurrentTaskTitle As String
 
 	Friend Sub TransitionOut(
 	ByVal PassedTransition As String,

@@ -4,10 +4,6 @@ Option Explicit On
 Partial Public Class frmSongEdit
     Inherits System.Windows.Forms.Form
 
-#Region "Properties"
-    Public Property Dirty() As Boolean
-#End Region
-
     Private Sub Timer1_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Timer1.Interval = 500
         ' Hide the preview while autorun or macro playback runs. The setting records that it was

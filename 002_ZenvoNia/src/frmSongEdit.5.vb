@@ -3,8 +3,6 @@ Option Compare Text
 Partial Public Class frmSongEdit
     Inherits System.Windows.Forms.Form
 
-    Public Property Dirty As Boolean
-
     Private Sub cmdImportCCLI_Click(sender As System.Object, e As System.EventArgs) Handles cmdImportCCLI.Click
         Dim reply As MsgBoxResult = MsgBoxResult.Ok
         ' The import starts only if the applied state is clean: Apply is clicked even when nothing

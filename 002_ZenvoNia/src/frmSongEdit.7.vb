@@ -2,8 +2,6 @@ Option Compare Text
 Partial Public Class frmSongEdit
     Inherits System.Windows.Forms.Form
 
-    Public Property Dirty As Boolean
-
     ''' <summary>
     ''' Trims spaces around section-label lines in both lyric boxes and keeps each caret on the same
     ''' character. Replacing Text moves the caret, so both starting positions are saved first.

@@ -12,9 +12,6 @@ Partial Module modPublicFunctionsAndSubs
 
 
 	'Key presses to simulate
-	Private Const VK_CLEAR As Int32 = &HC
-	Private Const VK_RETURN As Int32 = &HD
-	Private Const VK_SHIFT As Int32 = &H10
 
 	''' <summary>
 	''' Import a Word file (Rich text document, AKA Sunday Plus document) into BibleSlide format for easy editing, and returns the formatted document.
