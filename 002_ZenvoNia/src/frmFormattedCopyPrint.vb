@@ -434,7 +434,7 @@ Public Class frmFormattedCopyPrint
     Private Sub frmFormattedCopyPrint_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles Me.MouseMove
         ' The preview hides once the mouse is more than 15 pixels from where it was shown on
         ' either axis. MousePosition is in screen coordinates.
-        If MySongView.IsVisible And (Windows.Forms.MousePosition.X > PreviewMouseX + 15 Or Windows.Forms.MousePosition.X < PreviewMouseX - 15 Or Windows.Forms.MousePosition.Y > PreviewMouseY + 15 Or Windows.Forms.MousePosition.Y < PreviewMouseY - 15) Then 'more than 15 pixels away
+        If MySongView.IsVisible And (MousePosition.X > PreviewMouseX + 15 Or MousePosition.X < PreviewMouseX - 15 Or MousePosition.Y > PreviewMouseY + 15 Or MousePosition.Y < PreviewMouseY - 15) Then 'more than 15 pixels away
             MySongView.IsVisible = False
             FadeFormOut(MySongView, 2, False)
         End If
@@ -457,8 +457,8 @@ Public Class frmFormattedCopyPrint
         ' clicks on the same piece do nothing.
         If Not MySongView.CurrentItemTitle = lvwPieces.SelectedItems(0).Text Or Not MySongView.IsVisible Then
             With MySongView
-                PreviewMouseX = Windows.Forms.MousePosition.X
-                PreviewMouseY = Windows.Forms.MousePosition.Y
+                PreviewMouseX = MousePosition.X
+                PreviewMouseY = MousePosition.Y
                 Application.DoEvents()
                 Dim NewSongPiece As New clsSongPiece
                 NewSongPiece.PieceTitle = lvwPieces.SelectedItems(0).Text
@@ -467,13 +467,13 @@ Public Class frmFormattedCopyPrint
                 NewSongPiece.PieceText = SongTools.GetLyricPieceByPieceTitle(ActualSong, NewSongPiece.PieceTitle, Me.chkAltLang.Checked, True, False, "Single")
                 ' The window is placed a quarter of the list width to the right of the cursor.
                 ' With width 102 and X at 400 it opens at 426, because CInt rounds 425.5 to even.
-                .PreviewSongPiece(NewSongPiece, CInt(Windows.Forms.MousePosition.X + (Me.lvwPieces.Width / 4)), Windows.Forms.MousePosition.Y)
+                .PreviewSongPiece(NewSongPiece, CInt(MousePosition.X + (Me.lvwPieces.Width / 4)), MousePosition.Y)
                 .IsVisible = True
                 Me.Focus()
                 ' The position is taken again after the preview is shown, since the mouse may have
                 ' moved while events were processed. The 15-pixel check measures from here.
-                PreviewMouseX = Windows.Forms.MousePosition.X
-                PreviewMouseY = Windows.Forms.MousePosition.Y
+                PreviewMouseX = MousePosition.X
+                PreviewMouseY = MousePosition.Y
             End With
         End If
     End Sub
@@ -486,7 +486,7 @@ Public Class frmFormattedCopyPrint
     End Sub
 
     Private Sub lvwPieces_MouseMove(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lvwPieces.MouseMove
-        If MySongView.IsVisible And (Windows.Forms.MousePosition.X > PreviewMouseX + 15 Or Windows.Forms.MousePosition.X < PreviewMouseX - 15 Or Windows.Forms.MousePosition.Y > PreviewMouseY + 15 Or Windows.Forms.MousePosition.Y < PreviewMouseY - 15) Then 'more than 15 pixels away
+        If MySongView.IsVisible And (MousePosition.X > PreviewMouseX + 15 Or MousePosition.X < PreviewMouseX - 15 Or MousePosition.Y > PreviewMouseY + 15 Or MousePosition.Y < PreviewMouseY - 15) Then 'more than 15 pixels away
             MySongView.IsVisible = False
             FadeFormOut(MySongView, 2, False)
         End If

@@ -75,7 +75,7 @@ Partial Public Class frmMain
                     Me.Cursor = Cursors.WaitCursor
                     ' Zero selected songs also lands in this branch. The dialog still shows, but
                     ' nothing is applied.
-                    For S = 0 To lvwSongs.SelectedItems.Count - 1
+                    For S As Integer = 0 To lvwSongs.SelectedItems.Count - 1
                         Dim Transitions As List(Of clsTransition)
                         Transitions = SongList(lvwSongs.SelectedItems(S).Index).Transitions
 
@@ -417,7 +417,7 @@ Partial Public Class frmMain
                 .OriginalTransitionList = NewTransitions
                 .Initialize("Multiple songs", "")
                 If .ShowDialog = DialogResult.OK Then
-                    For S = 0 To CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems.Count - 1
+                    For S As Integer = 0 To CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems.Count - 1
                         SongIndex = -1
                         Dim FoundSong As ListViewItem = lvwSongs.FindItemWithText(CueControllers(ActiveCueListIndex).CueList(CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems(S).Index).Title)
                         If FoundSong IsNot Nothing Then

@@ -194,7 +194,7 @@ Partial Public Class frmMain
         ilFeedStatus.Add(Image.FromFile(AppPath() & "ShowingWeb.jpg"))
 
         Log.WriteEntry(Me.Name & " Populating standard Bible book names")
-        PopulateStandardBookNames("King James")
+        BibleData.PopulateStandardBookNames("King James")
 
         '=========================================================================
         'Determine whether to use VLC or original code for dvd playback

@@ -23,7 +23,7 @@ Module modPublicFunctionsAndSubs
             ' window.
             If PowerPointFeedDisableNumber > -1 Then 'problems seem to exist with subsequent feed display with PPT on feed 2 or 3
                 PowerPointFeedDisabled = True
-                SetFeedTopMost(False, GetFeedFromFeedName("Feed " & PowerPointFeedDisableNumber.ToString))
+                FeedControllerAux.SetFeedTopMost(False, GetFeedFromFeedName("Feed " & PowerPointFeedDisableNumber.ToString))
             End If
             PassedCallingForm.Cursor = System.Windows.Forms.Cursors.WaitCursor
             Try
@@ -144,11 +144,11 @@ Module modPublicFunctionsAndSubs
                 SingleFeed = New List(Of clsProjector)
                 SingleFeed.Add(feed) 'Show on one projector
                 Select Case feed.FeedName
-                    Case "Feed 1" : ShowPicture(GetFeedIDPicFilename(1), SingleFeed)
-                    Case "Feed 2" : ShowPicture(GetFeedIDPicFilename(2), SingleFeed)
-                    Case "Feed 3" : ShowPicture(GetFeedIDPicFilename(3), SingleFeed)
-                    Case "Feed 4" : ShowPicture(GetFeedIDPicFilename(4), SingleFeed)
-                    Case "Feed 5" : ShowPicture(GetFeedIDPicFilename(5), SingleFeed)
+                    Case "Feed 1" : FeedControllerAux.ShowPicture(GetFeedIDPicFilename(1), SingleFeed)
+                    Case "Feed 2" : FeedControllerAux.ShowPicture(GetFeedIDPicFilename(2), SingleFeed)
+                    Case "Feed 3" : FeedControllerAux.ShowPicture(GetFeedIDPicFilename(3), SingleFeed)
+                    Case "Feed 4" : FeedControllerAux.ShowPicture(GetFeedIDPicFilename(4), SingleFeed)
+                    Case "Feed 5" : FeedControllerAux.ShowPicture(GetFeedIDPicFilename(5), SingleFeed)
                 End Select
             End If
         Next

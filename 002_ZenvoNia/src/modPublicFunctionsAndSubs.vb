@@ -44,7 +44,7 @@ Partial Module modPublicFunctionsAndSubs
     ''' <summary>
     ''' The log folder is set up here, above the Log field and the first test-log entry.
     ''' </summary>
-    Friend GetLogFolder As String = MyGetLogFolder()
+    Friend ReadOnly Property GetLogFolder As String = MyGetLogFolder()
 
     Friend Log As New clsLog
     ''' <summary>
@@ -56,21 +56,21 @@ Partial Module modPublicFunctionsAndSubs
     Friend DesktopFolderNumber As Integer = 0 'the vb6 constants
     Dim TestLog2 As String = WriteTestLogEntry("Finished Environment.SpecialFolder.xxx usage")
 
-    Friend GetSharedDocFolder = MyGetSharedDocFolder()
-    Friend GetMyDocumentsFolder As String = MyGetMyDocumentsFolder()
-    Friend GetAppDataFolder = MyGetAppDataFolder()
-    Friend GetDesktopFolder As String = MyGetDesktopFolder()
+    Friend GetSharedDocFolder As String = MyGetSharedDocFolder()
+    Friend ReadOnly Property GetMyDocumentsFolder As String = MyGetMyDocumentsFolder()
+    Friend ReadOnly Property GetAppDataFolder As String = MyGetAppDataFolder()
+    Friend ReadOnly Property GetDesktopFolder As String = MyGetDesktopFolder()
 
     Friend GetMyMusicFolder As String = MyGetMyMusicFolder()
-    Friend GetMyPicturesFolder = MyGetMyPicturesFolder()
-    Friend GetMyVideosFolder As String = MyGetMyVideosFolder()
-    Friend GetNetworkFolder = MyGetNetworkFolder()
+    Friend ReadOnly Property GetMyPicturesFolder As String = MyGetMyPicturesFolder()
+    Friend ReadOnly Property GetMyVideosFolder As String = MyGetMyVideosFolder()
+    Friend GetNetworkFolder As String = MyGetNetworkFolder()
     Friend GetPublicMusicFolder As String = MyGetPublicMusicFolder()
     Friend GetPublicPicturesFolder As String = MyGetPublicPicturesFolder()
     Friend GetPublicVideosFolder As String = MyGetPublicVideosFolder()
 
 
-    Friend WindowsVersionIsAtLeastVista As Boolean = MyWindowsVersionIsAtLeastVista()
+    Friend ReadOnly Property WindowsVersionIsAtLeastVista As Boolean = MyWindowsVersionIsAtLeastVista()
     Dim TestLog3 As String = WriteTestLogEntry("Finished other SpecialFolder assignments")
 
     Friend UsingVLCForDVD As Boolean = False
