@@ -4,7 +4,7 @@ Option Explicit On
 Imports System.IO
 Imports System.Text
 Imports System.Xml
-Imports System.Data.OleDb
+Imports OleDb
 
 ''' <summary>
 ''' Loads verses from Jet database files or OpenSong/Zephania XML files. Option Compare Text makes
