@@ -34,9 +34,5 @@ Public Class clsStopWatch
     ''' <summary>
     ''' Long is 64-bit, matching the counter value written through the reference.
     ''' </summary>
-    Declare Function QueryPerformanceCounter Lib "Kernel32" _
-    (ByRef X As Long) As Short
 
-    Declare Function QueryPerformanceFrequency Lib "Kernel32" _
-    (ByRef X As Long) As Short
 End Class

@@ -6,7 +6,6 @@ Public Class clsWallpaper
     ''' <summary>
     ''' The "A" entry point with a Declare String parameter passes the path as ANSI text.
     ''' </summary>
-    Public Declare Function SystemParametersInfo Lib "user32" Alias "SystemParametersInfoA" (ByVal uAction As Integer, ByVal uParam As Integer, ByVal lpvParam As String, ByVal fuWinIni As Integer) As Integer
 
     Public Function GetWallPaper() As String
 

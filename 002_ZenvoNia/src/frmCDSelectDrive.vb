@@ -12,12 +12,6 @@ Public Class frmCDSelectDrive
     Friend SelectedDrive As String = ""
     Friend Cancelled As Boolean = False
     Private InternalForDVD As Boolean
-    Private Declare Function GetLogicalDriveStrings Lib "kernel32" Alias _
-          "GetLogicalDriveStringsA" (ByVal nBufferLength As Integer, _
-          ByVal lpBuffer As String) As Integer
-    Private Declare Function GetDriveType Lib "kernel32" Alias _
-                                                 "GetDriveTypeA" _
-                                                (ByVal nDrive As String) As Integer
 
 
     Private Const DRIVE_REMOVABLE As Integer = 2

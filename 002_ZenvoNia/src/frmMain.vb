@@ -150,5 +150,4 @@ Partial Public Class frmMain
     ''' parameter. Trust Enabled only when the returned HRESULT is 0. The same first-call binding
     ''' rule as DwmEnableComposition applies.
     ''' </summary>
-    Private Declare Function DwmIsCompositionEnabled Lib "dwmapi" (ByRef Enabled As Boolean) As Integer
 End Class

@@ -122,12 +122,8 @@ Partial Module modPublicFunctionsAndSubs
 
 #Region "Code Taken From modKeys"
     Dim TestLog4 As String = WriteTestLogEntry("Enter code module GetActiveWindow and related declares")
-    Public Declare Function GetActiveWindow Lib "user32" () As IntPtr
 
-    Public Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
 
-    Public Declare Function MoveWindow Lib "user32" (ByVal hwnd As Integer, ByVal x As Integer, ByVal y As Integer, ByVal nWidth As Integer, ByVal nHeight As Integer, ByVal bRepaint As Integer) As Long
-    Public Declare Function ShowWindow Lib "user32" (ByVal Hwnd As IntPtr, ByVal nCmdShow As nCmdShow) As Boolean
 
 
     Private Const VK_BACK As Integer = &H8
@@ -550,11 +546,9 @@ Partial Module modPublicFunctionsAndSubs
     ''' This is the ANSI entry point. lpstrReturnString is a buffer the API writes into, so it must
     ''' be filled in advance to at least uReturnLength characters.
     ''' </summary>
-    Public Declare Function mciSendString Lib "winmm.dll" Alias "mciSendStringA" (ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
 
     Public Declare Function mciGetErrorString Lib "winmm.dll" Alias "mciGetErrorStringA" (ByVal dwError As Integer, ByVal lpstrBuffer As String, ByVal uLength As Integer) As Integer
 
-    Friend Declare Sub keybd_event Lib "User32.dll" Alias "keybd_event" (ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
 
 #End Region
 
