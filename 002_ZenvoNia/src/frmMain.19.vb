@@ -597,6 +597,89 @@ Partial Public Class frmMain
             TimerPaused = True
         End If
     End Sub
+    Private Sub mnuTimerStart_Click(sender As System.Object, e As System.EventArgs) Handles mnuTimerStart.Click
+        ' A paused timer resumes with the time it had at the pause; otherwise it starts from zero.
+        If Not TimerRunning Then
+            If TimerPaused Then TimerStartedAt = TimerStartedAt.Add(Now.Subtract(TimerPausedAt)) Else TimerStartedAt = Now
+            TimerPaused = False
+            TimerRunning = True
+        End If
+    End Sub
+    Private Sub mnuTimerReset_Click(sender As System.Object, e As System.EventArgs) Handles mnuTimerReset.Click
+        TimerRunning = False
+        TimerPaused = False
+        TimerRunningSeconds = 0
+        TimerOnScreenPrevHHMMSS = Nothing
+        For Each TimerOnScreenTempFeed In FeedList
+            If TimerOnScreenTempFeed.ShowingOnScreenTimer Then
+                TimerOnScreenTempFeed.ShowingOnScreenTimer = False
+                FeedControllerAux.HideClock(TimerOnScreenTempFeed)
+            End If
+        Next
+        'the next tick puts the clock back on the feeds that show one
+        CurrentFeedClockTime = ""
+    End Sub
+    ''' <summary>
+    ''' Runs every 250 ms: the tool-strip clock, time on the current item and recording length, the
+    ''' feed clock (re-shown when its minute text changes), the count-up/count-down timer and the
+    ''' alarm. The timer stops when it reaches its interval; the alarm rings once in its minute.
+    ''' </summary>
+    Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
+        lblCurrentTime.Text = TimeOfDay.ToString("h:mmtt").ToLower
+        If TimeOnCurrentItemAdvance Then lblTimeOnCurrent.Text = "Time on current item: " & HHMMSS(DateDiff(DateInterval.Second, CurrentItemStartTime, Now))
+        If SoundRecorderRecording Then
+            If SoundRecorderPaused Then TimeDiff = 0 Else TimeDiff = DateDiff(DateInterval.Second, SoundRecorderLastStartTime, Now)
+            lblRecordingLength.Text = "Length: " & HHMMSS(SoundRecorderAccumulatedBuffer + TimeDiff)
+        End If
+
+        TempFeedClockTime = TimeOfDay.ToString("h:mm tt")
+        If TempFeedClockTime <> CurrentFeedClockTime AndAlso Feed0 IsNot Nothing Then
+            CurrentFeedClockTime = TempFeedClockTime
+            ClockFeedList.Clear()
+            For Each fd As clsProjector In FeedList
+                If fd.Settings.ClockStyle <> "None" AndAlso fd.Visible AndAlso fd.Settings.FeedDetected AndAlso Not fd.ShowingOnScreenTimer Then ClockFeedList.Add(fd)
+            Next
+            If ClockFeedList.Count > 0 AndAlso Feed0.Monitors.TotalMonitors > 1 Then FeedControllerAux.ShowClock(ClockFeedList, CurrentFeedClockTime)
+        End If
+
+        TimerTimeSpan = New TimeSpan(0, My.Settings.TimerIntervalMinutes, My.Settings.TimerIntervalSeconds)
+        If TimerRunning Then TimerRunningSeconds = Int(Now.Subtract(TimerStartedAt).TotalSeconds)
+        If TimerRunningSeconds > TimerTimeSpan.TotalSeconds Then TimerRunningSeconds = TimerTimeSpan.TotalSeconds
+        Dim TimerHHMMSS As String = HHMMSS(TimerRunningSeconds)
+        If My.Settings.TimerType.ToUpper.Contains("DOWN") Then TimerHHMMSS = HHMMSS(TimerTimeSpan.TotalSeconds - TimerRunningSeconds)
+        lblTimer.Text = "Timer:  " & TimerHHMMSS
+        If TimerRunning AndAlso Not My.Settings.TimerType.ToUpper.Contains("OFF") AndAlso TimerHHMMSS <> TimerOnScreenPrevHHMMSS Then
+            TimerOnScreenPrevHHMMSS = TimerHHMMSS
+            FeedControllerAux.ShowClock(FeedListFromBooleans(My.Settings.TimerOnScreenFeedCheckBoxes, "|", True), Trim(My.Settings.TimerOnScreenMessage & " " & TimerHHMMSS),
+                                        My.Settings.TimerOnScreenPos, My.Settings.TimerOnScreenSize, True, My.Settings.TimerOnScreenTextColor, My.Settings.TimerOnScreenBackColor)
+        End If
+        If TimerRunning AndAlso TimerRunningSeconds >= TimerTimeSpan.TotalSeconds Then
+            TimerRunning = False
+            AlarmLabels(True)
+            If My.Settings.TimerBeep Then Beep()
+            If My.Settings.TimerStopLooping Then StopLooping()
+            DoTimerEvent()
+        End If
+
+        If My.Settings.AlarmEnabled AndAlso TimeOfDay.ToShortTimeString = My.Settings.AlarmTime Then
+            If Not (AlarmRang Or AlarmDismissed) Then
+                AlarmRang = True
+                AlarmLabels(True)
+                If My.Settings.AlarmBeep Then Beep()
+                If My.Settings.AlarmStopLooping Then StopLooping()
+                DoAlarmEvent()
+            End If
+        Else
+            'a dismissed alarm can ring again once its minute has passed
+            AlarmDismissed = False
+        End If
+    End Sub
+    ''' <summary>
+    ''' 3725 seconds gives "01:02:05"; hours are not limited to 24.
+    ''' </summary>
+    Private Function HHMMSS(ByVal PassedSeconds As Long) As String
+        Return Format(PassedSeconds \ 3600, "00") & ":" & Format((PassedSeconds \ 60) Mod 60, "00") & ":" & Format(PassedSeconds Mod 60, "00")
+    End Function
 
 #End Region
 
