@@ -575,6 +575,7 @@ Partial Public Class frmMain
             With newOO
                 .Filename = SelectedOO
                 .Label1.Text = NoPath(SelectedOO)
+                .CuePosition = PassedCuePosition
                 .Show(Me)
             End With
         End If
