@@ -512,6 +512,9 @@ Module modPublicFunctionsAndSubs
         SendMCIString = (intError = 0)
     End Function
 
+    'Reply buffer for the MCI status call in CDPresent
+    Private strStatus As String
+
     ''' <summary>
     ''' Any exception, or a reply other than "true" in any case, counts as no disc.
     ''' </summary>
