@@ -53,7 +53,7 @@ Friend Class clsCueController
     ''' </summary>
     Friend Sub Initialize(ByRef PassedOwnerForm As Form,
                           ByRef PassedSongList As List(Of clsSong),
-                          ByRef PassedListViewContainer As TabPage,
+                          ByVal PassedListViewContainer As TabPage,
                           ByRef PassedImageList As ImageList,
                           ByVal PassedFeedList As List(Of clsProjector),
                           ByVal PassedSongController As clsSongController,

@@ -201,9 +201,10 @@ Public Class clsSongController
                 .Visible = True
                 .BackColor = Color.White
             End With
-            ' Tall enough to hold all slots: with 79-pixel slots, 50000 pixels hold about 630.
-            VerseInnerPanel.Height = 50000
-            OtherInnerPanel.Height = 50000
+            ' Tall enough to hold all slots: with 79-pixel slots, 32000 pixels hold about 400. X11
+            ' cannot draw a control taller than 32767 pixels.
+            VerseInnerPanel.Height = 32000
+            OtherInnerPanel.Height = 32000
 
             VerseInnerPanel.BringToFront()
             OtherInnerPanel.BringToFront()

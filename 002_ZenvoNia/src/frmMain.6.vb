@@ -1285,8 +1285,8 @@ Partial Public Class frmMain
 
         ' The tab key is "Cue 1" and its text carries trailing spaces. CLIndex, CueControllers and
         ' the tab pages are added together so that index 0 refers to the same cue list in each.
-        tabCueList.TabPages.Add("Cue 1", "Cue 1    ")
         CLIndex.Add(0)
+        tabCueList.TabPages.Add("Cue 1", "Cue 1    ")
         lci.Initialize(Me, SongList, tabCueList.TabPages.Item(0), ilMenuAndToolbar, FeedList, SongControllers.Item(0), PlayOrders.Item(0), OpNotes.Item(0))
         CueControllers.Add(lci)
         ActiveCueListIndex = 0
