@@ -14,8 +14,9 @@ Partial Module modPublicFunctionsAndSubs
         Return "BL16" & PassedIconName
     End Function
     Friend Function AppPath() As String
-        ' Ends in "\", so file names can be appended directly, as with "LiveVideoPreview.jpg".
-        Return PathOnly(Application.ExecutablePath)
+        ' Ends in the platform's separator ("\" on Windows), so file names can be appended
+        ' directly, as with "LiveVideoPreview.jpg", and Image.FromFile finds them under Mono too.
+        Return IO.Path.GetDirectoryName(Application.ExecutablePath) & IO.Path.DirectorySeparatorChar
     End Function
     Private Function MyGetMyDocumentsFolder() As String
         Return Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\"
