@@ -1174,6 +1174,8 @@ Partial Public Class frmMain
         Feed0Initialized = True
         Feed0.frmStill.MyFeed = Feed0
         Feed0.SetVisible(False)
+        ' Opacity 0 hides nothing without a compositor (X11), so the window is hidden outright.
+        VideoFormForFeed0.Visible = False
         Log.WriteEntry(Me.Name & " Initialization of feed0 complete")
         '=========================================================================
         'Destroy the monitors object

@@ -1,0 +1,30 @@
+Imports System.Threading
+Imports Xunit.Runners
+
+' Runs every test of this assembly, one at a time, and prints "N passed, N failed". The tests run
+' in this program rather than under a test host, so ZenvoNia's AppPath (the folder of the running
+' program) is this folder, where the build copies ZenvoNia's files.
+Public Module Program
+
+    Public Function Main() As Integer
+        Dim Passed, Failed As Integer
+        Dim Done As New ManualResetEvent(False)
+        Using Runner = AssemblyRunner.WithoutAppDomain(GetType(Program).Assembly.Location)
+            Runner.OnTestPassed = Sub(info) Interlocked.Increment(Passed)
+            Runner.OnTestFailed = Sub(info)
+                                                Interlocked.Increment(Failed)
+                                                Console.WriteLine("FAIL " & info.TestDisplayName & ": " & info.ExceptionMessage & vbLf & info.ExceptionStackTrace)
+                                            End Sub
+            Runner.OnTestSkipped = Sub(info) Console.WriteLine("SKIP " & info.TestDisplayName & ": " & info.SkipReason)
+            Runner.OnExecutionComplete = Sub(info) Done.Set()
+            Runner.Start(parallel:=False)
+            Done.WaitOne()
+            While Runner.Status <> AssemblyRunnerStatus.Idle
+                Thread.Sleep(100)
+            End While
+        End Using
+        Console.WriteLine(Passed & " passed, " & Failed & " failed")
+        Return If(Failed = 0 AndAlso Passed > 0, 0, 1)
+    End Function
+
+End Module
