@@ -24,7 +24,9 @@ Public Module Program
             End While
         End Using
         Console.WriteLine(Passed & " passed, " & Failed & " failed")
-        Return If(Failed = 0 AndAlso Passed > 0, 0, 1)
+        ' Ends at once: ZenvoNia's windows and timers on the tests' UI thread are not closed.
+        Environment.Exit(If(Failed = 0 AndAlso Passed > 0, 0, 1))
+        Return 1
     End Function
 
 End Module

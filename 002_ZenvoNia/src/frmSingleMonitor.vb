@@ -15,14 +15,14 @@ Public Class frmSingleMonitor
         My.Settings.ShowSingleMonitorPrompt = Not chkDontShow.Checked
     End Sub
     Private Sub cmdSingleMonDemoMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSingleMonDemoMode.Click
-        ' Set before disposing; this flag, not a DialogResult, is how the caller learns the
+        ' Set before closing; this flag, not a DialogResult, is how the caller learns the
         ' choice.
         PreviewEverythingMode = True
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub cmdNoSingleMonitorDemoMode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNoSingleMonitorDemoMode.Click
         ' Leaves PreviewEverythingMode as it was; it is never reset to False here.
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub cmdSingleMonitor_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdSingleMonitor.Click
         With frmHelp

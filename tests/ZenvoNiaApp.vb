@@ -1,0 +1,132 @@
+Imports System.Threading
+Imports ZenvoNia
+
+''' <summary>
+''' Starts ZenvoNia once for all tests, as My.MyApplication does: the default instance of frmMain
+''' run by Application.Run on one UI thread, after a first start's settings. The data files are
+''' put in the data folder as the README's start command does. A timer on the UI thread answers
+''' the windows that open while a step runs: first the first-start prompts, then whatever a test
+''' sets in Answer. Tests run their steps on the UI thread with Ui, where the program's default
+''' form instances live.
+''' </summary>
+Public Module ZenvoNiaApp
+
+    Private UiThread As Thread
+    Private Main As frmMain
+    Private ReadOnly Loaded As New ManualResetEvent(False)
+    Private StartError As Exception
+
+    ''' <summary>Answers by form type name; each open form is answered once.</summary>
+    Public ReadOnly Answers As New Dictionary(Of String, Action(Of Form))
+    ''' <summary>Texts of the message boxes that opened; each is closed with its first button.</summary>
+    Public ReadOnly Messages As New List(Of String)
+    Private ReadOnly Answered As New HashSet(Of Form)
+
+    Public Function MainForm() As frmMain
+        SyncLock Answers
+            If UiThread Is Nothing Then Start()
+        End SyncLock
+        If StartError IsNot Nothing Then Throw New Exception("ZenvoNia did not start", StartError)
+        Return Main
+    End Function
+
+    ''' <summary>Runs a step on the UI thread and lets the queued events run after it.</summary>
+    Public Sub Ui(ByVal Stp As Action)
+        MainForm().Invoke(Sub()
+                              Stp()
+                              Application.DoEvents()
+                          End Sub)
+    End Sub
+
+    Public Function Ui(Of T)(ByVal Stp As Func(Of T)) As T
+        Dim Result As T
+        Ui(Sub() Result = Stp())
+        Return Result
+    End Function
+
+    ''' <summary>Clicks a named button or menu item of a form.</summary>
+    Public Sub Click(ByVal F As Form, ByVal Name As String)
+        Member(F, Name).PerformClick()
+    End Sub
+
+    ''' <summary>A Friend control, field or property of a form of the program, by name.</summary>
+    Public Function Member(ByVal Owner As Object, ByVal Name As String) As Object
+        Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
+        Dim Prop = Owner.GetType().GetProperty(Name, Flags)
+        If Prop IsNot Nothing Then Return Prop.GetValue(Owner)
+        Return Owner.GetType().GetField(Name, Flags).GetValue(Owner)
+    End Function
+
+    Private Sub Start()
+        InstallDataFiles()
+        Answers("frmPowerOrLite") = Sub(f) Click(f, "cmdOK")
+        Answers("frmMessage") = Sub(f) Click(f, "Button1")
+        Answers("frmSingleMonitor") = Sub(f) Click(f, "cmdSingleMonDemoMode")
+        UiThread = New Thread(AddressOf RunUi)
+        UiThread.SetApartmentState(ApartmentState.STA)
+        UiThread.IsBackground = True
+        UiThread.Start()
+        If Not Loaded.WaitOne(120000) Then Throw New TimeoutException("frmMain did not finish loading")
+    End Sub
+
+    Private Sub RunUi()
+        Try
+            ZenvoNia.My.MySettings.Default.Reset()
+            ' One song in the library, as a user's database has, for the start to read. (A second
+            ' run finds it there already, and the database refuses the duplicate.)
+            Dim Lyrics = SongTools.LyricStringToSongPieces("Verse 1" & ChrW(1) & "Fixture line one" & vbCrLf & "Fixture line two" & ChrW(1) & "" & ChrW(1) & "")
+            SongData.AddSongToDatabase(New clsSong With {.Title = "Fixture song", .Lyrics = Lyrics,
+                .PlayOrder = SongTools.CreateDefaultPlayOrder(Lyrics),
+                .ProjectorDisplayTemplateFilenames = SongTools.CreateDefaultTemplateList(),
+                .PRJDefaults = SongTools.CreateDefaultPRJsUseDefaultList(),
+                .Transitions = SongTools.CreateDefaultTransitionList()})
+            Dim Watcher As New System.Windows.Forms.Timer With {.Interval = 100}
+            AddHandler Watcher.Tick, AddressOf AnswerOpenForms
+            Watcher.Start()
+            Main = ZenvoNia.My.MyProject.Forms.frmMain
+            AddHandler Main.Shown, Sub() Loaded.Set()
+            Application.Run(Main)
+        Catch ex As Exception
+            StartError = ex
+            Loaded.Set()
+        End Try
+    End Sub
+
+    Private Sub AnswerOpenForms(sender As Object, e As EventArgs)
+        For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
+            If Not F.Visible OrElse Answered.Contains(F) Then Continue For
+            Dim Answer As Action(Of Form) = Nothing
+            If Answers.TryGetValue(F.GetType().Name, Answer) Then
+                Answered.Add(F)
+                Answer(F)
+            ElseIf F.GetType().Name = "MessageBoxForm" Then
+                Answered.Add(F)
+                Messages.Add(String.Join(" ", F.Controls.Cast(Of Control).Select(Function(c) c.Text)) & " " & F.Text)
+                F.Controls.OfType(Of Button).First().PerformClick()
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The installer's part: the shipped data files, where the program looks for them.</summary>
+    Private Sub InstallDataFiles()
+        Dim Source = AppDomain.CurrentDomain.BaseDirectory & "Data/"
+        Dim DataFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "/ZenvoNia Edition/data/"
+        For Each FileName In Directory.GetFiles(Source, "*", SearchOption.AllDirectories)
+            Dim Relative = FileName.Substring(Source.Length)
+            Dim Target = DataFolder & Relative
+            If Relative.StartsWith("Network remote control") Then Continue For
+            If Not File.Exists(Target) Then
+                Directory.CreateDirectory(Path.GetDirectoryName(Target))
+                File.Copy(FileName, Target)
+            End If
+        Next
+        Dim NetworkFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "/ZenvoNia Edition/Network remote control/"
+        Directory.CreateDirectory(NetworkFolder)
+        For FeedNumber = 1 To 5
+            If Not File.Exists(NetworkFolder & "Network Remote Feed" & FeedNumber & ".whn") Then
+                File.Copy(Source & "Network remote control/Network Remote Feed1.whn", NetworkFolder & "Network Remote Feed" & FeedNumber & ".whn")
+            End If
+        Next
+    End Sub
+
+End Module
