@@ -50,8 +50,8 @@ Public Class frmBuy
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        ' Disposing closes the dialog, and this instance can't be shown again.
-        Dispose()
+        ' Closes rather than disposes, so Mono enables the window that opened it again.
+        Close()
 
     End Sub
 End Class

@@ -5,10 +5,17 @@ Public Class frmEnterKey
     End Sub
 
     ''' <summary>
-    ''' Dispose, not Hide, so typed values are discarded.
+    ''' Closes rather than disposes, so Mono enables the window that opened it again.
     ''' </summary>
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' No key is accepted: the program holds no key check, so the trial goes on.
+    ''' </summary>
+    Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
+        MsgBox("The key you entered is not valid.", MsgBoxStyle.Exclamation, "Invalid key")
     End Sub
 
 End Class

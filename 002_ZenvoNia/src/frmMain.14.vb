@@ -536,11 +536,9 @@ Partial Public Class frmMain
     End Sub
 
     Private Sub cmdVideoOptions_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdVideoOptions.Click
-        ' A missing "NodeVideos" key makes SelectedNode Nothing, so EnsureVisible throws. The Try
-        ' keeps the options window open anyway.
         If Not My.Forms.frmOptions.Visible Then My.Forms.frmOptions.Show(Me)
         Try
-            My.Forms.frmOptions.TreeView1.SelectedNode = My.Forms.frmOptions.TreeView1.Nodes("NodeVideos")
+            My.Forms.frmOptions.TreeView1.SelectedNode = My.Forms.frmOptions.TreeView1.Nodes("NodeVideo")
             My.Forms.frmOptions.TreeView1.SelectedNode.EnsureVisible()
         Catch
         End Try
