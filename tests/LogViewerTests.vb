@@ -1,6 +1,7 @@
 Imports LogViewer
 
-' LogViewer's jobs, through frmLogView as the program opens it (its Load fills the list).
+' LogViewer's jobs, through frmLogView as the program opens it (its Load fills the list). The
+' steps run on the tests' one UI thread (ZenvoNiaApp.Ui), which also owns the clipboard.
 Public Class LogViewerTests
 
     Private Shared ReadOnly LogFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData) & "/ZenvoNia Edition/logs/"
@@ -17,6 +18,10 @@ Public Class LogViewerTests
 
     <Fact>
     Public Sub ListsLogFilesWithoutPathOrExtensionAndRefreshFindsNewOnes()
+        Ui(AddressOf ListsAndRefreshes)
+    End Sub
+
+    Private Sub ListsAndRefreshes()
         Dim frm = OpenViewer("TestLogA", "TestLogB")
         Try
             Dim items = frm.lstLogFiles.Items.Cast(Of String).ToList()
@@ -35,6 +40,10 @@ Public Class LogViewerTests
 
     <Fact>
     Public Sub SelectingALogShowsItsTextAndEnablesCopyThenCopyPutsItOnTheClipboard()
+        Ui(AddressOf ShowsAndCopies)
+    End Sub
+
+    Private Sub ShowsAndCopies()
         Dim frm = OpenViewer("TestLogShow")
         Try
             Assert.False(frm.cmdCopy.Enabled)

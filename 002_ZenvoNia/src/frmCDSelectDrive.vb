@@ -162,7 +162,7 @@ Public Class frmCDSelectDrive
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         Me.Cancelled = True
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
@@ -178,6 +178,6 @@ Public Class frmCDSelectDrive
                 Me.SelectedDrive = LCase(lstDrives.Text.Substring(0, 1)) & ":\"
             End If
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class
