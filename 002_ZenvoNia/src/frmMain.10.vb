@@ -477,8 +477,9 @@ Partial Public Class frmMain
     End Function
 
     Private Sub cboBibleVersions_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles cboBibleVersions.SelectedIndexChanged
-        ' Ignored while SettingOptions is True.
-        If SettingOptions = False Then BibleVersionSelectionChanged(False, False, False)
+        ' Ignored while SettingOptions is True, and when removing a missing XML Bible's entry
+        ' leaves no item selected.
+        If SettingOptions = False And cboBibleVersions.SelectedItem IsNot Nothing Then BibleVersionSelectionChanged(False, False, False)
 
     End Sub
 End Class

@@ -38,7 +38,8 @@ Public Class frmManageXMLBibles
     End Sub
 
     Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
-        Dispose()
+        ' Closes rather than disposes, so Mono enables the window that opened it again.
+        Close()
     End Sub
 
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
@@ -53,7 +54,7 @@ Public Class frmManageXMLBibles
         Next
 
         My.Settings.OpenSongBibles = TempBibleArray
-        Dispose()
+        Close()
 
     End Sub
 

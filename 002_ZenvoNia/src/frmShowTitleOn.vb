@@ -157,8 +157,9 @@ Public Class frmShowTitleOn
                 PopulatePiecesListBox()
                 SetControls()
             Else 'Last song? Then finished.
-                ' Dispose closes the dialog after the last song.
-                Dispose()
+                ' Closes the dialog after the last song (closing rather than disposing lets Mono
+                ' enable the window that opened it again).
+                Close()
             End If
         End If
     End Sub
@@ -171,7 +172,7 @@ Public Class frmShowTitleOn
             PopulatePiecesListBox()
             SetControls()
         Else 'Last song? Then finished.
-            Dispose()
+            Close()
         End If
     End Sub
 

@@ -1264,6 +1264,8 @@ Public Class frmTransitionSelect
     ''' equals the current one.
     ''' </summary>
     Private Sub hscrTransitionOutSpeed_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hscrTransitionOutSpeed.ValueChanged
+        ' Mono raises ValueChanged when the designer sets Minimum, before Initialize fills the list.
+        If ReturnTransitionList Is Nothing Then Exit Sub
         lblTransitionOutSpeedNumber.Text = hscrTransitionOutSpeed.Value.ToString
         ' Feed 1's entry is the source that ApplySpeedToAllFeeds copies to every feed.
         ReturnTransitionList(0).OutTransitionSpeed = hscrTransitionOutSpeed.Value
@@ -1273,6 +1275,8 @@ Public Class frmTransitionSelect
 
     End Sub
     Private Sub hscrTransitionInSpeed_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles hscrTransitionInSpeed.ValueChanged
+        ' Mono raises ValueChanged when the designer sets Minimum, before Initialize fills the list.
+        If ReturnTransitionList Is Nothing Then Exit Sub
         lblTransitionInSpeedNumber.Text = hscrTransitionInSpeed.Value.ToString
         ReturnTransitionList(0).InTransitionSpeed = hscrTransitionInSpeed.Value
         ApplySpeedToAllFeeds(ReturnTransitionList(0))

@@ -1,0 +1,198 @@
+Imports ZenvoNia
+
+' Display templates, transitions, title display and Video Jockey (issue 13); then the .prj
+' format, transition strings and regions they rest on.
+Public Class TemplateTests
+
+    Private Shared Sub Handler(ByVal Owner As Object, ByVal Name As String)
+        Owner.GetType().GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public).
+            Invoke(Owner, {Owner, EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Highlights the fixture song in the main song list and returns it.</summary>
+    Private Shared Function SelectFixtureSong(ByVal Main As frmMain) As clsSong
+        Return Ui(Function()
+                      Main.lvwSongs.SelectedItems.Clear()
+                      Dim Song = Main.SongList.First(Function(s) s.Title = "Fixture song")
+                      Main.lvwSongs.Items(Main.SongList.IndexOf(Song)).Selected = True
+                      Return Song
+                  End Function)
+    End Function
+
+    ''' <summary>The fixture song as the database holds it now.</summary>
+    Private Shared Function StoredFixtureSong() As clsSong
+        Dim Songs As New List(Of clsSong)
+        SongData.PopulateSongListWithAllSongsNew(Songs)
+        Return Songs.First(Function(s) s.Title = "Fixture song")
+    End Function
+
+    Private Shared Function TemplateFile(ByVal Name As String) As String
+        Return GetTemplateFolder() & Name
+    End Function
+
+    <Fact>
+    Public Sub TemplateChosenForAHighlightedSongIsStoredWithItAndUsedWhenShown()
+        Dim Main = MainForm()
+        Dim Song = SelectFixtureSong(Main)
+        Dim Before = Ui(Function() Song.ProjectorDisplayTemplateFilenamesIgnoringUseDefaults.ToList)
+        Dim BeforeDefaults = Ui(Function() Song.PRJDefaults.ToList)
+        Try
+            Ui(Sub() Handler(Main, "mnuSelectProjectorDisplayTemplatesForHighlightedSongs_Click"))
+            Ui(Sub()
+                   Dim Browser = Application.OpenForms.OfType(Of frmPRJBrowser).Single
+                   Assert.Contains(Browser.PRJSelectors, Function(p) p.Filename.EndsWith("Cross in sky.prj"))
+                   Browser.SelectedPRJFilename = TemplateFile("Cross in sky.prj")
+                   Click(Browser, "cmdFeed1")
+                   Click(Browser, "cmdOK")
+               End Sub)
+            Assert.EndsWith("Cross in sky.prj", Ui(Function() Song.ProjectorDisplayTemplateFilenamesIgnoringUseDefaults(0)))
+            Assert.Equal("False", Ui(Function() Song.PRJDefaults(0)))
+            ' Stored in the database: a fresh read of the song list has it.
+            Assert.EndsWith("Cross in sky.prj", Ui(Function() StoredFixtureSong().ProjectorDisplayTemplateFilenamesIgnoringUseDefaults(0)))
+            ' Shown: the song's first feed loads that template.
+            Ui(Sub() Main.CueControllers(Main.ActiveCueListIndex).PopulateMyElementsFromSong(Song))
+            Assert.EndsWith("Cross in sky.prj", Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).CurrentLoadedPDTs(0).Filename))
+        Finally
+            Ui(Sub() Main.ApplyChangesToTemplatesSelectedSong({Song}.ToList, Before.Select(Function(t) ConvertSymbolToFullTemplateDataPath(t)).ToList, BeforeDefaults))
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TransitionChosenForASongIsStoredWithIt()
+        Dim Main = MainForm()
+        Dim Song = SelectFixtureSong(Main)
+        Dim Before = Ui(Function() Song.Transitions(0).ToString)
+        Try
+            Answers("frmTransitionSelect") = Sub(f)
+                                                 Dim List = CType(Member(f, "lbTransitions"), ListBox)
+                                                 List.SelectedIndex = List.Items.Count - 1
+                                                 Click(f, "cmdFeed1")
+                                                 Click(f, "cmdOK")
+                                             End Sub
+            Ui(Sub() Handler(Main, "mnuSelectTransitionsForHighlightedSongs_Click"))
+            Dim Chosen = Ui(Function() Song.Transitions(0))
+            Assert.NotEqual(Before, Chosen.ToString)
+            Assert.Equal(Chosen.ToString, Ui(Function() StoredFixtureSong().Transitions(0).ToString))
+        Finally
+            Answers.Remove("frmTransitionSelect")
+            Ui(Sub()
+                   Song.Transitions(0).LoadFromString(Before)
+                   SongData.UpdateSongInDatabase(Song)
+               End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TitleAuthorCopyrightDisplayChoiceIsStoredWithTheSong()
+        Dim Main = MainForm()
+        Dim Song = SelectFixtureSong(Main)
+        Dim Before = Ui(Function() Song.ShowTitleAuthorCopyrightOn)
+        Try
+            Answers("frmShowTitleOn") = Sub(f)
+                                            CType(Member(f, "optNever"), RadioButton).Checked = True
+                                            Click(f, "cmdOK")
+                                        End Sub
+            Ui(Sub() Handler(Main, "mnuTitleauthorcopyrightDisplayOptionsForHighlightedSongs_Click"))
+            Dim Chosen = Ui(Function() Song.ShowTitleAuthorCopyrightOn)
+            Assert.NotEqual(Before, Chosen)
+            Assert.Equal(Chosen, Ui(Function() StoredFixtureSong().ShowTitleAuthorCopyrightOn))
+        Finally
+            Answers.Remove("frmShowTitleOn")
+            Ui(Sub()
+                   Song.ShowTitleAuthorCopyrightOn = Before
+                   SongData.UpdateSongInDatabase(Song)
+               End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub VideoJockeyAppliesThePickedTemplateToTickedFeedsAndRestoreBringsItBack()
+        Dim Main = MainForm()
+        Dim VJ = Ui(Function() ZenvoNia.My.MyProject.Forms.frmVJ)
+        ' With one monitor (previewing everything) the mode is refused; a detected projector on
+        ' feed 1 allows it.
+        Messages.Clear()
+        Ui(Sub() Handler(Main, "mnuVJMode_Click"))
+        Assert.Contains(Messages, Function(m) m.Contains("Only one monitor detected"))
+        Try
+            Ui(Sub()
+                   Main.Feed1.Settings.FeedDetected = True
+                   PreviewEverythingMode = False
+                   Main.CueControllers(Main.ActiveCueListIndex).PopulateMyElementsFromSong(SelectFixtureSong(Main))
+                   Handler(Main, "mnuVJMode_Click")
+               End Sub)
+            Assert.True(Ui(Function() VJ.Visible And VJModeEnabled))
+            Ui(Sub()
+                   VJ.SelectedPRJFilename = TemplateFile("Time To Worship 4.prj")
+                   CType(Member(VJ, "chkFeed1"), CheckBox).Checked = True
+               End Sub)
+            Assert.EndsWith("Time To Worship 4.prj", Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).CurrentLoadedPDTs(0).Filename))
+            ' A minimized window hides while the mode goes on (Xvfb has no window manager to
+            ' minimize it, so it is hidden as frmVJ_Resize does); Restore VJ brings it back.
+            Ui(Sub() VJ.Hide())
+            Ui(Sub() Handler(Main, "cmdRestoreVJ_Click"))
+            Assert.True(Ui(Function() VJ.Visible And VJModeEnabled))
+        Finally
+            Ui(Sub()
+                   CType(Member(VJ, "chkFeed1"), CheckBox).Checked = False
+                   Click(VJ, "cmdClose")
+                   Main.Feed1.Settings.FeedDetected = False
+                   PreviewEverythingMode = True
+               End Sub)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TemplatesRoundTripThroughThePrjFormatAndFallBackWhenMissingOrInvalid()
+        MainForm()
+        Dim Folder = Path.Combine(Path.GetTempPath(), "prj" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Try
+            Ui(Sub()
+                   Dim Pdt As New clsPDT
+                   Assert.True(Pdt.LoadFromPrj(TemplateFile("Cross in sky.prj")))
+                   Assert.Equal(8388608, Pdt.BackColor)
+                   Pdt.MainFontName = "Verdana"
+                   Pdt.OutlineLevel = 3
+                   Pdt.ShadeDirection = "UpperLeft"
+                   Pdt.DisplayRegion.LoadFromString("Lower third*30*100*70*0")
+                   Assert.True(Pdt.SaveToPRJ(Folder & "/Saved.prj", False))
+                   Dim Back As New clsPDT
+                   Assert.True(Back.LoadFromPrj(Folder & "/Saved.prj"))
+                   Assert.Equal({"Verdana", "3", "UpperLeft", "Lower third*30*100*70*0", "8388608"},
+                                {Back.MainFontName, Back.OutlineLevel.ToString, Back.ShadeDirection, Back.DisplayRegion.ToStringForSave, Back.BackColor.ToString})
+                   ' A file that is not a template is refused.
+                   File.WriteAllText(Folder & "/Not a template.prj", "Something else" & vbCrLf)
+                   Assert.False(Back.LoadFromPrj(Folder & "/Not a template.prj"))
+                   Assert.Equal(-1, Back.ErrorNumber)
+                   ' A missing file falls back to the feed 1 song default.
+                   Dim Missing As New clsPDT
+                   Assert.True(Missing.LoadFromPrj(Folder & "/Gone.prj"))
+                   Assert.Equal(ConvertSymbolToFullTemplateDataPath(ZenvoNia.My.MySettings.Default.DefaultProjectorDisplayTemplateSongsFeed1), Missing.Filename)
+               End Sub)
+        Finally
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub TransitionStringsAndRegionsReadBackWhatWasWritten()
+        Dim T As New clsTransition
+        T.LoadFromString("WipeLeft 25 Color FadeIn 60 False 255")
+        Assert.Equal("WipeLeft 25 Color FadeIn 60 False 255", T.ToString)
+        ' Five fields count as using the defaults; a bad speed keeps what was read before it.
+        T.LoadFromString("None 40 Background FadeIn 40")
+        Assert.True(T.UseDefault)
+        Assert.Equal(0, T.TransitionOutToColor)
+        T.LoadFromString("Slide fast Black Zoom 10 False 0")
+        Assert.Equal("Slide 40 Background FadeIn 40 False 0", T.ToString)
+
+        Dim R As New clsRegion
+        R.LoadFromString("Top half*50*100*0*0")
+        Assert.Equal("Top half*50*100*0*0", R.ToStringForSave)
+        Assert.Equal(New Drawing.Rectangle(0, 0, 800, 300), R.ToRectangle(800, 600))
+        R.LoadFromString("Box*25*50*10*20")
+        Assert.Equal(New Drawing.Rectangle(160, 60, 400, 150), R.ToRectangle(800, 600))
+    End Sub
+
+End Class
