@@ -102,8 +102,12 @@ Public Module WindowsApi
     Public Sub keybd_event(ByVal bVk As Byte, ByVal bScan As Byte, ByVal dwFlags As Long, ByVal dwExtraInfo As Long)
     End Sub
 
-    ''' <summary>The desktop wallpaper of the host is not reachable here: nothing is set and 0 (failure) comes back.</summary>
+    ''' <summary>The last request handed to SystemParametersInfo: action, then the text parameter.</summary>
+    Public LastSystemParametersInfo As String = ""
+
+    ''' <summary>The desktop wallpaper of the host is not reachable here: the request is kept, nothing is set and 0 (failure) comes back.</summary>
     Public Function SystemParametersInfo(ByVal uAction As Integer, ByVal uParam As Integer, ByVal lpvParam As String, ByVal fuWinIni As Integer) As Integer
+        LastSystemParametersInfo = uAction & " " & lpvParam
         Return 0
     End Function
 

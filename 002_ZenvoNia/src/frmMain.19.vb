@@ -47,6 +47,25 @@ Partial Public Class frmMain
             AudioPlayerLoopClip = False
         End If
     End Sub
+    ''' <summary>
+    ''' At a clip's end the clip loops, or the next clip of the list opens and plays (after the
+    ''' last, the first when the list loops; otherwise the player stops).
+    ''' </summary>
+    Private Sub AxVideoCapX3AudioPlayer_PlayerEnd(sender As Object, e As EventArgs) Handles AxVideoCapX3AudioPlayer.PlayerEnd
+        MycmdAudioPlayerPlay()
+        If AudioPlayerLoopClip Then
+            MycmdAudioPlayerRewindClick()
+            MycmdAudioPlayerPlay()
+        ElseIf lstAudioFiles.SelectedItems.Count > 0 Then
+            Dim NextIndex As Integer = lstAudioFiles.SelectedItems(0).Index + 1
+            If NextIndex >= AudioPlayList.Count And AudioPlayerLoopList Then NextIndex = 0
+            If NextIndex < AudioPlayList.Count Then
+                lstAudioFiles.SelectedItems.Clear()
+                lstAudioFiles.Items(NextIndex).Selected = True
+                MycmdAudioPlayerPlay()
+            End If
+        End If
+    End Sub
     Private Sub mnuAudioShuffleList_Click(sender As System.Object, e As System.EventArgs) Handles mnuAudioShuffleList.Click
         'IF there's at least 2 things on the list
         If AudioPlayList.Count > 1 Then
@@ -620,12 +639,13 @@ Partial Public Class frmMain
         CurrentFeedClockTime = ""
     End Sub
     ''' <summary>
-    ''' Runs every 250 ms: the tool-strip clock, time on the current item and recording length, the
-    ''' feed clock (re-shown when its minute text changes), the count-up/count-down timer and the
-    ''' alarm. The timer stops when it reaches its interval; the alarm rings once in its minute.
+    ''' Runs every 250 ms: the song preview once quick-find typing pauses, the tool-strip clock,
+    ''' time on the current item and recording length, the feed clock (re-shown when its minute
+    ''' text changes), the count-up/count-down timer and the alarm. The timer stops when it reaches its interval; the alarm rings once in its minute.
     ''' </summary>
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         lblCurrentTime.Text = TimeOfDay.ToString("h:mmtt").ToLower
+        If NeedSongPreview AndAlso lvwSongs.SelectedItems.Count > 0 Then PreviewSelectedSongInSongList()
         If TimeOnCurrentItemAdvance Then lblTimeOnCurrent.Text = "Time on current item: " & HHMMSS(DateDiff(DateInterval.Second, CurrentItemStartTime, Now))
         If SoundRecorderRecording Then
             If SoundRecorderPaused Then TimeDiff = 0 Else TimeDiff = DateDiff(DateInterval.Second, SoundRecorderLastStartTime, Now)
@@ -672,6 +692,15 @@ Partial Public Class frmMain
         Else
             'a dismissed alarm can ring again once its minute has passed
             AlarmDismissed = False
+        End If
+
+        'slave mode: run each new command the master has written to the remote control file
+        If NetworkRemoteSlaveController.myFeedController.NetworkSlaveMode Then
+            Dim RemoteCommand As clsNetworkRemoteCommand = NetworkRemoteSlaveController.RetrieveRemoteCommand()
+            If NetworkRemoteSlaveController.RetrieveCommandID <> NetworkRemoteCommandID Then
+                NetworkRemoteCommandID = NetworkRemoteSlaveController.RetrieveCommandID
+                If RemoteCommand IsNot Nothing Then NetworkRemoteSlaveController.ExecuteRemoteCommand(RemoteCommand)
+            End If
         End If
     End Sub
     ''' <summary>

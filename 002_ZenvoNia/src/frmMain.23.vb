@@ -147,7 +147,7 @@ Partial Public Class frmMain
                     If Not PassedProcess.MyProcess Is Nothing Then
                         ' Polls every 250 ms on the UI thread. The form does not respond until the
                         ' launched process has a main window.
-                        Do Until PassedProcess.MyProcess.MainWindowHandle <> 0
+                        Do Until PassedProcess.MyProcess.MainWindowHandle <> 0 OrElse PassedProcess.MyProcess.HasExited
                             'need to wait for .MainWindowHandle to return a value or the Move and Show window commands below do weird unexpected things, this can take a short amout of time after the above line in some cases, but normally returns instantaneouly (I think this may happen with heavy apps)
                             'have to put the sleep command here (rather than just waiting 0.5 seconds once at the end of this sub) because some apps seem to react weird if you resize the window before they take focus. E.g. wmp
                             Thread.Sleep(250) 'so that we are not hogging the processor time while we wait

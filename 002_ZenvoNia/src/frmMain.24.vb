@@ -548,7 +548,7 @@ Partial Public Class frmMain
         Catch
         End Try
 
-        frmWallpaperSelectFeed.Initialize()
+        tmpForm.Initialize()
         Me.Cursor = Cursors.Default
         tmpForm.ShowDialog(Me)
         If Not tmpForm.Cancelled Then

@@ -47,11 +47,11 @@ Public Class frmNewSongFile
             SongEditor.Dirty = False
         End If
         frmMain.RefreshAfterSongEdit()
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

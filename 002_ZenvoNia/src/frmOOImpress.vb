@@ -24,7 +24,7 @@ Public Class frmOOImpress
             MsgBox("The presentation could not be opened: " & ex.Message, MsgBoxStyle.Exclamation, "Impress launch error")
             Exit Sub
         End Try
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdAddToCue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddToCue.Click
@@ -39,11 +39,11 @@ Public Class frmOOImpress
         frmMain.CueControllers(frmMain.ActiveCueListIndex).AddCueItem(NewItem, CuePosition)
         frmMain.SetNotesToCurrentCueItem()
         MsgBox("Open Office Impress presentation: " & NoPath(Filename) & " added to cue list.")
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class

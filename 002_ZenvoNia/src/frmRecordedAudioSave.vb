@@ -27,14 +27,14 @@ Public Class frmRecordedAudioSave
         Try
             Rename(OldName, NewName)
             MsgBox("Recording saved as: " & NoPath(NewName), MsgBoxStyle.Information, "Recording saved")
-            Me.Dispose()
+            Me.Close()
         Catch ex As Exception
             MsgBox("The recording could not be renamed: " & ex.Message, MsgBoxStyle.Exclamation, "Save recording error")
         End Try
     End Sub
 
     Private Sub cmdKeepName_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdKeepName.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
 End Class
