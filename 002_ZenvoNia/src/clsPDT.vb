@@ -78,6 +78,8 @@ Public Class clsPDT
     Friend DisplayRegion As New clsRegion
     Friend OverrideBibleMasterFontSizeAdjustUsed As Boolean = False
     Dim MeasureBMP As New Bitmap(640, 480)
+    ' Feed 0 measures on the UI thread while feeds 1-5 measure on their workers; one at a time.
+    Private Shared ReadOnly MeasureLock As New Object
     Friend ErrorNumber As Integer
     Friend ErrorDescription As String
 
@@ -191,6 +193,7 @@ Public Class clsPDT
         ' from 48. Each adjust step moves the target by 50 pixels: width 1024 with master adjust 2
         ' and PassedAdjust -1 gives 1024 + 100 - 50 = 1074 pixels.
         Dim Size As Integer = 48
+        SyncLock MeasureLock
         Dim g As Graphics = Graphics.FromImage(MeasureBMP)
         Dim MeasureFont As Font
         Dim Measure As String
@@ -227,6 +230,7 @@ Public Class clsPDT
         If CalculateFontSize < 4 Then CalculateFontSize = 4
         g.Dispose()
         MeasureFont.Dispose()
+        End SyncLock
     End Function 'CalculateFontSize
 
     ''' <summary>
