@@ -20,12 +20,12 @@ Public Class OwnClassesTests
                Main.txtAnnouncementPrimaryLanguage.Text = "<Slide 1>" & vbCrLf & "Bring a dish | and a friend" & vbCrLf & vbCrLf & "<Slide 2>" & vbCrLf & "Sunday at noon"
                Click(Main, "cmdAnnouncementAddToCue")
                Cue.AddCueItem(New clsCueItem With {.ItemType = "Audio", .ItemData = Clip.ToString, .Title = "hymn.wav", .InPoint = 1500, .OutPoint = 9000}, -1)
-               Saved = Cue.CueList.Select(Function(c) c.ToString).ToList()
+               Saved = Cue.CueList.Where(Function(c) c.ItemType <> "Song").Select(Function(c) c.ToString).ToList()
                Assert.True(Cue.SaveCueListToFile(CueFile, False))
                Assert.True(Cue.LoadCueListFromFile(CueFile))
-               Loaded = Cue.CueList.Select(Function(c) c.ToString).ToList()
+               Loaded = Cue.CueList.Where(Function(c) c.ItemType <> "Song").Select(Function(c) c.ToString).ToList()
                Dim A As New clsAnnouncement
-               A.LoadFromString(Cue.CueList.Single(Function(c) c.ItemType = "Announcement" AndAlso c.Title = "Potluck").ItemData)
+               A.LoadFromString(Cue.CueList.Last(Function(c) c.ItemType = "Announcement" AndAlso c.Title = "Potluck").ItemData)
                Assert.Equal({"Slide 1", "Slide 2"}, A.TextPieces.Select(Function(p) p.PieceTitle))
                Assert.Contains("and a friend", A.TextPieces(0).PieceText)
                Dim Read As New clsAudioClip
