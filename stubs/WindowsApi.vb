@@ -111,11 +111,15 @@ Public Module WindowsApi
         Return 0
     End Function
 
+    ''' <summary>The last command handed to the CD audio device.</summary>
+    Public LastMciCommand As String = ""
+
     ''' <summary>
-    ''' The CD audio device (MCI). There is none here: every command answers MCIERR_INVALID_DEVICE_NAME
-    ''' (263) and leaves the reply buffer as it was.
+    ''' The CD audio device (MCI). There is none here: every command is kept in LastMciCommand and
+    ''' answers MCIERR_INVALID_DEVICE_NAME (263), leaving the reply buffer as it was.
     ''' </summary>
     Public Function mciSendString(ByVal lpstrCommand As String, ByVal lpstrReturnString As String, ByVal uReturnLength As Integer, ByVal hwndCallback As Integer) As Integer
+        LastMciCommand = lpstrCommand
         Return 263
     End Function
 

@@ -86,6 +86,10 @@ Public Class BibleTests
                Handler(Main, "lbBibleSearchResults_DoubleClick")
            End Sub)
         Assert.Equal({"Ruth 2:2 KJV"}, Verses(Main).Select(Function(v) v.Reference.Trim))
+        ' The next play-order step projects it on the feed.
+        Ui(Sub() Click(Main, "cmdNextPlayOrder"))
+        Assert.Contains("Placeholder text of Ruth 2:2.", Ui(Function() Main.Feed1.CurrentTaskText))
+        Ui(Sub() Click(Main, "cmdFadeToBlack"))
         Messages.Clear()
         Ui(Sub() TypeReference(Main, "no such words anywhere"))
         Assert.Contains(Messages, Function(m) m.Contains("Search result:"))

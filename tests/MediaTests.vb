@@ -1,3 +1,4 @@
+Imports System.Drawing
 Imports System.IO
 Imports System.Threading
 Imports ZenvoNia
@@ -103,6 +104,316 @@ Public Class MediaTests
         Assert.False(File.Exists(Captured))
         Assert.True(File.Exists(GetRecordedAudioFolder() & Title & Path.GetExtension(Captured)))
         Assert.False(Ui(Function() Main.SoundRecorderRecording))
+    End Sub
+
+    ''' <summary>An empty file of the given kind for the program to hand on.</summary>
+    Private Shared Function Presentation(ByVal Name As String) As String
+        Dim FileName = Path.Combine(Path.GetTempPath(), "media " & Guid.NewGuid().ToString("N") & " " & Name)
+        File.WriteAllText(FileName, "")
+        Return FileName
+    End Function
+
+    <Fact>
+    Public Sub PowerPointImportHandsThePresentationToPowerPointAndGivesTheMainWindowBack()
+        Dim Main = MainForm()
+        Dim Show = Presentation("import.ppt")
+        Answers("frmPPTOptions") = Sub(f)
+                                       CType(Member(f, "optImport"), RadioButton).Checked = True
+                                       Click(f, "cmdShowNow")
+                                   End Sub
+        Try
+            Ui(Sub() Main.PowerPointAddOrShow(Show))
+        Finally
+            Answers.Remove("frmPPTOptions")
+        End Try
+        Assert.Equal(Show, PowerPointStandIn.Presentations.LastOpened)
+        Assert.Equal(Show, Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).MyPictureBrowser.LastImportedPowerPointFilename))
+        Assert.StartsWith("Import|0|", ZenvoNia.My.MySettings.Default.PPTOptions)
+        Assert.True(Ui(Function() Main.Enabled))
+    End Sub
+
+    ''' <summary>
+    ''' A presentation file that the shell start runs itself, as it does an executable file: it
+    ''' writes how it was started next to it and ends, as a slide show that is closed at once.
+    ''' </summary>
+    Private Shared Function ShowThatNotesItsStart(ByVal Name As String) As String
+        Dim Show = Presentation(Name)
+        File.WriteAllText(Show, "#!/bin/sh" & vbLf & "echo ""$0|$*"" > ""$0.started""" & vbLf)
+        Process.Start("chmod", "+x """ & Show & """").WaitForExit()
+        Return Show
+    End Function
+
+    Private Shared Function Started(ByVal Show As String) As String
+        For i = 1 To 50
+            If File.Exists(Show & ".started") Then Return File.ReadAllText(Show & ".started").Trim()
+            Thread.Sleep(100)
+        Next
+        Return ""
+    End Function
+
+    <Fact>
+    Public Sub PowerPointLaunchStartsTheShowInSlideshowModeOffItsFeedWhichComesBackWhenItCloses()
+        Dim Main = MainForm()
+        Dim Show = ShowThatNotesItsStart("launch.pps")
+        Assert.True(Ui(Function() Main.Feed1.frmStill.TopMost))
+        Answers("frmPPTOptions") = Sub(f)
+                                       CType(Member(f, "optLaunchWithPPT"), RadioButton).Checked = True
+                                       CType(Member(f, "optFeed1"), RadioButton).Checked = True
+                                       CType(Member(f, "chkAutoStart"), CheckBox).Checked = False
+                                       Click(f, "cmdShowNow")
+                                   End Sub
+        Try
+            ' The main timer is held so that the feed can be seen off the top before the timer
+            ' puts it back.
+            Ui(Sub()
+                   Main.Timer1.Enabled = False
+                   Main.PowerPointAddOrShow(Show)
+               End Sub)
+            Assert.Equal(Show & "|/s", Started(Show))
+            Assert.False(Ui(Function() Main.Feed1.frmStill.TopMost))
+            Assert.Equal(1, CInt(ZenvoNia.My.MySettings.Default.PPTDefaultFeedToTurnOff))
+            Assert.True(Ui(Function() Main.Enabled))
+        Finally
+            Answers.Remove("frmPPTOptions")
+            Ui(Sub() Main.Timer1.Enabled = True)
+        End Try
+        For i = 1 To 300
+            If Ui(Function() Main.Feed1.frmStill.TopMost) Then Exit For
+            Thread.Sleep(100)
+        Next
+        Assert.True(Ui(Function() Main.Feed1.frmStill.TopMost))
+        Assert.False(PowerPointFeedDisabled)
+    End Sub
+
+    <Fact>
+    Public Sub ImpressShowStartsThePresentationThroughTheShellAndAddToCueQueuesIt()
+        Dim Main = MainForm()
+        Dim Show = ShowThatNotesItsStart("impress.odp")
+        Dim Opened = Function() Ui(Function() Application.OpenForms.OfType(Of frmOOImpress).Single())
+        Ui(Sub() Main.OOAddOrShow(Show))
+        Ui(Sub() Click(Opened(), "cmdShowNow"))
+        Assert.Equal(Show & "|", Started(Show))
+        Assert.Empty(Ui(Function() Application.OpenForms.OfType(Of frmOOImpress).ToList()))
+        Dim Cue = Ui(Function() Main.CueControllers(Main.ActiveCueListIndex))
+        Ui(Sub()
+               Main.OOAddOrShow(Show)
+               Dim F = Opened()
+               CType(Member(F, "chkAutoStart"), CheckBox).Checked = True
+               Click(F, "cmdAddToCue")
+           End Sub)
+        Dim Item = Ui(Function() Cue.CueList.Last())
+        Assert.Equal({"Impress", Show, Path.GetFileName(Show), "1"}, {Item.ItemType, Item.ItemData, Item.Title, CStr(Item.InPoint)})
+        Assert.Empty(Ui(Function() Application.OpenForms.OfType(Of frmOOImpress).ToList()))
+        Ui(Sub() RemoveLastCueItem(Main))
+    End Sub
+
+    ''' <summary>Removes the active cue list's last item as the user does, by selecting it and clicking Remove.</summary>
+    Private Shared Sub RemoveLastCueItem(ByVal Main As frmMain)
+        Dim Rows = Main.CueControllers(Main.ActiveCueListIndex).MyListView.MyListView
+        Rows.SelectedItems.Clear()
+        Rows.Items(Rows.Items.Count - 1).Selected = True
+        Click(Main, "cmdRemoveFromCue")
+    End Sub
+
+    <Fact>
+    Public Sub WebAddressGoesToTheBrowserOfTheChosenFeedAndIntoTheCue()
+        Dim Main = MainForm()
+        Const Address = "http://media.example/page"
+        Dim Cue = Ui(Function() Main.CueControllers(Main.ActiveCueListIndex))
+        Dim Browser = Ui(Function() Main.Feed1.VideoForm.WebBrowser1)
+        ' Mono's WebBrowser has no engine here, so no page ever reports that it was reached: the
+        ' engine's report is given once the feed's browser has been sent the page.
+        Dim Engine = Ui(Function() New System.Windows.Forms.Timer With {.Interval = 20})
+        Dim Asked As Boolean
+        AddHandler Engine.Tick, Sub()
+                                    If Not Main.Feed1.VideoForm.WebBusy Then Exit Sub
+                                    Engine.Stop()
+                                    Asked = True
+                                    GetType(WebBrowser).GetMethod("OnNavigated", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Browser, {New WebBrowserNavigatedEventArgs(New Uri(Address))})
+                                End Sub
+        Dim WasTicked = Ui(Function() Cue.chkFeed1.Checked)
+        Dim Web = Ui(Function()
+                         Click(Main, "cmdShowWeb")
+                         Return ZenvoNia.My.MyProject.Forms.frmWeb
+                     End Function)
+        Try
+            Ui(Sub()
+                   CType(Member(Web, "txtUrl"), TextBox).Text = Address
+                   Cue.chkFeed1.Checked = True
+                   Engine.Start()
+                   Click(Web, "cmdShowNow")
+               End Sub)
+            Assert.True(Asked)
+            Assert.True(Ui(Function() Main.Feed1.ShowingWeb))
+            Assert.False(Ui(Function() Main.Feed1.VideoForm.WebBusy))
+            Ui(Sub() Click(Web, "cmdAddToCue"))
+            Dim Item = Ui(Function() Cue.CueList.Last())
+            Assert.Equal({"Web", Address, "media.example/page"}, {Item.ItemType, Item.ItemData, Item.Title})
+            Ui(Sub() RemoveLastCueItem(Main))
+        Finally
+            Ui(Sub()
+                   Engine.Dispose()
+                   Click(Web, "cmdClose")
+                   Cue.MyFeedController.ClearAll(Color.Black, New List(Of clsProjector) From {Main.Feed1})
+                   Cue.chkFeed1.Checked = WasTicked
+               End Sub)
+        End Try
+        Assert.False(Ui(Function() Main.Feed1.ShowingWeb))
+    End Sub
+
+    <Fact>
+    Public Sub LiveVideoGoesToOneFeedFromThatFeedsCaptureDevice()
+        Dim Main = MainForm()
+        Dim Capture = Ui(Function() Main.Feed1.VideoForm.AxVideoCapX1)
+        Dim SavedDevice = Ui(Function() Main.Feed1.Settings.LiveVideoDeviceIndex)
+        Dim Ticked = Ui(Function() (Main.chkVideoPlayerFeed1.Checked, Main.chkVideoPlayerFeed2.Checked))
+        Ui(Sub()
+               ShowTab(Main.chkVideoLive)
+               Main.Feed1.Settings.LiveVideoDeviceIndex = 2
+               Main.chkVideoLive.Checked = True
+               Assert.True(Main.AxVideoCapX2VideoPlayer.Connected)
+               Main.chkVideoPlayerFeed1.Checked = True
+               Main.MyVideoPlayerPlayClick()
+           End Sub)
+        Try
+            Assert.Equal("Live", Ui(Function() Main.Feed1.VideoForm.Filename))
+            Assert.Equal(2, Ui(Function() Capture.VideoDeviceIndex))
+            Assert.True(Ui(Function() Capture.Connected AndAlso Capture.Preview))
+            ' The tab's own preview lets go of the device while a feed shows it, and takes it back on pause.
+            Assert.False(Ui(Function() Main.AxVideoCapX2VideoPlayer.Connected))
+            Ui(Sub() Main.MyVideoPlayerPlayClick())
+            Assert.Equal("Paused", Ui(Function() Main.VideoPlayerPlayState))
+            Assert.True(Ui(Function() Main.AxVideoCapX2VideoPlayer.Connected))
+            ' One device shows in one place: with two feeds chosen, a message comes and nothing plays.
+            Messages.Clear()
+            Ui(Sub()
+                   Main.chkVideoPlayerFeed2.Checked = True
+                   Main.MyVideoPlayerPlayClick()
+               End Sub)
+            Assert.Single(Messages)
+            Assert.Equal("Paused", Ui(Function() Main.VideoPlayerPlayState))
+            Assert.True(Ui(Function() Main.AxVideoCapX2VideoPlayer.Connected))
+        Finally
+            Ui(Sub()
+                   Main.chkVideoPlayerFeed1.Checked = Ticked.Item1
+                   Main.chkVideoPlayerFeed2.Checked = Ticked.Item2
+                   Main.chkVideoLive.Checked = False
+                   Main.Feed1.Settings.LiveVideoDeviceIndex = SavedDevice
+               End Sub)
+        End Try
+        Assert.False(Ui(Function() Main.AxVideoCapX2VideoPlayer.Connected))
+    End Sub
+
+    Private Shared Sub Handler(ByVal Main As frmMain, ByVal Name As String, ByVal E As EventArgs)
+        Main.GetType().GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main, {Nothing, E})
+    End Sub
+
+    ''' <summary>Answers the next file dialog with the given path.</summary>
+    Private Shared Sub AnswerFileDialog(ByVal FileName As String)
+        Answers("DialogForm") = Sub(f)
+                                    Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                    Dim Owner = f.GetType().GetField("owner", Flags).GetValue(f)
+                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
+                                    CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
+                                End Sub
+    End Sub
+
+    <Fact>
+    Public Sub CountdownVideoOpensWithoutMovingTheVideoFolderAndGoesToTheCueWithItsPoints()
+        Dim Main = MainForm()
+        Dim Folder = Path.Combine(Path.GetTempPath(), "media countdowns " & Guid.NewGuid().ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Dim Clip = Path.Combine(Folder, "countdown.wav")
+        File.Move(Wav("countdown", 3000), Clip)
+        ' The installer's countdown folder, empty in the trial.
+        Directory.CreateDirectory(GetCountdownVideoFolder())
+        Dim VideoFolder = ZenvoNia.My.MySettings.Default.VideoFolder
+        Messages.Clear()
+        AnswerFileDialog(Clip)
+        Try
+            Ui(Sub() Click(Main, "mnuTimerCountdownVideos"))
+        Finally
+            Answers.Remove("DialogForm")
+        End Try
+        Assert.Contains(Messages, Function(m) m.Contains("No countdown videos in the trial version"))
+        Assert.Equal(Clip, Ui(Function() PlayerFile(Main.AxVideoCapX2VideoPlayer)))
+        Assert.Equal(VideoFolder, ZenvoNia.My.MySettings.Default.VideoFolder)
+        Dim Volume = Ui(Function() Main.VScrollVideoPlayerVolume.Value)
+        Ui(Sub()
+               ' The volume bar runs the other way up from the player's volume.
+               Main.VScrollVideoPlayerVolume.Value = 30
+               Handler(Main, "VScrollVideoPlayerVolume_Scroll", New ScrollEventArgs(ScrollEventType.EndScroll, 30))
+               Assert.Equal(70, Main.AxVideoCapX2VideoPlayer.SetAudioVolume(-1))
+               Main.AxVideoCapX2VideoPlayer.PlayerSetPos(1000)
+               Handler(Main, "cmdVideoPlayerMarkBegin_Click", EventArgs.Empty)
+               Main.AxVideoCapX2VideoPlayer.PlayerSetPos(2000)
+               Handler(Main, "cmdVideoPlayerMarkEnd_Click", EventArgs.Empty)
+               Click(Main, "cmdVideoPlayerAddToCue")
+           End Sub)
+        Dim Item = Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).CueList.Last())
+        Assert.Equal({"Video", Clip, "countdown.wav", "1000", "2000"}, {Item.ItemType, Item.ItemData, Item.Title, CStr(Item.InPoint), CStr(Item.OutPoint)})
+        Ui(Sub()
+               RemoveLastCueItem(Main)
+               Main.VScrollVideoPlayerVolume.Value = Volume
+               Handler(Main, "VScrollVideoPlayerVolume_Scroll", New ScrollEventArgs(ScrollEventType.EndScroll, Volume))
+               Click(Main, "cmdVideoPlayerResetInOutPoints")
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub AudioClipGoesToTheCueWithItsMarkedPointsAndTheListAsANamedPlaylist()
+        Dim Main = MainForm()
+        Dim First = Wav("cue first", 3000), Second = Wav("cue second", 1000)
+        Dim Cue = Ui(Function() Main.CueControllers(Main.ActiveCueListIndex))
+        Ui(Sub()
+               ShowTab(Main.lstAudioFiles)
+               Main.ClearAudioList()
+               Main.AudioAddFilesToPlayList({First, Second})
+               Main.lstAudioFiles.Items(0).Selected = True
+               Main.AxVideoCapX3AudioPlayer.PlayerSetPos(500)
+               Click(Main, "cmdAudioMarkBeginning")
+               Main.AxVideoCapX3AudioPlayer.PlayerSetPos(2000)
+               Click(Main, "cmdAudioMarkEnding")
+               Click(Main, "cmdAudioAddToCue")
+           End Sub)
+        Dim Item = Ui(Function() Cue.CueList.Last())
+        Assert.Equal({"Audio", Path.GetFileName(First), "500", "2000"}, {Item.ItemType, Item.Title, CStr(Item.InPoint), CStr(Item.OutPoint)})
+        Assert.StartsWith(First & "|500|2000|", Item.ItemData)
+        ' The playlist item holds every clip of the list, each with its own points, under the name typed.
+        Answers("Form") = Sub(f)
+                              f.Controls.OfType(Of TextBox).Single().Text = "media *list"
+                              f.Controls.OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                          End Sub
+        Try
+            Ui(Sub() Click(Main, "cmdAudioAddToCueAsPlaylist"))
+        Finally
+            Answers.Remove("Form")
+        End Try
+        Dim List = Ui(Function() Cue.CueList.Last())
+        Assert.Equal({"AudioPlayList", "media list", "-1", "-1"}, {List.ItemType, List.Title, CStr(List.InPoint), CStr(List.OutPoint)})
+        Assert.Equal({First & "|500|2000", Second & "|-1|-1"}, List.ItemData.Split("*"c).Select(Function(c) String.Join("|", c.Split("|"c).Take(3))))
+        Ui(Sub()
+               RemoveLastCueItem(Main)
+               RemoveLastCueItem(Main)
+               Main.ClearAudioList()
+           End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub CDPlayerAsksTheDriveForADiscAndSaysWhenThereIsNone()
+        Dim Main = MainForm()
+        Messages.Clear()
+        Ui(Sub()
+               ShowTab(Main.chkCDEnableCDPlayer)
+               Main.chkCDEnableCDPlayer.Checked = True
+               Click(Main, "cmdCDPlay")
+           End Sub)
+        ' No CD drive here: the device answers that it has no disc.
+        Assert.Equal("status cd media present", LastMciCommand)
+        Assert.Contains(Messages, Function(m) m.Contains("Could not initialze CD player"))
+        Assert.Equal("Stopped", Ui(Function() Main.CDPlayState))
+        Ui(Sub() Main.chkCDEnableCDPlayer.Checked = False)
+        Assert.False(Ui(Function() Main.cmdCDPlay.Enabled))
     End Sub
 
     <Fact>

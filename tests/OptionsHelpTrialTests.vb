@@ -1,7 +1,100 @@
+Imports System.Threading
+Imports System.Xml.Linq
 Imports ZenvoNia
 
 ' Options, resets, spell check, help, tutorials, about, trial and exit (issue 18).
 Public Class OptionsHelpTrialTests
+
+    ''' <summary>Runs xdotool on the tests' display and returns what it prints.</summary>
+    Private Shared Function Xdotool(ByVal Args As String) As String
+        Using X = Process.Start(New ProcessStartInfo("xdotool", Args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True})
+            Dim Out = X.StandardOutput.ReadToEnd()
+            X.WaitForExit()
+            Return Out.Trim
+        End Using
+    End Function
+
+    ''' <summary>
+    ''' Starts ZenvoNia.exe as a user does (mono, the arguments, the settings under Home) and waits
+    ''' up to a minute for its window with the title; Window is its X id ("" if none showed).
+    ''' </summary>
+    Private Shared Function StartUntil(ByVal Home As String, ByVal Title As String, ByVal Args As String, ByRef Window As String) As Process
+        Dim Info As New ProcessStartInfo("mono", """" & AppDomain.CurrentDomain.BaseDirectory & "ZenvoNia.exe"" " & Args) With {.UseShellExecute = False}
+        Info.EnvironmentVariables("HOME") = Home
+        Info.EnvironmentVariables.Remove("XDG_DATA_HOME")
+        Info.RedirectStandardOutput = True
+        Info.RedirectStandardError = True
+        For Attempt = 1 To 2
+            Dim Child = Process.Start(Info)
+            Child.BeginOutputReadLine()
+            Child.BeginErrorReadLine()
+            Dim Until = Now.AddSeconds(60)
+            Do
+                Thread.Sleep(250)
+                Window = OtherProgramsWindow(Title)
+            Loop While Window = "" AndAlso Not Child.HasExited AndAlso Now < Until
+            ' Mono sometimes crashes natively at start: such a start is made once more.
+            If Window <> "" OrElse Not Child.HasExited OrElse Attempt = 2 Then Return Child
+            Child.Dispose()
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>
+    ''' A shown window with the title that is not this program's: X gives each program its own
+    ''' range of window ids (2^21 wide under Xvfb), and Mono's windows carry no process id.
+    ''' </summary>
+    Private Shared Function OtherProgramsWindow(ByVal Title As String) As String
+        Dim Ours = Ui(Function() MainForm().Handle.ToInt64) >> 21
+        Return If(Xdotool("search --onlyvisible --name """ & Title & """").Split(CChar(vbLf)).FirstOrDefault(Function(w) w <> "" AndAlso CLng(w) >> 21 <> Ours), "")
+    End Function
+
+    Private Shared Function NewHome() As String
+        Return Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "zenvonia home " & Guid.NewGuid.ToString("N"))).FullName
+    End Function
+
+    Private Shared ResetStart As Tuple(Of String, String)
+
+    ''' <summary>
+    ''' The settings file that a start with the "reset" switch leaves (its path below HOME, its text):
+    ''' the switch saves the reset flag, shows its message and ends the program once it is answered.
+    ''' </summary>
+    Private Shared Function SettingsOfAResetStart() As Tuple(Of String, String)
+        If ResetStart IsNot Nothing Then Return ResetStart
+        Dim Home = NewHome(), Window = ""
+        Using Child = StartUntil(Home, "Performing settings reset", "reset", Window)
+            Try
+                Assert.NotEqual("", Window)
+                Xdotool("key --window " & Window & " Return")
+                Assert.True(Child.WaitForExit(20000), "ended after the reset message")
+            Finally
+                If Not Child.HasExited Then Child.Kill()
+            End Try
+        End Using
+        Dim Config = Directory.GetFiles(Home, "user.config", SearchOption.AllDirectories).Single()
+        ResetStart = Tuple.Create(Config.Substring(Home.Length), File.ReadAllText(Config))
+        Directory.Delete(Home, True)
+        Return ResetStart
+    End Function
+
+    ''' <summary>A new HOME holding the settings of a reset start, with the given (name, value) pairs.</summary>
+    Private Shared Function HomeWithSettings(ByVal ParamArray Values() As String) As String
+        Dim Home = NewHome()
+        Dim Config = XDocument.Parse(SettingsOfAResetStart().Item2)
+        For I = 0 To Values.Length - 1 Step 2
+            SettingValue(Config, Values(I)).Value = Values(I + 1)
+        Next
+        Directory.CreateDirectory(Path.GetDirectoryName(Home & ResetStart.Item1))
+        Config.Save(Home & ResetStart.Item1)
+        Return Home
+    End Function
+
+    Private Shared Function SettingValue(ByVal Config As XDocument, ByVal Name As String) As XElement
+        Return Config.Descendants("setting").Single(Function(s) s.Attribute("name").Value = Name).Element("value")
+    End Function
+
+    ''' <summary>Settings of a user past the first start, so that ZenvoNia starts without prompts.</summary>
+    Private Shared ReadOnly PastFirstStart As String() = {"ResetSettingsToDefault", "False", "FirstRun", "False", "ShowSingleMonitorPrompt", "False", "ShowAeroMessage", "False"}
 
     Private Shared Function VisibleGroupBox(ByVal Options As Form) As String
         Return String.Join(",", Options.Controls.OfType(Of GroupBox).Where(Function(g) g.Visible).Select(Function(g) g.Name))
@@ -121,7 +214,7 @@ Public Class OptionsHelpTrialTests
     End Sub
 
     <Fact>
-    Public Sub WebsiteAndVideoLinksHandTheirAddressToTheDefaultBrowser()
+    Public Sub WebsiteAndVideoLinksAndHelpPrintAreHandedToTheBrowser()
         Dim Main = MainForm()
         ' Mono has no default-browser handler here: the address reaches Process.Start, which
         ' refuses it, so nothing outside is opened.
@@ -130,6 +223,15 @@ Public Class OptionsHelpTrialTests
             Assert.IsType(Of ComponentModel.Win32Exception)(Refused.GetBaseException())
             Assert.Matches("Process.Start[^\n]*\n[^\n]*frmMain\." & Link.Name & "_Click", Refused.ToString())
         Next
+        ' Help's print button hands the topic to the browser's print dialog, which Mono's browser lacks.
+        Ui(Sub() Click(Main, "mnuHelpContents"))
+        Try
+            Dim NoDialog = Assert.ThrowsAny(Of Exception)(Sub() Ui(Sub() ZenvoNia.My.MyProject.Forms.frmHelp.cmdPrint.PerformClick()))
+            Assert.IsType(Of NotImplementedException)(NoDialog.GetBaseException())
+            Assert.True(Text.RegularExpressions.Regex.IsMatch(NoDialog.ToString(), "WebBrowser.ShowPrintDialog[^\n]*\n[^\n]*frmHelp.cmdPrint_Click"), NoDialog.ToString())
+        Finally
+            Ui(Sub() ZenvoNia.My.MyProject.Forms.frmHelp.Close())
+        End Try
     End Sub
 
     <Fact>
@@ -236,6 +338,123 @@ Public Class OptionsHelpTrialTests
         Finally
             Answers.Remove("MessageBoxForm")
             Ui(Sub() CC.Dirty = False)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ResetAllOptionsIsFlaggedAndTheNextStartResetsAllButTheTrialFields()
+        ' The menu asks first; No leaves the options alone. Yes saves the flag and ends the program,
+        ' as the "reset" switch does (SettingsOfAResetStart), so only a started ZenvoNia can show it.
+        Dim Main = MainForm()
+        Answers("MessageBoxForm") = Sub(f) f.Controls.OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "No").PerformClick()
+        Try
+            Ui(Sub() Click(Main, "mnuResetAllOptions"))
+        Finally
+            Answers.Remove("MessageBoxForm")
+        End Try
+        Assert.False(Ui(Function() ZenvoNia.My.MySettings.Default.ResetSettingsToDefault))
+
+        Assert.Equal("True", SettingValue(XDocument.Parse(SettingsOfAResetStart().Item2), "ResetSettingsToDefault").Value)
+        Dim Installed = Today.AddDays(-3).ToShortDateString
+        Dim Home = HomeWithSettings("dintr", Installed, "aedt", "2", "ToolTips", "False", "FirstRun", "False")
+        Try
+            ' The next start resets, so it is a first start again and asks for the edition.
+            Dim Window = ""
+            Using Child = StartUntil(Home, "Power or Lite", "", Window)
+                If Not Child.HasExited Then Child.Kill()
+            End Using
+            Assert.NotEqual("", Window)
+            Dim Config = XDocument.Load(Home & ResetStart.Item1)
+            Assert.Equal({"False", "True", "True", Installed, "2"}, {"ResetSettingsToDefault", "ToolTips", "FirstRun", "dintr", "aedt"}.Select(Function(n) SettingValue(Config, n).Value))
+        Finally
+            Directory.Delete(Home, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub AnExpiredTrialShowsOnlyThePurchaseWindowAtStartAndThenEnds()
+        Dim Home = HomeWithSettings(PastFirstStart.Concat({"dintr", Today.AddDays(-DemoLength - 5).ToShortDateString, "aedt", "0"}).ToArray)
+        Try
+            Dim Window = ""
+            Using Child = StartUntil(Home, "The 30 day demo period has expired", "", Window)
+                Try
+                    Assert.NotEqual("", Window)
+                    CloseBox(Window)
+                    Assert.True(Child.WaitForExit(20000), "ended after the purchase window")
+                Finally
+                    If Not Child.HasExited Then Child.Kill()
+                End Try
+            End Using
+        Finally
+            Directory.Delete(Home, True)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ACueListOrASongFileNamedOnTheCommandLineIsOpenedAtStart()
+        Dim Home = HomeWithSettings(PastFirstStart.Concat({"dintr", Today.ToShortDateString}).ToArray)
+        ' Neither file is there, so the loader each reaches says so.
+        Dim CueList = Path.Combine(Path.GetTempPath(), "no such folder " & Guid.NewGuid.ToString("N"), "Sunday service.cue")
+        Try
+            For Each Start In {({"""" & CueList & """", "Load error"}), ({"Song file: No such songs.mdb", "Song database error"})}
+                Dim Window = ""
+                Using Child = StartUntil(Home, Start(1), Start(0), Window)
+                    If Not Child.HasExited Then Child.Kill()
+                End Using
+                Assert.True(Window <> "", Start(0))
+            Next
+        Finally
+            Directory.Delete(Home, True)
+        End Try
+    End Sub
+
+    Private Declare Function XOpenDisplay Lib "libX11" (ByVal Name As IntPtr) As IntPtr
+    Private Declare Ansi Function XInternAtom Lib "libX11" (ByVal Display As IntPtr, ByVal Name As String, ByVal OnlyIfExists As Boolean) As IntPtr
+    Private Declare Function XSendEvent Lib "libX11" (ByVal Display As IntPtr, ByVal Window As IntPtr, ByVal Propagate As Boolean, ByVal Mask As IntPtr, ByVal ClientMessage As Long()) As Integer
+    Private Declare Function XCloseDisplay Lib "libX11" (ByVal Display As IntPtr) As Integer
+
+    ''' <summary>Asks a window to close as a window manager's close box does (WM_DELETE_WINDOW).</summary>
+    Private Shared Sub CloseBox(ByVal Window As String)
+        Dim Display = XOpenDisplay(IntPtr.Zero)
+        ' XClientMessageEvent: type ClientMessage (33), serial, send_event, display, window, message_type, format, data.
+        Dim Message(23) As Long
+        Message(0) = 33 : Message(3) = Display.ToInt64 : Message(4) = CLng(Window)
+        Message(5) = XInternAtom(Display, "WM_PROTOCOLS", False).ToInt64 : Message(6) = 32
+        Message(7) = XInternAtom(Display, "WM_DELETE_WINDOW", False).ToInt64
+        XSendEvent(Display, New IntPtr(CLng(Window)), False, IntPtr.Zero, Message)
+        XCloseDisplay(Display)
+    End Sub
+
+    <Fact>
+    Public Sub ExitNagsInTheTrialAndRemembersTheWindowAndTheOpenCueLists()
+        Dim Home = HomeWithSettings(PastFirstStart.Concat({"dintr", Today.ToShortDateString, "AutoBackupsEnabled", "False", "ReopenCueLists", "True", "MainWindowTop", "5000", "MainWindowWidth", "900"}).ToArray)
+        Dim CueList = Path.Combine(Home, "Evening service.cue")
+        File.WriteAllText(CueList, "")
+        Try
+            Dim Window = "", Nag = ""
+            Using Child = StartUntil(Home, "^ZenvoNia Edition", """" & CueList & """", Window)
+                Try
+                    Assert.NotEqual("", Window)
+                    CloseBox(Window)
+                    Dim Until = Now.AddSeconds(30)
+                    Do
+                        Thread.Sleep(250)
+                        Nag = OtherProgramsWindow("purchase options")
+                    Loop While Nag = "" AndAlso Now < Until
+                    Assert.NotEqual("", Nag)
+                    CloseBox(Nag)
+                    Assert.True(Child.WaitForExit(30000), "ended after the purchase window")
+                Finally
+                    If Not Child.HasExited Then Child.Kill()
+                End Try
+            End Using
+            Dim Config = XDocument.Load(Home & ResetStart.Item1)
+            Assert.Equal(CueList, SettingValue(Config, "CueListsToReopen").Value)
+            Assert.Equal("900", SettingValue(Config, "MainWindowWidth").Value)
+            Assert.NotEqual("5000", SettingValue(Config, "MainWindowTop").Value)
+            Assert.Contains("BiblePage", SettingValue(Config, "MediaTabPageOrder").Value)
+        Finally
+            Directory.Delete(Home, True)
         End Try
     End Sub
 

@@ -1,23 +1,28 @@
 Imports System.Threading
 Imports Xunit.Runners
 
-' Runs every test of this assembly (or of the class named as the argument), one at a time, and prints "N passed, N failed". The tests run
+' Runs the tests of the class named as the argument, one at a time, and prints "N passed, N failed". The tests run
 ' in this program rather than under a test host, so ZenvoNia's AppPath (the folder of the running
-' program) is this folder, where the build copies ZenvoNia's files.
+' program) is this folder, where the build copies ZenvoNia's files. Without an argument each test
+' class runs in a program of its own (RunEachClass).
 Public Module Program
 
     Public Function Main(ByVal Args() As String) As Integer
+        If Args.Length = 0 Then Return RunEachClass()
         Dim Passed, Failed As Integer
         Dim Done As New ManualResetEvent(False)
         Using Runner = AssemblyRunner.WithoutAppDomain(GetType(Program).Assembly.Location)
-            Runner.OnTestPassed = Sub(info) Interlocked.Increment(Passed)
+            Runner.OnTestPassed = Sub(info)
+                                      Interlocked.Increment(Passed)
+                                      Console.WriteLine("PASS " & info.TestDisplayName & " (" & info.ExecutionTime.ToString("0.0") & " s)")
+                                  End Sub
             Runner.OnTestFailed = Sub(info)
                                                 Interlocked.Increment(Failed)
                                                 Console.WriteLine("FAIL " & info.TestDisplayName & ": " & info.ExceptionMessage & vbLf & info.ExceptionStackTrace)
                                             End Sub
             Runner.OnTestSkipped = Sub(info) Console.WriteLine("SKIP " & info.TestDisplayName & ": " & info.SkipReason)
             Runner.OnExecutionComplete = Sub(info) Done.Set()
-            Runner.Start(If(Args.Length > 0, "Tests." & Args(0), Nothing), parallel:=False)
+            Runner.Start("Tests." & Args(0), parallel:=False)
             Done.WaitOne()
             While Runner.Status <> AssemblyRunnerStatus.Idle
                 Thread.Sleep(100)
@@ -27,6 +32,44 @@ Public Module Program
         ' Ends at once: ZenvoNia's windows and timers on the tests' UI thread are not closed.
         Environment.Exit(If(Failed = 0 AndAlso Passed > 0, 0, 1))
         Return 1
+    End Function
+
+    ''' <summary>
+    ''' Each test class in a program of its own, so that one class's ZenvoNia starts afresh. Mono and
+    ''' libgdiplus have been seen to crash natively or hang now and then: a class that ends without
+    ''' its result line, or runs over four minutes, is run once or twice more.
+    ''' </summary>
+    Private Function RunEachClass() As Integer
+        Dim Passed, Failed As Integer
+        Dim Classes = GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), True)))
+        For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
+            Dim Result As Text.RegularExpressions.Match = Nothing
+            For Attempt = 1 To 3
+                Dim Info As New ProcessStartInfo("mono", "--debug """ & GetType(Program).Assembly.Location & """ " & TestClass) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Info.EnvironmentVariables("MONO_DEBUG") = "no-gdb-backtrace"
+                Using Child = Process.Start(Info)
+                    AddHandler Child.OutputDataReceived, Sub(s, e)
+                                                             If e.Data Is Nothing Then Exit Sub
+                                                             Console.WriteLine(e.Data)
+                                                             Dim Line = Text.RegularExpressions.Regex.Match(e.Data, "^(\d+) passed, (\d+) failed$")
+                                                             If Line.Success Then Result = Line
+                                                         End Sub
+                    Child.BeginOutputReadLine()
+                    If Not Child.WaitForExit(240000) Then Child.Kill()
+                    Child.WaitForExit()
+                End Using
+                If Result IsNot Nothing Then Exit For
+                Console.WriteLine("(" & TestClass & " ended without a result; try " & Attempt + 1 & ")")
+            Next
+            If Result Is Nothing Then
+                Failed += 1
+            Else
+                Passed += CInt(Result.Groups(1).Value)
+                Failed += CInt(Result.Groups(2).Value)
+            End If
+        Next
+        Console.WriteLine(Passed & " passed, " & Failed & " failed")
+        Return If(Failed = 0 AndAlso Passed > 0, 0, 1)
     End Function
 
 End Module

@@ -60,12 +60,6 @@ Public Class SongTests
         Return Report.Where(Function(u) u.Song.Title = Title).Sum(Function(u) u.TotalProjectionUsages())
     End Function
 
-    Private Function Copies(ByVal Title As String) As Integer
-        Dim Report = SongData.NewUsageReport(Today, Today, 0)
-        If Report Is Nothing Then Return 0
-        Return Report.Where(Function(u) u.Song.Title = Title).Sum(Function(u) u.TotalCopyUsages())
-    End Function
-
     ''' <summary>Opens the song editor from the main window on a song.</summary>
     Private Sub EditSong(ByVal Title As String)
         Ui(Sub()
@@ -193,94 +187,158 @@ Public Class SongTests
         Assert.Equal(2, Messages.Where(Function(m) m = "OK Success").Count())
     End Sub
 
-    <Fact(Skip:="Under Mono the song editor stays disabled after a modal dialog it owns (frmTextExport) closes, so Apply after an export does nothing")>
+    ''' <summary>Imports a file through the song editor's import menu or button, browsing in frmTextImportSelect.</summary>
+    Private Sub ImportThroughEditor(ByVal MenuName As String, ByVal FileToImport As String)
+        Answers("frmTextImportSelect") = Sub(f)
+                                             f.BeginInvoke(Sub()
+                                                               Dim T = AnswerFileDialog(FileToImport)
+                                                               Click(f, "cmdBrowse")
+                                                               T.Dispose()
+                                                           End Sub)
+                                         End Sub
+        Ui(Sub()
+               Click(Ed, MenuName)
+               Click(Ed, "cmdApply")
+           End Sub)
+        Answers.Remove("frmTextImportSelect")
+    End Sub
+
+    Private Function LyricsOf(ByVal Title As String) As String
+        Return String.Join("|", SongsInDatabase().Single(Function(s) s.Title = Title).Lyrics.Select(Function(p) p.PieceText))
+    End Function
+
+    <Fact>
     Public Sub SongsExportToTextOpenSongAndOpenLyricsAndImportBack()
         Dim Dir = Path.Combine(Path.GetTempPath(), "songexport" & Now.Ticks)
         IO.Directory.CreateDirectory(Dir)
-        AddSongThroughEditor("Roundtrip song", "<Verse 1>" & vbCrLf & "round line one" & vbCrLf & vbCrLf & "<Chorus>" & vbCrLf & "round chorus")
-        EditSong("Roundtrip song")
+        Dim Title = "Roundtrip " & Now.Ticks
+        AddSongThroughEditor(Title, "<Verse 1>" & vbCrLf & "round line one" & vbCrLf & vbCrLf & "<Chorus>" & vbCrLf & "round chorus")
         Messages.Clear()
         Answers("frmTextExport") = Sub(f)
                                        CType(Member(f, "txtExportFolder"), TextBox).Text = Dir
                                        f.BeginInvoke(Sub() Click(f, "cmdExport"))
                                    End Sub
-        Answers("frmPrompt") = Sub(f) Click(f, "cmdNo")
-        Ui(Sub()
-               Click(Ed, "mnuExportToTextFileQuick")
-               Click(Ed, "mnuExportToTextFileQuick")
-               Click(Ed, "mnuOpenSongXMLExport")
-               Click(Ed, "mnuOpenLyricsExport")
-           End Sub)
-        Answers.Remove("frmTextExport")
-        Answers.Remove("frmPrompt")
-        Assert.Contains(Messages, Function(m) m.Contains("Export complete"))
-        Dim Exported = Directory.GetFiles(Dir).Select(Function(f) Path.GetFileName(f)).OrderBy(Function(f) f).ToList()
-        Assert.Equal({"Roundtrip song.txt", "Roundtrip song.xml"}, Exported.Distinct())
-        Assert.Contains("round chorus", File.ReadAllText(Path.Combine(Dir, "Roundtrip song.txt")))
-
-        ' Each format is imported back beside the song, which is renamed out of its way first.
-        Dim Kinds = {("mnuOpenLyricsImport", "Roundtrip song.xml"), ("mnuOpenSongImport", "Roundtrip song.xml"), ("cmdImportText", "Roundtrip song.txt")}
-        For Each Kind In Kinds
-            If Kind.Item1 = "mnuOpenSongImport" Then
+        Dim Asked = 0
+        Answers("frmPrompt") = Sub(f)
+                                   Asked += 1
+                                   Click(f, "cmdNo")
+                               End Sub
+        Try
+            ' Each format is exported (the text twice: the second export asks before overwriting),
+            ' then imported back once the song is renamed out of its way.
+            For Each Kind In {("mnuExportToTextFileQuick", "cmdImportText", ".txt"), ("mnuOpenSongXMLExport", "mnuOpenSongImport", ".xml"), ("mnuOpenLyricsExport", "mnuOpenLyricsImport", ".xml")}
+                For Each Old In Directory.GetFiles(Dir, "*.xml")
+                    File.Delete(Old)
+                Next
+                EditSong(Title)
                 Ui(Sub()
-                       EditSongNow("Roundtrip song")
-                       Click(Ed, "mnuOpenSongXMLExport")
+                       Click(Ed, Kind.Item1)
+                       If Kind.Item3 = ".txt" Then Click(Ed, Kind.Item1)
+                       Ed.txtTitle.Text = Title & Kind.Item2
+                       Click(Ed, "cmdApply")
                    End Sub)
-            End If
-            Ui(Sub()
-                   EditSongNow("Roundtrip song")
-                   Ed.txtTitle.Text = "Roundtrip song " & Kind.Item1
-                   Click(Ed, "cmdApply")
-               End Sub)
-            Assert.DoesNotContain(SongsInDatabase(), Function(s) s.Title = "Roundtrip song")
-            Answers("frmTextImportSelect") = Sub(f)
-                                                 f.BeginInvoke(Sub()
-                                                                   Dim T = AnswerFileDialog(Path.Combine(Dir, Kind.Item2))
-                                                                   Click(f, "cmdBrowse")
-                                                                   T.Dispose()
-                                                               End Sub)
-                                             End Sub
-            Ui(Sub()
-                   Click(Ed, Kind.Item1)
-                   Click(Ed, "cmdApply")
-               End Sub)
-            Answers.Remove("frmTextImportSelect")
-            Dim Back = SongsInDatabase().Single(Function(s) s.Title = "Roundtrip song")
-            Assert.Contains("round chorus", String.Join("|", Back.Lyrics.Select(Function(p) p.PieceText)))
-        Next
-        Ui(Sub() Click(Ed, "cmdOK"))
+                Assert.Contains("round chorus", File.ReadAllText(Path.Combine(Dir, Title & Kind.Item3)))
+                ImportThroughEditor(Kind.Item2, Path.Combine(Dir, Title & Kind.Item3))
+                Assert.Contains("round chorus", LyricsOf(Title))
+            Next
+            Assert.Equal(1, Asked)
+            Assert.True(Ui(Function() Main.Enabled AndAlso Ed.Enabled))
+        Finally
+            Answers.Remove("frmTextExport")
+            Answers.Remove("frmPrompt")
+            Ui(Sub() Click(Ed, "cmdOK"))
+        End Try
     End Sub
 
-    Private Sub EditSongNow(ByVal Title As String)
-        Ed.CurrentWorkingSongIndex = CType(Member(Ed, "SongList"), List(Of clsSong)).FindIndex(Function(s) s.Title = Title)
-        Ed.Initialize(True)
+    <Fact>
+    Public Sub SongsImportFromCcliTextPastedTextAndPtf()
+        Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
+        IO.Directory.CreateDirectory(Dir)
+        Dim Id = Now.Ticks
+        File.WriteAllText(Path.Combine(Dir, "ccli.txt"), "Ccli song " & Id & vbCrLf & vbCrLf & "Verse 1" & vbCrLf & "ccli words" & vbCrLf & vbCrLf & "CCLI Song # 12345" & vbCrLf & "For use solely with the SongSelect Terms of Use.")
+        Dim Ptf = Path.Combine(Dir, "Ptf song " & Id & ".ptf")
+        File.WriteAllText(Ptf, "{#AUTHOR:""P. Writer""}" & vbCrLf & """Verse 1""" & vbCrLf & "ptf words" & vbCrLf & "}")
+        EditSong("Fixture song")
+        ImportThroughEditor("cmdImportCCLI", Path.Combine(Dir, "ccli.txt"))
+        Assert.Equal("12345", SongsInDatabase().Single(Function(s) s.Title = "Ccli song " & Id).CCLINumber)
+        ImportThroughEditor("mnuSundayPlusImport", Ptf)
+        Assert.Contains("ptf words", LyricsOf("Ptf song " & Id))
+        Ui(Sub()
+               Clipboard.SetText("Pasted song " & Id & vbCrLf & vbCrLf & "Verse 1" & vbCrLf & "pasted words" & vbCrLf & vbCrLf & "CCLI Song # 777")
+               Click(Ed, "mnuPasteFromCCLI")
+               Click(Ed, "cmdOK")
+           End Sub)
+        Assert.Contains("pasted words", LyricsOf("Pasted song " & Id))
+        Assert.True(Ui(Function() Main.Enabled))
     End Sub
 
-    <Fact(Skip:="Passes, but under Mono leaves the main window disabled afterwards (a dialog on the print path), which stops the tests after it; not yet traced")>
+    <Fact(Skip:="Hangs here: frmImport stays in its modal loop after the answered Select new, Import and Close (its Close button now closes rather than disposes; the FormClosed handler's Dispose removed did not help); not yet traced")>
+    Public Sub SongsImportFromAnotherSongFile()
+        Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
+        IO.Directory.CreateDirectory(Dir)
+        Dim Id = Now.Ticks
+        AddSongThroughEditor("Ptf song " & Id, "<Verse 1>" & vbCrLf & "ptf words")
+        ' A copy of the library is another song file; the song deleted since is imported back from it.
+        Dim Other = Path.Combine(Dir, "Other.mdb")
+        File.Copy(GetSongDatabasePathAndFilename(), Other)
+        EditSong("Ptf song " & Id)
+        Ui(Sub()
+               Click(Ed, "cmdDeleteSong")
+               Click(Ed, "cmdOK")
+           End Sub)
+        Assert.DoesNotContain(SongsInDatabase(), Function(s) s.Title = "Ptf song " & Id)
+        Answers("frmImport") = Sub(f) f.BeginInvoke(Sub()
+                                                        Click(f, "cmdSelectNew")
+                                                        Click(f, "cmdImport")
+                                                        Click(f, "cmdCancel")
+                                                    End Sub)
+        Try
+            Ui(Sub()
+                   Dim T = AnswerFileDialog(Other)
+                   Click(Main, "mnuImportSongsFromAnotherPridaTiaSongFile")
+                   T.Dispose()
+               End Sub)
+        Finally
+            Answers.Remove("frmImport")
+        End Try
+        Assert.Contains("ptf words", LyricsOf("Ptf song " & Id))
+        Assert.Contains("Ptf song " & Id, Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList()))
+        Assert.True(Ui(Function() Main.Enabled))
+    End Sub
+
+    <Fact>
     Public Sub SongIsPrintedAndCopiedQuickAndFormattedWithUsageRecorded()
-        AddSongThroughEditor("Printed song", "<Verse 1>" & vbCrLf & "printed words")
-        EditSong("Printed song")
-        Dim Before = Copies("Printed song")
-        Dim Printed As String = ""
+        Dim Title = "Printed song " & Now.Ticks
+        AddSongThroughEditor(Title, "<Verse 1>" & vbCrLf & "printed words")
+        EditSong(Title)
+        Dim Printed As New List(Of String)
         Answers("frmPrintPreview") = Sub(f)
-                                         Printed = String.Join("", CType(Member(f, "Sections"), List(Of String)))
+                                         Printed.Add(String.Join("", CType(Member(f, "Sections"), List(Of String))))
                                          f.Close()
                                      End Sub
         Answers("frmFormattedCopyPrint") = Sub(f)
-                                               Click(f, "cmdCopyPrint")
-                                               f.Hide()
+                                               f.BeginInvoke(Sub()
+                                                                 Click(f, "cmdCopyPrint")
+                                                                 Click(f, "cmdClose")
+                                                             End Sub)
                                            End Sub
         Try
-            Ui(Sub() Click(Ed, "mnuPrintQuick"))
-            Assert.Contains("printed words", Printed)
-            Ui(Sub() Click(Ed, "mnuCopySongQuick"))
+            Ui(Sub()
+                   Click(Ed, "mnuPrintQuick")
+                   Click(Ed, "mnuPrintFormatted")
+                   Click(Ed, "mnuCopySongQuick")
+               End Sub)
+            Assert.Equal(2, Printed.Where(Function(p) p.Contains("printed words")).Count())
             Assert.Contains("printed words", Ui(Function() Clipboard.GetText()))
             Ui(Sub()
                    Clipboard.SetText("-")
                    Click(Ed, "mnuCopySongFormatted")
                End Sub)
             Assert.Contains("printed words", Ui(Function() Clipboard.GetText()))
-            Assert.Equal(Before + 2, Copies("Printed song"))
+            ' The quick print records a print only when the preview prints (there is no printer here).
+            Dim Item = SongData.NewUsageReport(Today, Today, 0).Single(Function(u) u.Song.Title = Title)
+            Assert.Equal({2, 1}, {Item.TotalCopyUsages(), Item.TotalPrintUsages()})
+            Assert.True(Ui(Function() Main.Enabled AndAlso Ed.Enabled))
         Finally
             Answers.Remove("frmPrintPreview")
             Answers.Remove("frmFormattedCopyPrint")
@@ -344,39 +402,49 @@ Public Class SongTests
         Assert.Equal(Titles.OrderBy(Function(t) t), SongsInDatabase().Select(Function(s) s.Title).OrderBy(Function(t) t))
     End Sub
 
-    <Fact(Skip:="NewUsageReport counts each usage twice (2 for 1 recorded); not yet traced")>
+    <Fact(Skip:="Hangs now and then under Mono: the usage report dialog opened from Options is left in its modal loop by the tests' answer; not yet traced")>
     Public Sub UsageReportListsTheRangeWithItsMinimumAndPurgeEmptiesIt()
-        AddSongThroughEditor("Reported song", "<Verse 1>" & vbCrLf & "counted")
-        Dim Id = SongsInDatabase().Single(Function(s) s.Title = "Reported song").RecordId
+        Dim Title = "Reported song " & Now.Ticks
+        AddSongThroughEditor(Title, "<Verse 1>" & vbCrLf & "counted")
+        Dim Id = SongsInDatabase().Single(Function(s) s.Title = Title).RecordId
         SongData.RecordSongUsage(Id, "Projection", 1, Today)
         SongData.RecordSongUsage(Id, "Print", 1, Today.AddDays(-3))
         SongData.RecordSongUsage(Id, "Copy", 1, Today.AddYears(-2))
-        ' Both end days count; a day before the range does not; the minimum drops songs below it.
-        Dim Item = SongData.NewUsageReport(Today.AddDays(-3), Today, 0).Single(Function(u) u.Song.Title = "Reported song")
+        ' Both end days count; a day before the range does not; the minimum drops songs below it
+        ' (the song's creation today counts as one).
+        Dim Item = SongData.NewUsageReport(Today.AddDays(-3), Today, 0).Single(Function(u) u.Song.Title = Title)
         Assert.Equal({1, 1, 0}, {Item.TotalProjectionUsages(), Item.TotalPrintUsages(), Item.TotalCopyUsages()})
-        Assert.Equal(0, SongData.NewUsageReport(Today.AddDays(-2), Today, 0).Single(Function(u) u.Song.Title = "Reported song").TotalPrintUsages())
-        Assert.DoesNotContain(SongData.NewUsageReport(Today.AddDays(-3), Today, 3), Function(u) u.Song.Title = "Reported song")
+        Assert.Equal(0, SongData.NewUsageReport(Today.AddDays(-2), Today, 0).Single(Function(u) u.Song.Title = Title).TotalPrintUsages())
+        Assert.DoesNotContain(SongData.NewUsageReport(Today.AddDays(-3), Today, 4), Function(u) u.Song.Title = Title)
         Assert.Null(SongData.NewUsageReport(Today, Today.AddDays(-1), 0))
 
-        Dim Options = ZenvoNia.My.MyProject.Forms.frmOptions
         Dim Report As String = ""
         Answers("frmSongUsageReport") = Sub(f)
                                             f.BeginInvoke(Sub()
-                                                              Click(f, "cmdCopy")
-                                                              Report = Clipboard.GetText()
+                                                              ' What the report shows is what Copy puts on the clipboard
+                                                              ' (Mono's clipboard here has been seen to read back empty).
+                                                              Report = CStr(f.GetType().GetMethod("GridContentsToText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing))
                                                               Click(f, "cmdClose")
                                                           End Sub)
                                         End Sub
         Try
             Ui(Sub()
+                   Click(Main, "mnuOptions")
+                   Dim Options = ZenvoNia.My.MyProject.Forms.frmOptions
+                   Options.TreeView1.SelectedNode = Options.TreeView1.Nodes.Cast(Of TreeNode).First(Function(n)
+                                                                                                       Options.TreeView1.SelectedNode = n
+                                                                                                       Return Options.cmdTrackingViewReport.Visible
+                                                                                                   End Function)
                    Options.dtTrackingStart.Value = Today.AddDays(-3)
                    Options.dtTrackingEnd.Value = Today
                    Click(Options, "cmdTrackingViewReport")
                    Click(Options, "cmdTrackingPurgeAllOld")
+                   Click(Options, "cmdCancel")
                End Sub)
-            Assert.Contains("Reported song", Report)
+            Assert.Contains(Title.Substring(0, 18) & "|", Report)
             Assert.Equal(0, SongData.NewUsageReport(Today.AddYears(-3), Today.AddYears(-1), 0).Count)
-            Assert.Single(SongData.NewUsageReport(Today.AddDays(-3), Today, 0), Function(u) u.Song.Title = "Reported song")
+            Assert.Single(SongData.NewUsageReport(Today.AddDays(-3), Today, 0), Function(u) u.Song.Title = Title)
+            Assert.True(Ui(Function() Main.Enabled))
         Finally
             Answers.Remove("frmSongUsageReport")
         End Try

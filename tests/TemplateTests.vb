@@ -142,6 +142,152 @@ Public Class TemplateTests
         End Try
     End Sub
 
+    Private Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+
+    ''' <summary>Answers Mono's file or colour dialog (a DialogForm) through its own controls.</summary>
+    Private Shared Sub AnswerDialog(ByVal F As Form, ByVal FileName As String, ByVal Colour As Drawing.Color)
+        Dim Owner = F.GetType().GetField("owner", Flags).GetValue(F)
+        If TypeOf Owner Is ColorDialog Then
+            CType(GetType(ColorDialog).GetField("selectedColorPanel", Flags).GetValue(Owner), Panel).BackColor = Colour
+            CType(GetType(ColorDialog).GetField("okButton", Flags).GetValue(Owner), Button).PerformClick()
+        Else
+            CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
+            CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
+        End If
+    End Sub
+
+    Private Shared Sub DeleteTemplate(ByVal FileName As String)
+        For Each F In {FileName, ConvertprjFilenameToprjPreviewFilename(FileName)}
+            If File.Exists(F) Then File.Delete(F)
+        Next
+    End Sub
+
+    <Fact>
+    Public Sub EditedTemplateIsSavedUnderANewName()
+        Dim Main = MainForm()
+        Dim Picture = Path.Combine(Path.GetTempPath(), "Edit" & Guid.NewGuid.ToString("N") & ".png")
+        Dim NewName = "Edited " & Guid.NewGuid.ToString("N")
+        Using B As New Drawing.Bitmap(8, 6)
+            B.Save(Picture)
+        End Using
+        Answers("frmPRJBrowser") = Sub(f)
+                                       Dim Browser = CType(f, frmPRJBrowser)
+                                       If Browser.Text.Contains("save") Then
+                                           Browser.txtFilename.Text = NewName
+                                       Else
+                                           Browser.SelectedPRJFilename = TemplateFile("Cross in sky.prj")
+                                       End If
+                                       Click(Browser, "cmdOK")
+                                   End Sub
+        Answers("DialogForm") = Sub(f) AnswerDialog(f, Picture, Drawing.Color.Red)
+        Try
+            Ui(Sub() Handler(Main, "mnuEditProjectorDisplayTemplates_Click"))
+            ' One editor at a time: the import menu does nothing while it is open.
+            Ui(Sub() Handler(Main, "mnuImportGraphics_Click"))
+            Dim Editor = Ui(Function() Application.OpenForms.OfType(Of frmPRJEdit).Single)
+            Ui(Sub()
+                   ' Edit an existing template: the browser picks it, then the background page.
+                   Editor.optEditExisting.Checked = True
+                   Click(Editor, "cmdNext")
+                   Assert.EndsWith("Cross in sky.prj", Editor.CurrentPDTFilename)
+                   Click(Editor, "cmdBackgroundPicVid")
+                   Click(Editor, "cmdBackColor")
+                   ' The font as the font dialog leaves it on its label (Mono's font dialog was
+                   ' seen to hang here once in four runs).
+                   Editor.lblMainTextFont.Font = New Drawing.Font("DejaVu Serif", 12)
+                   Editor.optShadowUpLeft.Checked = True
+                   Editor.udOutlineLevel.Value = 5
+                   Editor.optSpacingMax.Checked = True
+                   For i = 1 To 5
+                       Click(Editor, "cmdNext")
+                   Next
+               End Sub)
+            Assert.False(Ui(Function() Application.OpenForms.OfType(Of frmPRJEdit).Any Or Main.ShowingPRJEditForm))
+            Assert.True(Ui(Function() Main.Enabled))
+            Dim Saved As New clsPDT
+            Assert.True(Ui(Function() Saved.LoadFromPrj(TemplateFile(NewName & ".prj"))))
+            Assert.Equal({Picture, "UpperLeft", "5", "2", Drawing.ColorTranslator.ToOle(Drawing.Color.Red).ToString, "DejaVu Serif"},
+                         {Saved.BackgroundFilename, Saved.ShadeDirection, Saved.OutlineLevel.ToString, Saved.LineSpacing.ToString, Saved.BackColor.ToString, Saved.MainFontName})
+        Finally
+            Answers.Remove("frmPRJBrowser")
+            Answers.Remove("DialogForm")
+            Ui(Sub() Application.OpenForms.OfType(Of frmPRJEdit).ToList.ForEach(Sub(f) f.Dispose()))
+            DeleteTemplate(TemplateFile(NewName & ".prj"))
+            File.Delete(Picture)
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ClosingTheEditorWithChangesAsksBeforeDiscardingThem()
+        Dim Main = MainForm()
+        Ui(Sub() Handler(Main, "mnuEditProjectorDisplayTemplates_Click"))
+        Messages.Clear()
+        Ui(Sub()
+               Dim Editor = Application.OpenForms.OfType(Of frmPRJEdit).Single
+               Editor.udOutlineLevel.Value = 1
+               Editor.Close()
+           End Sub)
+        Assert.Contains(Messages, Function(m) m.Contains("Exit and discard changes?"))
+        Assert.True(Ui(Function() Main.Enabled And Not Main.ShowingPRJEditForm And Not Application.OpenForms.OfType(Of frmPRJEdit).Any))
+    End Sub
+
+    <Fact>
+    Public Sub ImportedGraphicsBecomeTemplatesThatAreListedAndPrinted()
+        Dim Main = MainForm()
+        Dim Folder = Path.Combine(Path.GetTempPath(), "imp" & Guid.NewGuid.ToString("N"))
+        Dim Name = "Import " & Guid.NewGuid.ToString("N")
+        Directory.CreateDirectory(Folder)
+        ' The installer's graphics folder, where imports are copied.
+        Directory.CreateDirectory(GetGraphicsFolder(False))
+        Using B As New Drawing.Bitmap(8, 6)
+            B.Save(Folder & "/" & Name & ".png")
+        End Using
+        File.WriteAllText(Folder & "/Notes.txt", "")
+        Dim Listed As String = "", Printed As New List(Of String)
+        Answers("frmPRJBrowser") = Sub(f)
+                                       CType(f, frmPRJBrowser).SelectedPRJFilename = TemplateFile("Cross in sky.prj")
+                                       Click(f, "cmdOK")
+                                   End Sub
+        Answers("frmPRJsCreated") = Sub(f) f.BeginInvoke(Sub()
+                                                              Listed = CType(f, frmPRJsCreated).txtPDTs.Text
+                                                              Click(f, "cmdPrint")
+                                                              Click(f, "cmdOK")
+                                                          End Sub)
+        Answers("frmPrintPreview") = Sub(f)
+                                         Printed.AddRange(CType(Member(f, "Sections"), List(Of String)))
+                                         Click(f, "cmdClose")
+                                     End Sub
+        Messages.Clear()
+        Try
+            Ui(Sub() Handler(Main, "mnuImportGraphics_Click"))
+            Dim Importer = Ui(Function() Application.OpenForms.OfType(Of frmPRJEdit).Single)
+            ' Two files dropped: the text file is named and left out, the picture is copied to the
+            ' graphics folder (the first answer of each question), then gets a template from the
+            ' base template picked in the browser.
+            Ui(Sub()
+                   Dim Drop As New DataObject(DataFormats.FileDrop, {Folder & "/Notes.txt", Folder & "/" & Name & ".png"})
+                   Importer.GetType().GetMethod("lblDragDrop_DragDrop", Flags).Invoke(Importer, {Importer, New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+                   Click(Importer, "cmdSelectBaseTemplate")
+               End Sub)
+            Assert.Contains(Messages, Function(m) m.Contains("Unsupported files"))
+            Assert.True(Ui(Function() Main.Enabled And Not Main.ShowingPRJEditForm And Not Application.OpenForms.OfType(Of frmPRJEdit).Any))
+            Dim Made As New clsPDT
+            Assert.True(Ui(Function() Made.LoadFromPrj(TemplateFile(Name & ".prj"))))
+            Assert.Equal(GetGraphicsFolder(False) & Name & ".png", Made.BackgroundFilename)
+            Assert.Equal(8388608, Made.BackColor)
+            Assert.Matches(Name & ".prj +for background: " & Name & ".png", Listed)
+            Assert.Matches("^" & Name & ".prj +for: " & Name & ".png", Printed.Single)
+        Finally
+            Answers.Remove("frmPRJBrowser")
+            Answers.Remove("frmPRJsCreated")
+            Answers.Remove("frmPrintPreview")
+            Ui(Sub() Application.OpenForms.OfType(Of frmPRJEdit).ToList.ForEach(Sub(f) f.Dispose()))
+            DeleteTemplate(TemplateFile(Name & ".prj"))
+            File.Delete(GetGraphicsFolder(False) & Name & ".png")
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
     <Fact>
     Public Sub TemplatesRoundTripThroughThePrjFormatAndFallBackWhenMissingOrInvalid()
         MainForm()

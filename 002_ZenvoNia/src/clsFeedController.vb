@@ -995,6 +995,7 @@ Public Class clsFeedController
                 Next
             End If
 
+            If PreviewEverythingMode And Not (PassedfeedList.Contains(frmMain.Feed0)) Then PassedfeedList.Add(frmMain.Feed0)
 
             WaitForFeedsBusy(PassedfeedList)
 
@@ -1790,6 +1791,10 @@ Public Class clsFeedController
                         End If
                     End With
                 Next
+            End If
+            If PreviewEverythingMode And Not (PassedFeedList.Contains(frmMain.Feed0)) Then
+                PassedFeedList.Add(frmMain.Feed0)
+                SetFeedVisibility(True, frmMain.Feed0)
             End If
             WaitForFeedsBusy(PassedFeedList)
 
@@ -2742,7 +2747,10 @@ Public Class clsFeedController
         Try
             If Not PassedVisible Then
                 frmMain.SetFeedTabStatus(PassedFeed.FeedName, FeedStatusTypes.Disabled)
-                PassedFeed.EndMessage()
+                PassedFeed.Busy = True
+                PassedFeed.CurrentTaskTitle = ""
+                PassedFeed.CurrentTaskType = "End message"
+                WaitForFeedsBusy(TempFeedList)
             Else
                 frmMain.SetFeedTabStatus(PassedFeed.FeedName, FeedStatusTypes.Normal)
                 PassedFeed.frmMessage.BringToFront()

@@ -78,8 +78,9 @@ Public Class clsPDT
     Friend DisplayRegion As New clsRegion
     Friend OverrideBibleMasterFontSizeAdjustUsed As Boolean = False
     Dim MeasureBMP As New Bitmap(640, 480)
-    ' Feed 0 measures on the UI thread while feeds 1-5 measure on their workers; one at a time.
-    Private Shared ReadOnly MeasureLock As New Object
+    ' Feed 0 measures and draws text on the UI thread while feeds 1-5 do on their workers; one at a
+    ' time (also clsProjector.DrawTextOnGraphics).
+    Friend Shared ReadOnly MeasureLock As New Object
     Friend ErrorNumber As Integer
     Friend ErrorDescription As String
 

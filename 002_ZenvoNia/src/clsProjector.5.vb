@@ -71,6 +71,7 @@ Partial Public Class clsProjector
         ByVal PassedPreviewWidth As Integer, ByVal PassedPreviewHeight As Integer, ByVal PassedPDT As clsPDT,
         ByVal PreviewToFile As Boolean, ByVal PassedWidth As Integer, ByVal PassedHeight As Integer)
 
+        SyncLock clsPDT.MeasureLock
         Dim g As Graphics = PassedGraphics
         Dim MyPDT As clsPDT = If(PassedPDT, PDT)
         Dim SavedState As GraphicsState = g.Save()
@@ -235,6 +236,7 @@ Partial Public Class clsProjector
         Next
 
         g.Restore(SavedState)
+        End SyncLock
     End Sub
 
     ''' <summary>

@@ -460,7 +460,7 @@ Public Class clsSuitcase
                                     If S.Selection <> "Skip" Then FileIO.FileSystem.CopyFile(GetTempFolder() & NoPath(FilenameWithPossibleEnvironmentVariables), FilenameWithPossibleEnvironmentVariables, False)
                                 Else
                                     'test that filename is not cueist file - if it is then always prompt
-                                    If ExtentionOnly(FilenameWithPossibleEnvironmentVariables) = "cue" Then
+                                    If ExtentionOnly(FilenameWithPossibleEnvironmentVariables) = ".cue" Then
                                         SuitcasePromptReply = MsgBox("The cue list file: " & FilenameWithPossibleEnvironmentVariables & " already exists on this computer. Do you want to overwrite it with the one from the suitcase?", MsgBoxStyle.YesNoCancel, "Overwrite cue list file?")
                                         Select Case SuitcasePromptReply
                                             Case MsgBoxResult.Yes 'This is the magic line that does all the work

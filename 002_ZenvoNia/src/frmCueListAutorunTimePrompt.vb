@@ -17,6 +17,8 @@ Public Class frmCueListAutorunTimePrompt
     ''' Closes for other reasons still go ahead, but are reported as Cancel too.
     ''' </summary>
     Private Sub frmCueListAutorunTimePrompt_FormClosing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
+        ' An answer given by OK or Cancel stands (Mono raises this for their Hide).
+        If Me.DialogResult <> Windows.Forms.DialogResult.None Then Exit Sub
         If e.CloseReason = CloseReason.UserClosing Then
             'cancel the close so that the form is only hidden and keeps working when shown again
             e.Cancel = True

@@ -177,7 +177,7 @@ Public Class frmCuePrint
             End If
 
         End If
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub chkSongsFulltext_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkSongsFulltext.CheckedChanged

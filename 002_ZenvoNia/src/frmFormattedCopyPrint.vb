@@ -135,7 +135,7 @@ Public Class frmFormattedCopyPrint
         Dim UserResponce As MsgBoxResult = MsgBoxResult.Yes
         If Dirty Then UserResponce = MsgBox("You haven't saved the format changes. Are you sure you want to exit without saving the changes?", MsgBoxStyle.YesNo, "Are you sure?")
         If UserResponce = MsgBoxResult.Yes Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

@@ -113,7 +113,7 @@ Public Class frmImport
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Reload the main list so songs imported in this session show up there.
         frmMain.PopulateSongListAndSongListViewFromDatabase()
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub cmdImport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImport.Click
         Dim Abort As Boolean
@@ -219,7 +219,7 @@ Public Class frmImport
         End If
     End Sub
     Private Sub cmdFileSelectcancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdFileSelectcancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles Button1.Click
         FromFile = InputFileSingle("Select the source song file by highlighting it and clicking 'Open'", "", ".mdb", True, "PridaTia! song files (*.mdb)|*.mdb", "Open", "")

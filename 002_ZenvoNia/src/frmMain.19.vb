@@ -641,7 +641,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Runs every 250 ms: the song preview once quick-find typing pauses, the tool-strip clock,
     ''' time on the current item and recording length, the feed clock (re-shown when its minute
-    ''' text changes), the count-up/count-down timer and the alarm. The timer stops when it reaches its interval; the alarm rings once in its minute.
+    ''' text changes), the count-up/count-down timer, the alarm and the feed PowerPoint ran on once it closes. The timer stops when it reaches its interval; the alarm rings once in its minute.
     ''' </summary>
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         lblCurrentTime.Text = TimeOfDay.ToString("h:mmtt").ToLower
@@ -692,6 +692,15 @@ Partial Public Class frmMain
         Else
             'a dismissed alarm can ring again once its minute has passed
             AlarmDismissed = False
+        End If
+
+        'PowerPoint has closed: the feed it ran on goes back on top
+        If PPTFeedNeedsReenabled Then
+            PPTFeedNeedsReenabled = False
+            If PowerPointFeedDisabled Then
+                PowerPointFeedDisabled = False
+                FeedControllerAux.SetFeedTopMost(True, GetFeedFromFeedName("Feed " & PowerPointFeedDisableNumber.ToString))
+            End If
         End If
 
         'slave mode: run each new command the master has written to the remote control file

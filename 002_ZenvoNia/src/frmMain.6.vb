@@ -1309,7 +1309,7 @@ Partial Public Class frmMain
             ' .cue file is opened, and autorun starts looping if the flag was present. A .pes file
             ' is unpacked. Opening a .cue here stops the previous cue lists from being reopened
             ' below.
-            Dim lcmdln As String = ArgumentsOnly(Environment.CommandLine)
+            Dim lcmdln As String = Command()
             Dim lshowautorun As Boolean = False
 
             If Not lcmdln = "" Then

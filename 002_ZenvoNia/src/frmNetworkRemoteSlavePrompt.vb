@@ -6,19 +6,6 @@ Public Class frmNetworkRemoteSlavePrompt
     ''' </summary>
     Dim SelectedFilename As String = ""
 
-    ''' <summary>
-    ''' Routing a user close through Cancel keeps a single exit path that disposes the form.
-    ''' </summary>
-    Private Sub frmNetworkRemoteSlavePrompt_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        'If close was initiated by user, intercept and behave as if user clicked the Cancel button
-        If e.CloseReason = CloseReason.UserClosing Then
-            'Do not close this; the parent will dispose of it when we are ready
-            e.Cancel = True
-            'Pretend the user clicked Cancel
-            cmdCancel.PerformClick()
-        End If
-    End Sub
-
     Private Sub frmNetworkRemoteSlavePrompt_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         'Set icon and colors
         Me.BackColor = GetLightColor()
@@ -89,7 +76,7 @@ Public Class frmNetworkRemoteSlavePrompt
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 
@@ -213,7 +200,7 @@ Public Class frmNetworkRemoteSlavePrompt
 
         ' The filename is saved only after slave mode has been started, so a cancelled dialog
         ' never changes the stored file.
-        Me.Dispose()
+        Me.Close()
 
     End Sub
 

@@ -153,7 +153,7 @@ Public Class frmPPTOptions
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdAddToCue_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdAddToCue.Click
@@ -205,7 +205,7 @@ Public Class frmPPTOptions
         frmMain.CueControllers(frmMain.ActiveCueListIndex).AddCueItem(NewItem, CuePosition)
         frmMain.SetNotesToCurrentCueItem()
         MsgBox("PowerPoint slideshow: " & NoPath(Filename) & " added to cue list.")
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdShowNow_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdShowNow.Click
@@ -247,7 +247,7 @@ Public Class frmPPTOptions
             PowerPointLaunch(Filename, chkAutoStart.Checked, Me)
         End If
         'Lastly close
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub optImport_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles optImport.CheckedChanged

@@ -169,6 +169,14 @@ Public Class frmPRJBrowser
     ''' Lays the thumbnails out in rows as wide as the window allows and frames the selected one.
     ''' </summary>
     Friend Sub PositionPictureBoxes()
+        PositionPictureBoxes(PRJSelectors, Panel1, Panel2, RectangleShape1, SelectedPRJFilename)
+    End Sub
+
+    ''' <summary>
+    ''' The layout of a template browser's or frmVJ's thumbnails in Panel1, inside Panel2.
+    ''' </summary>
+    Friend Shared Sub PositionPictureBoxes(ByVal PRJSelectors As List(Of clsPRJSelect), ByVal Panel1 As Panel, ByVal Panel2 As Panel,
+                                           ByVal RectangleShape1 As Microsoft.VisualBasic.PowerPacks.RectangleShape, ByVal SelectedPRJFilename As String)
         RectangleShape1.Visible = False
         If PRJSelectors.Count = 0 Then Exit Sub
 

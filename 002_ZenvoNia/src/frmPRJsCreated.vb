@@ -39,6 +39,6 @@ Public Class frmPRJsCreated
     End Sub
 
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

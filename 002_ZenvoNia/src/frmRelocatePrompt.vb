@@ -49,7 +49,7 @@ Public Class frmRelocatePrompt
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click

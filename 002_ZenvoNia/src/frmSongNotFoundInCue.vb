@@ -36,8 +36,8 @@ Public Class frmSongNotFoundInCue
         Catch ex As Exception
             DisplayErrorMessage(ex, "Song import error")
         End Try
-        ' The dialog is disposed whether the import worked or failed.
-        Me.Dispose()
+        ' The dialog is closed whether the import worked or failed.
+        Me.Close()
     End Sub
 
 

@@ -55,8 +55,7 @@ Public Class frmSongUsageReport
     End Sub
 
     Private Sub cmdClose_Click(sender As Object, e As EventArgs) Handles cmdClose.Click
-        ' Disposing closes the form, and this instance cannot be shown again afterwards.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdPrint_Click(sender As Object, e As EventArgs) Handles cmdPrint.Click

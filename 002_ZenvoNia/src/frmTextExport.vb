@@ -183,7 +183,7 @@ Public Class frmTextExport
 
         ' The dialog closes after a completed export. A cancelled export has already returned and
         ' keeps it open.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub ExportSingleSong(ByVal PassedSong As clsSong)
@@ -256,7 +256,7 @@ Public Class frmTextExport
     End Sub
 
     Private Sub cmdClose_Click(sender As System.Object, e As System.EventArgs) Handles cmdClose.Click
-        Dispose()
+        Me.Close()
     End Sub
 
     Public Function ExportStringOpenLyrics(ByVal PassedSong As clsSong, ByVal PassedCombinPieces As Boolean, ByVal PassedIncludeChords As Boolean) As String

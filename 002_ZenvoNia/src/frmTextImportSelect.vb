@@ -31,8 +31,7 @@ Public Class frmTextImportSelect
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        ' A disposed form cannot be shown again.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     ''' <summary>
@@ -1310,7 +1309,7 @@ Public Class frmTextImportSelect
             End If
         End With
         ' The dialog is closed after every browse, whether or not files were chosen.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub lblDragDrop_DragDrop(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles lblDragDrop.DragDrop

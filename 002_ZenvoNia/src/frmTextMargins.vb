@@ -1,5 +1,5 @@
 ''' <summary>
-''' OK starts disabled and is enabled by any edit. Both buttons only hide the form, so the caller
+''' OK starts disabled and is enabled by any edit. Both buttons only close the modal form, so the caller
 ''' reads the margins (0 to 200) and Cancelled afterwards.
 ''' </summary>
 Public Class frmTextMargins
@@ -29,7 +29,7 @@ Public Class frmTextMargins
 
     Private Sub cmdOK_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdOK.Click
 
-        Me.Hide()
+        Me.Close()
 
     End Sub
 
@@ -47,7 +47,7 @@ Public Class frmTextMargins
         If Confirm = MsgBoxResult.Yes Then
 
             Cancelled = True
-            Me.Hide()
+            Me.Close()
         End If
 
     End Sub

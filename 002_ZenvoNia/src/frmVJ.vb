@@ -82,45 +82,11 @@ Public Class frmVJ
             Catch
             End Try
         Next
-        PositionPictureBoxes()
+        frmPRJBrowser.PositionPictureBoxes(PRJSelectors, Panel1, Panel2, RectangleShape1, SelectedPRJFilename)
         EnableFeedCheckboxes(chkFeed1, chkFeed2, chkFeed3, chkFeed4, chkFeed5, Not Populated)
         Populated = True
         Me.Cursor = Cursors.Default
         SettingControls = False
-    End Sub
-
-    ''' <summary>
-    ''' Lays the thumbnails out in rows as wide as the window allows and frames the selected one.
-    ''' </summary>
-    Private Sub PositionPictureBoxes()
-        RectangleShape1.Visible = False
-        If PRJSelectors.Count = 0 Then Exit Sub
-
-        Dim CellWidth As Integer = PRJSelectors(0).PictureBoxWidth + PRJSelectors(0).Hpadding
-        Dim CellHeight As Integer = PRJSelectors(0).PictureBoxHeight + PRJSelectors(0).VPadding
-        Dim AvailableWidth As Integer = Panel2.ClientSize.Width - SystemInformation.VerticalScrollBarWidth
-        Dim Columns As Integer = Math.Max(1, AvailableWidth \ CellWidth)
-        Dim Rows As Integer = CInt(Math.Ceiling(PRJSelectors.Count / Columns))
-
-        Panel1.Width = Math.Max(AvailableWidth, Columns * CellWidth)
-        Panel1.Height = Rows * CellHeight + 10
-        RectangleShape1.Width = PRJSelectors(0).PictureBoxWidth + 8
-        RectangleShape1.Height = PRJSelectors(0).PictureBoxHeight + 8
-
-        For Each PRJSelect As clsPRJSelect In PRJSelectors
-            With PRJSelect
-                .Columns = Columns
-                .Rows = Rows
-                .Column = (.Index Mod Columns) + 1
-                .Row = (.Index \ Columns) + 1
-                .picPRJ.Left = CInt(.Hpadding / 2) + (.Column - 1) * CellWidth
-                .picPRJ.Top = 10 + (.Row - 1) * CellHeight
-                .lblFilename.Left = .picPRJ.Left
-                .lblFilename.Top = .picPRJ.Top + .picPRJ.Height + 2
-                .SetVisibility(True)
-                If .Filename = SelectedPRJFilename Then .Highlight()
-            End With
-        Next
     End Sub
 
     Private Sub ClearPRJSelects()
@@ -276,7 +242,7 @@ Public Class frmVJ
     End Sub
 
     Private Sub Panel2_Resize(ByVal sender As Object, ByVal e As System.EventArgs) Handles Panel2.Resize
-        PositionPictureBoxes()
+        frmPRJBrowser.PositionPictureBoxes(PRJSelectors, Panel1, Panel2, RectangleShape1, SelectedPRJFilename)
     End Sub
 
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click

@@ -39,8 +39,9 @@ Module modPublicFunctionsAndSubs
                 .Start()
                 Try
                     ' The loop pumps messages so the form keeps drawing while it waits for the
-                    ' slide show window. An error reading the handle ends the wait.
-                    Do Until .MainWindowHandle <> Nothing
+                    ' slide show window. An error reading the handle, or the program ending, ends
+                    ' the wait.
+                    Do Until .MainWindowHandle <> Nothing OrElse .HasExited
                         Application.DoEvents()
                     Loop
                 Catch ex As Exception

@@ -316,7 +316,7 @@ Partial Module modPublicFunctionsAndSubs
         End If
         ' Any line wrapped in angle brackets counts as a label whatever its text, with no length
         ' limit.
-        If PassedLine.Length > 1 AndAlso PassedLine.Substring(0, 1) = "<" And PassedLine.Substring(PassedLine.Length - 1, 1) = ">" Then
+        If PassedLine.Length > 1 AndAlso PassedLine.Substring(0, 1) = "<" AndAlso PassedLine.Substring(PassedLine.Length - 1, 1) = ">" Then
             TilReturn = True
         End If
 
