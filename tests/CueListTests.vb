@@ -12,16 +12,6 @@ Public Class CueListTests
         Return Main.CueControllers(Main.ActiveCueListIndex)
     End Function
 
-    ''' <summary>Answers the next file dialog with the given path.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal FileName As String)
-        Answers("DialogForm") = Sub(f)
-                                    Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                    Dim Owner = f.GetType().GetField("owner", Flags).GetValue(f)
-                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
-                                    CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
-                                End Sub
-    End Sub
-
     Private Shared Function Titles(ByVal C As clsCueController) As String()
         Return C.CueList.Select(Function(i) i.ItemType & ":" & i.Title).ToArray()
     End Function

@@ -308,16 +308,6 @@ Public Class MediaTests
         Main.GetType().GetMethod(Name, Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Main, {Nothing, E})
     End Sub
 
-    ''' <summary>Answers the next file dialog with the given path.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal FileName As String)
-        Answers("DialogForm") = Sub(f)
-                                    Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                    Dim Owner = f.GetType().GetField("owner", Flags).GetValue(f)
-                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
-                                    CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
-                                End Sub
-    End Sub
-
     <Fact>
     Public Sub CountdownVideoOpensWithoutMovingTheVideoFolderAndGoesToTheCueWithItsPoints()
         Dim Main = MainForm()

@@ -49,6 +49,16 @@ Public Module ZenvoNiaApp
         Member(F, Name).PerformClick()
     End Sub
 
+    ''' <summary>Answers the next file dialog with the given path.</summary>
+    Public Sub AnswerFileDialog(ByVal FileName As String)
+        Answers("DialogForm") = Sub(f)
+                                    Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+                                    Dim Owner = f.GetType().GetField("owner", Flags).GetValue(f)
+                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
+                                    CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
+                                End Sub
+    End Sub
+
     ''' <summary>A Friend control, field or property of a form of the program, by name.</summary>
     Public Function Member(ByVal Owner As Object, ByVal Name As String) As Object
         Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.NonPublic
