@@ -124,14 +124,14 @@ Public Class BibleTests
 
             ' Options, Manage XML Bibles: a file that is not a Bible is refused, a Zefania one added.
             Messages.Clear()
-            Answers("frmOpenSongImport") = Sub(f) f.BeginInvoke(Sub()
+            Answers("frmOpenSongImport") = Sub(f) Later(Sub()
                                                                     Member(f, "txtFilename").Text = NotABible
                                                                     Click(f, "cmdAdd")
                                                                     Member(f, "txtFilename").Text = Zefania
                                                                     Click(f, "cmdAdd")
                                                                 End Sub)
             ' The nested add dialog is answered by a later tick, once this answer has returned.
-            Answers("frmManageXMLBibles") = Sub(f) f.BeginInvoke(Sub()
+            Answers("frmManageXMLBibles") = Sub(f) Later(Sub()
                                                                      Click(f, "cmdAddBible")
                                                                      Click(f, "cmdOK")
                                                                  End Sub)

@@ -344,7 +344,7 @@ Public Class CueListTests
         Dim Main = MainForm()
         NewList()
         Ui(Sub() AddItems("Logo", "Clear all"))
-        Answers("frmCuePrint") = Sub(f) f.BeginInvoke(Sub() Click(f, "cmdPrint"))
+        Answers("frmCuePrint") = Sub(f) Later(Sub() Click(f, "cmdPrint"))
         Dim Printed As New List(Of String)
         Answers("frmPrintPreview") = Sub(f)
                                          Printed.AddRange(CType(Member(f, "Sections"), List(Of String)))
@@ -401,15 +401,6 @@ Public Class CueListTests
         NewList()
     End Sub
 
-    Private Shared Function NewSong(ByVal Title As String) As clsSong
-        Dim Lyrics = SongTools.LyricStringToSongPieces("Verse 1" & ChrW(1) & "Line" & ChrW(1) & "" & ChrW(1) & "")
-        Return New clsSong With {.Title = Title, .Lyrics = Lyrics,
-            .PlayOrder = SongTools.CreateDefaultPlayOrder(Lyrics),
-            .ProjectorDisplayTemplateFilenames = SongTools.CreateDefaultTemplateList(),
-            .PRJDefaults = SongTools.CreateDefaultPRJsUseDefaultList(),
-            .Transitions = SongTools.CreateDefaultTransitionList()}
-    End Function
-
     <Fact>
     Public Sub OperatorNotesAreKeptWithTheSongAndTheCueItem()
         Dim Main = MainForm()
@@ -445,7 +436,7 @@ Public Class CueListTests
         NewList()
         Ui(Sub() Cue().AddCueItem(New clsCueItem With {.ItemType = "Song", .Title = Title, .ItemData = SongTools.WholeSongToString(NewSong(Title))}))
         ' Clicking the song asks to import it; Yes adds it to the library.
-        Answers("frmSongNotFoundInCue") = Sub(f) f.BeginInvoke(Sub() Click(f, "cmdYes"))
+        Answers("frmSongNotFoundInCue") = Sub(f) Later(Sub() Click(f, "cmdYes"))
         Ui(Sub()
                SelectOnly(0)
                Call_(Cue().MyListView, "MyListView_MouseClick", Cue().MyListView.MyListView, New MouseEventArgs(MouseButtons.Right, 1, 1, 1, 0))

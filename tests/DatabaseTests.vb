@@ -6,13 +6,6 @@ Public Class DatabaseTests
 
     Private ReadOnly Main As frmMain = MainForm()
 
-    Private Shared Function NewSong(ByVal Title As String, ByVal Line As String) As clsSong
-        Dim Lyrics = SongTools.LyricStringToSongPieces("Verse 1" & ChrW(1) & Line & ChrW(1) & "" & ChrW(1) & "")
-        Return New clsSong With {.Title = Title, .Lyrics = Lyrics, .PlayOrder = SongTools.CreateDefaultPlayOrder(Lyrics),
-            .ProjectorDisplayTemplateFilenames = SongTools.CreateDefaultTemplateList(), .PRJDefaults = SongTools.CreateDefaultPRJsUseDefaultList(),
-            .Transitions = SongTools.CreateDefaultTransitionList()}
-    End Function
-
     Private Shared Function Stored(ByVal Title As String) As clsSong
         Dim L As New List(Of clsSong)
         Assert.True(SongData.PopulateSongListWithAllSongsNew(L))

@@ -40,16 +40,6 @@ Public Class FeedTests
         OnKey.Invoke(Main, {Main, New KeyEventArgs(Keys.Control Or Key)})
     End Sub
 
-    ''' <summary>Answers the next file dialog with the given path.</summary>
-    Private Shared Sub AnswerFileDialog(ByVal FileName As String)
-        Answers("DialogForm") = Sub(f) f.BeginInvoke(Sub()
-                                                         Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                                         Dim Owner = f.GetType().GetField("owner", Flags).GetValue(f)
-                                                         CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
-                                                         CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
-                                                     End Sub)
-    End Sub
-
     <Fact>
     Public Sub SpontaneousTextShowsOnTheFeedIsRememberedAndAddsToTheCue()
         Dim Main = MainForm()
@@ -316,7 +306,7 @@ Public Class FeedTests
         Dim Main = MainForm()
         Dim Was = Ui(Function() Main.Feed1.Settings.TextMarginTop)
         Dim WasRegion = Ui(Function() Main.Feed1.Settings.DefaultRegion)
-        Dim Margin = Sub(Value As Integer) Answers("frmTextMargins") = Sub(f) f.BeginInvoke(Sub()
+        Dim Margin = Sub(Value As Integer) Answers("frmTextMargins") = Sub(f) Later(Sub()
                                                                                                 CType(Member(f, "udTop"), NumericUpDown).Value = Value
                                                                                                 Click(f, "cmdOK")
                                                                                             End Sub)

@@ -97,7 +97,7 @@ Public Class MediaTests
         Assert.True(Ui(Function() Main.SoundRecorderPaused))
         Answers("frmRecordedAudioSave") = Sub(f)
                                               CType(Member(f, "txtTitle"), TextBox).Text = Title
-                                              f.BeginInvoke(Sub() Click(f, "cmdSave"))
+                                              Later(Sub() Click(f, "cmdSave"))
                                           End Sub
         Ui(Sub() Click(Main, "cmdRecorderSave"))
         Answers.Remove("frmRecordedAudioSave")

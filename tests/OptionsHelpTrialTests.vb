@@ -270,7 +270,7 @@ Public Class OptionsHelpTrialTests
                                 DaysShown = Member(f, "Label9").Text
                                 Click(f, "cmdClose")
                             End Sub
-        Answers("frmEnterKey") = Sub(f) f.BeginInvoke(Sub()
+        Answers("frmEnterKey") = Sub(f) Later(Sub()
                                                           Member(f, "txtName").Text = "Somebody"
                                                           Member(f, "txtKey").Text = "1234-5678"
                                                           Click(f, "cmdOK")

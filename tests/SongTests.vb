@@ -135,6 +135,52 @@ Public Class SongTests
         Assert.DoesNotContain("Editor song A", Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList()))
     End Sub
 
+    ''' <summary>Answers the password dialog: each text in turn is typed and OK clicked.</summary>
+    Private Shared Function TypePasswords(ParamArray Texts() As String) As Action(Of Form)
+        Return Sub(f) Later(Sub()
+                                        For Each Typed In Texts
+                                            Dim Box = CType(Member(f, If(CInt(Member(f, "PasswordChangeStep")) = 2, "txtPasswordVerify", "txtPassword")), TextBox)
+                                            Box.Text = Typed
+                                            Click(f, "cmdOk")
+                                        Next
+                                    End Sub)
+    End Function
+
+    <Fact>
+    Public Sub EditorPasswordIsSetChangedAndAskedBeforeEditing()
+        Dim Settings = ZenvoNia.My.MySettings.Default
+        Messages.Clear()
+        Try
+            EditSong("Fixture song")
+            Answers("frmPassword") = TypePasswords("secret 1", "secret 1")
+            Ui(Sub() Click(Ed, "cmdPassword"))
+            Dim FirstCode = Settings.FeedIndexCode
+            Assert.NotEqual("", FirstCode)
+            Answers("frmPassword") = TypePasswords("secret 2", "secret 2")
+            Ui(Sub() Click(Ed, "cmdChangePassword"))
+            Assert.NotEqual(FirstCode, Settings.FeedIndexCode)
+            Ui(Sub() Click(Ed, "cmdCancel"))
+
+            ' Cancelled, the editor stays shut; the old password is refused, the new one opens it.
+            Answers("frmPassword") = Sub(f) Click(f, "cmdCancel")
+            Ui(Sub() Click(Main, "cmdEditSongs"))
+            Assert.False(Ui(Function() Ed.Visible))
+            Assert.True(Ui(Function() Main.Enabled))
+            Answers("frmPassword") = TypePasswords("secret 1", "secret 2")
+            Ui(Sub() Click(Main, "cmdEditSongs"))
+            Assert.True(Ui(Function() Ed.Visible))
+            Assert.Contains("OK Password does not match", Messages)
+
+            Ui(Sub() Click(Ed, "cmdPassword"))
+            Assert.Equal("", Settings.FeedIndexCode)
+            Ui(Sub() Click(Ed, "cmdCancel"))
+            Assert.True(Ui(Function() Main.Enabled))
+        Finally
+            Answers.Remove("frmPassword")
+            Settings.FeedIndexCode = ""
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProjectingASongShowsItsPiecesAndRecordsUsage()
         AddSongThroughEditor("Projected song", "<Verse 1>" & vbCrLf & "sung line" & vbCrLf & vbCrLf & "<Chorus>" & vbCrLf & "chorus line")
@@ -190,7 +236,7 @@ Public Class SongTests
     ''' <summary>Imports a file through the song editor's import menu or button, browsing in frmTextImportSelect.</summary>
     Private Sub ImportThroughEditor(ByVal MenuName As String, ByVal FileToImport As String)
         Answers("frmTextImportSelect") = Sub(f)
-                                             f.BeginInvoke(Sub()
+                                             Later(Sub()
                                                                Dim T = AnswerFileDialog(FileToImport)
                                                                Click(f, "cmdBrowse")
                                                                T.Dispose()
@@ -216,7 +262,7 @@ Public Class SongTests
         Messages.Clear()
         Answers("frmTextExport") = Sub(f)
                                        CType(Member(f, "txtExportFolder"), TextBox).Text = Dir
-                                       f.BeginInvoke(Sub() Click(f, "cmdExport"))
+                                       Later(Sub() Click(f, "cmdExport"))
                                    End Sub
         Dim Asked = 0
         Answers("frmPrompt") = Sub(f)
@@ -272,7 +318,7 @@ Public Class SongTests
         Assert.True(Ui(Function() Main.Enabled))
     End Sub
 
-    <Fact(Skip:="Hangs here: frmImport stays in its modal loop after the answered Select new, Import and Close (its Close button now closes rather than disposes; the FormClosed handler's Dispose removed did not help); not yet traced")>
+    <Fact>
     Public Sub SongsImportFromAnotherSongFile()
         Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
         IO.Directory.CreateDirectory(Dir)
@@ -287,7 +333,7 @@ Public Class SongTests
                Click(Ed, "cmdOK")
            End Sub)
         Assert.DoesNotContain(SongsInDatabase(), Function(s) s.Title = "Ptf song " & Id)
-        Answers("frmImport") = Sub(f) f.BeginInvoke(Sub()
+        Answers("frmImport") = Sub(f) Later(Sub()
                                                         Click(f, "cmdSelectNew")
                                                         Click(f, "cmdImport")
                                                         Click(f, "cmdCancel")
@@ -317,7 +363,7 @@ Public Class SongTests
                                          f.Close()
                                      End Sub
         Answers("frmFormattedCopyPrint") = Sub(f)
-                                               f.BeginInvoke(Sub()
+                                               Later(Sub()
                                                                  Click(f, "cmdCopyPrint")
                                                                  Click(f, "cmdClose")
                                                              End Sub)
@@ -352,7 +398,7 @@ Public Class SongTests
         Dim Name = "Songs" & Now.Ticks
         Answers("frmNewSongFile") = Sub(f)
                                         CType(Member(f, "txtFilename"), TextBox).Text = Name
-                                        f.BeginInvoke(Sub() Click(f, "cmdCreate"))
+                                        Later(Sub() Click(f, "cmdCreate"))
                                     End Sub
         Messages.Clear()
         Try
@@ -402,7 +448,7 @@ Public Class SongTests
         Assert.Equal(Titles.OrderBy(Function(t) t), SongsInDatabase().Select(Function(s) s.Title).OrderBy(Function(t) t))
     End Sub
 
-    <Fact(Skip:="Hangs now and then under Mono: the usage report dialog opened from Options is left in its modal loop by the tests' answer; not yet traced")>
+    <Fact>
     Public Sub UsageReportListsTheRangeWithItsMinimumAndPurgeEmptiesIt()
         Dim Title = "Reported song " & Now.Ticks
         AddSongThroughEditor(Title, "<Verse 1>" & vbCrLf & "counted")
@@ -420,7 +466,7 @@ Public Class SongTests
 
         Dim Report As String = ""
         Answers("frmSongUsageReport") = Sub(f)
-                                            f.BeginInvoke(Sub()
+                                            Later(Sub()
                                                               ' What the report shows is what Copy puts on the clipboard
                                                               ' (Mono's clipboard here has been seen to read back empty).
                                                               Report = CStr(f.GetType().GetMethod("GridContentsToText", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(f, Nothing))

@@ -248,7 +248,7 @@ Public Class TemplateTests
                                        CType(f, frmPRJBrowser).SelectedPRJFilename = TemplateFile("Cross in sky.prj")
                                        Click(f, "cmdOK")
                                    End Sub
-        Answers("frmPRJsCreated") = Sub(f) f.BeginInvoke(Sub()
+        Answers("frmPRJsCreated") = Sub(f) Later(Sub()
                                                               Listed = CType(f, frmPRJsCreated).txtPDTs.Text
                                                               Click(f, "cmdPrint")
                                                               Click(f, "cmdOK")

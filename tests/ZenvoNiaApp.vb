@@ -6,7 +6,8 @@ Imports ZenvoNia
 ''' run by Application.Run on one UI thread, after a first start's settings. The data files are
 ''' put in the data folder as the README's start command does. A timer on the UI thread answers
 ''' the windows that open while a step runs: first the first-start prompts, then whatever a test
-''' sets in Answer. Tests run their steps on the UI thread with Ui, where the program's default
+''' sets in Answer. A window is answered once it is enabled, as a user can only then click in it
+''' (a dialog that opens a file dialog while it loads is visible but disabled until that closes). Tests run their steps on the UI thread with Ui, where the program's default
 ''' form instances live.
 ''' </summary>
 Public Module ZenvoNiaApp
@@ -49,6 +50,20 @@ Public Module ZenvoNiaApp
         Member(F, Name).PerformClick()
     End Sub
 
+    ''' <summary>
+    ''' Runs a step of an answer from a timer on the UI thread once the answer has returned, for
+    ''' steps that open further windows. (Control.BeginInvoke goes through an X client message,
+    ''' which the feed threads' message pumps have been seen to take.)
+    ''' </summary>
+    Public Sub Later(ByVal Stp As Action)
+        Dim T As New System.Windows.Forms.Timer With {.Interval = 10}
+        AddHandler T.Tick, Sub()
+                               T.Dispose()
+                               Stp()
+                           End Sub
+        T.Start()
+    End Sub
+
     ''' <summary>Answers the next file dialog with the given path.</summary>
     Public Sub AnswerFileDialog(ByVal FileName As String)
         Answers("DialogForm") = Sub(f)
@@ -58,6 +73,17 @@ Public Module ZenvoNiaApp
                                     CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
                                 End Sub
     End Sub
+
+    ''' <summary>
+    ''' A song as the editor saves one: a verse of the given lines, the default play order,
+    ''' templates and transitions, and an empty CCLI number.
+    ''' </summary>
+    Public Function NewSong(ByVal Title As String, Optional ByVal Lines As String = "Line") As clsSong
+        Dim Lyrics = SongTools.LyricStringToSongPieces("Verse 1" & ChrW(1) & Lines & ChrW(1) & "" & ChrW(1) & "")
+        Return New clsSong With {.Title = Title, .CCLINumber = "", .Lyrics = Lyrics, .PlayOrder = SongTools.CreateDefaultPlayOrder(Lyrics),
+            .ProjectorDisplayTemplateFilenames = SongTools.CreateDefaultTemplateList(), .PRJDefaults = SongTools.CreateDefaultPRJsUseDefaultList(),
+            .Transitions = SongTools.CreateDefaultTransitionList()}
+    End Function
 
     ''' <summary>A Friend control, field or property of a form of the program, by name.</summary>
     Public Function Member(ByVal Owner As Object, ByVal Name As String) As Object
@@ -84,12 +110,7 @@ Public Module ZenvoNiaApp
             ZenvoNia.My.MySettings.Default.Reset()
             ' One song in the library, as a user's database has, for the start to read. (A second
             ' run finds it there already, and the database refuses the duplicate.)
-            Dim Lyrics = SongTools.LyricStringToSongPieces("Verse 1" & ChrW(1) & "Fixture line one" & vbCrLf & "Fixture line two" & ChrW(1) & "" & ChrW(1) & "")
-            SongData.AddSongToDatabase(New clsSong With {.Title = "Fixture song", .Lyrics = Lyrics,
-                .PlayOrder = SongTools.CreateDefaultPlayOrder(Lyrics),
-                .ProjectorDisplayTemplateFilenames = SongTools.CreateDefaultTemplateList(),
-                .PRJDefaults = SongTools.CreateDefaultPRJsUseDefaultList(),
-                .Transitions = SongTools.CreateDefaultTransitionList()})
+            SongData.AddSongToDatabase(NewSong("Fixture song", "Fixture line one" & vbCrLf & "Fixture line two"))
             Dim Watcher As New System.Windows.Forms.Timer With {.Interval = 100}
             AddHandler Watcher.Tick, AddressOf AnswerOpenForms
             Watcher.Start()
@@ -104,7 +125,7 @@ Public Module ZenvoNiaApp
 
     Private Sub AnswerOpenForms(sender As Object, e As EventArgs)
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-            If Not F.Visible OrElse Answered.Contains(F) Then Continue For
+            If Not F.Visible OrElse Not F.Enabled OrElse Answered.Contains(F) Then Continue For
             Dim Answer As Action(Of Form) = Nothing
             If Answers.TryGetValue(F.GetType().Name, Answer) Then
                 Answered.Add(F)

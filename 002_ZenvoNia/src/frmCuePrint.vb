@@ -68,7 +68,7 @@ Public Class frmCuePrint
     End Sub
 
     Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdFont_Click(sender As System.Object, e As System.EventArgs) Handles cmdFont.Click

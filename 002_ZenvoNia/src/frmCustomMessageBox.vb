@@ -64,8 +64,7 @@ Public Class frmCustomMessageBox
     End Sub
 
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
-        ' Dispose closes the form, and this instance cannot be shown again.
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdCloseDetails_Click(sender As System.Object, e As System.EventArgs) Handles cmdCloseDetails.Click

@@ -137,7 +137,7 @@ Public Class frmOtherCreate
     End Sub
 
     ''' <summary>
-    ''' The form is disposed only when nothing has changed or the operator confirms; answering No
+    ''' The form is closed only when nothing has changed or the operator confirms; answering No
     ''' leaves it open.
     ''' </summary>
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
@@ -148,7 +148,7 @@ Public Class frmOtherCreate
         End If
 
         If Not Dirty Then
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 

@@ -35,6 +35,8 @@ Public Class frmPassword
     Private Sub frmPassword_FormClosing(ByVal sender As Object, _
     ByVal e As System.Windows.Forms.FormClosingEventArgs) _
     Handles Me.FormClosing
+        ' An answer given by OK or Cancel stands (Mono raises this for their Hide).
+        If Me.DialogResult <> DialogResult.None Then Exit Sub
         If e.CloseReason = CloseReason.UserClosing = True Then
             e.Cancel = True
             cmdCancel.PerformClick()
@@ -137,6 +139,7 @@ Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventAr
                 EncodedPassword = Encode(txtPassword.Text)
                 MsgBox("Password successfully set.")
                 PasswordStatus = "Entered"
+                Me.DialogResult = DialogResult.OK
                 Me.Hide()
             Else
                 MsgBox("Initial password does not match re-typed password. Try reentering both.")
@@ -151,6 +154,7 @@ Private Sub cmdOk_Click(ByVal sender As System.Object, ByVal e As System.EventAr
         If CheckEnteredPassword() = True Then
             PasswordStatus = "Verified"
             EncodedPassword = Encode(txtPassword.Text)
+            Me.DialogResult = DialogResult.OK
             Me.Hide()
         Else
             If PasswordStatus = "Entered" Then
@@ -235,6 +239,7 @@ End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         PasswordStatus = "Cancelled"
+        Me.DialogResult = DialogResult.Cancel
         Me.Hide()
     End Sub
 End Class

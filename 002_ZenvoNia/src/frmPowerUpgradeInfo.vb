@@ -1,6 +1,6 @@
 Public Class frmPowerUpgradeInfo
     Private Sub cmdClose_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdClose.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdWebsite_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdWebsite.Click

@@ -17,7 +17,7 @@ Public Class frmSongNotFoundInCue
     End Sub
 
     Private Sub cmdNo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNo.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdYes_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdYes.Click

@@ -211,7 +211,7 @@ Public Class frmTutorial
 
     Private Sub cmdClose_Click(sender As System.Object, e As System.EventArgs) Handles cmdClose.Click
         'Close
-        Me.Dispose()
+        Me.Close()
     End Sub
 
     Private Sub cmdHome_Click(sender As System.Object, e As System.EventArgs) Handles cmdHome.Click

@@ -20,14 +20,14 @@ Public Class frmWallpaperSelectFeed
 
     Private Sub cmdOK_Click(sender As System.Object, e As System.EventArgs) Handles cmdOK.Click
         Cancelled = False
-        ' Hide keeps the form so the caller can still read Cancelled and SelectedPb. SelectedPb
-        ' stays Nothing if OK comes before any preview is clicked.
-        Me.Hide()
+        ' A closed dialog is not disposed, so the caller can still read Cancelled and SelectedPb.
+        ' SelectedPb stays Nothing if OK comes before any preview is clicked.
+        Me.Close()
     End Sub
 
     Private Sub cmdCancel_Click(sender As System.Object, e As System.EventArgs) Handles cmdCancel.Click
         Cancelled = True
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub picFeed1_Click(sender As System.Object, e As System.EventArgs) Handles picFeed1.Click
