@@ -136,7 +136,7 @@ Public Class MacroNetworkSuitcaseTests
         End Try
     End Sub
 
-    <Fact(Skip:="Hangs under Mono more often than not: the unpacked cue list's new tab builds its play-order box (clsPlayOrder.Initialize) while the feed workers pump X events, and Mono's ScrollWindow waits for ever for a GraphicsExpose a worker took; passes when it doesn't hang")>
+    <Fact>
     Public Sub SuitcaseIsPackedForTheCueListAndUnpackedIntoIt()
         Dim Main = MainForm()
         Dim Name = "Suitcase " & Guid.NewGuid.ToString("N")

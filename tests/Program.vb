@@ -37,14 +37,15 @@ Public Module Program
     ''' <summary>
     ''' Each test class in a program of its own, so that one class's ZenvoNia starts afresh. Mono and
     ''' libgdiplus have been seen to crash natively or hang now and then: a class that ends without
-    ''' its result line, or runs over four minutes, is run once or twice more.
+    ''' its result line, or runs over two minutes (a class takes under one), is run up to four more
+    ''' times.
     ''' </summary>
     Private Function RunEachClass() As Integer
         Dim Passed, Failed As Integer
         Dim Classes = GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), True)))
         For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
             Dim Result As Text.RegularExpressions.Match = Nothing
-            For Attempt = 1 To 3
+            For Attempt = 1 To 5
                 Dim Info As New ProcessStartInfo("mono", "--debug """ & GetType(Program).Assembly.Location & """ " & TestClass) With {.UseShellExecute = False, .RedirectStandardOutput = True}
                 Info.EnvironmentVariables("MONO_DEBUG") = "no-gdb-backtrace"
                 Using Child = Process.Start(Info)
@@ -55,7 +56,7 @@ Public Module Program
                                                              If Line.Success Then Result = Line
                                                          End Sub
                     Child.BeginOutputReadLine()
-                    If Not Child.WaitForExit(240000) Then Child.Kill()
+                    If Not Child.WaitForExit(120000) Then Child.Kill()
                     Child.WaitForExit()
                 End Using
                 If Result IsNot Nothing Then Exit For

@@ -99,7 +99,8 @@ Public Class SongTests
 
     <Fact>
     Public Sub EditorAddsChangesAndDeletesSongsAndRefusesBlankOrDuplicateTitles()
-        AddSongThroughEditor("Editor song A", "<Verse 1>" & vbCrLf & "first line" & vbCrLf & vbCrLf & "<Chorus>" & vbCrLf & "refrain")
+        ' Typed lines: Mono's TextBox ends them with vbLf.
+        AddSongThroughEditor("Editor song A", "<Verse 1>" & vbLf & "first line" & vbLf & vbLf & "<Chorus>" & vbLf & "refrain")
         Dim Saved = SongsInDatabase().Single(Function(s) s.Title = "Editor song A")
         Assert.Equal({"Verse 1", "Chorus"}, Saved.Lyrics.Select(Function(p) p.PieceTitle))
         Assert.Contains("Editor song A", Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList()))

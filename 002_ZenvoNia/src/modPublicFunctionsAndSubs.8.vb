@@ -87,6 +87,11 @@ Partial Module modPublicFunctionsAndSubs
     ''' </summary>
     Friend Function ParseTypedLyrics(ByVal PassedLyrics As String, ByVal PassedAltLangLyrics As String, ByRef ErrorFlag As Boolean, Optional ByVal PassedChords As String = "") As List(Of clsSongPiece)
         ErrorFlag = False
+        ' A multiline TextBox under Mono ends typed lines with a bare line feed, so every line end
+        ' is made vbCrLf before the lines are split.
+        PassedLyrics = Replace(Replace(PassedLyrics, vbCrLf, vbLf), vbLf, vbCrLf)
+        PassedAltLangLyrics = Replace(Replace(PassedAltLangLyrics, vbCrLf, vbLf), vbLf, vbCrLf)
+        PassedChords = Replace(Replace(PassedChords, vbCrLf, vbLf), vbLf, vbCrLf)
         Dim TilReturnList As New List(Of clsSongPiece)
 
         Dim i As Integer = 0
