@@ -134,6 +134,17 @@ Public Class SongTests
            End Sub)
         Assert.DoesNotContain(SongsInDatabase(), Function(s) s.Title = "Editor song A")
         Assert.DoesNotContain("Editor song A", Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList()))
+
+        ' The song pieces box, which the play order is built from, follows the typed lyrics (the
+        ' editor's timer fills it).
+        EditSong("Fixture song")
+        Dim Pieces = Ui(Function()
+                            Ed.txtPrimaryLanguageLyrics.Text = "<Verse 1>" & vbLf & "a" & vbLf & vbLf & "<Bridge>" & vbLf & "b"
+                            GetType(frmSongEdit).GetMethod("PopulatePlayOrderPieces", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).Invoke(Ed, Nothing)
+                            Return Ed.lstPieces.Items.Cast(Of ListViewItem).Select(Function(i) i.Text).ToArray()
+                        End Function)
+        Ui(Sub() Click(Ed, "cmdCancel"))
+        Assert.Equal({"Verse 1", "Bridge"}, Pieces)
     End Sub
 
     ''' <summary>Answers the password dialog: each text in turn is typed and OK clicked.</summary>

@@ -243,7 +243,8 @@ Partial Public Class frmSongEdit
     ''' </summary>
     Private Sub PopulatePlayOrderPieces()
         lstPieces.Items.Clear()
-        Dim Lyrics = Split(txtPrimaryLanguageLyrics.Text, vbNewLine)
+        ' Typed lines under Mono end with a bare line feed.
+        Dim Lyrics = Split(Replace(txtPrimaryLanguageLyrics.Text, vbCrLf, vbLf), vbLf)
         For I = 0 To Lyrics.Count - 1
             If SongTools.IsPieceLabel(Lyrics(I)) Then
                 Dim NewString = Replace(Lyrics(I), "<", "")
