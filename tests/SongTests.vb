@@ -147,6 +147,22 @@ Public Class SongTests
         Assert.Equal({"Verse 1", "Bridge"}, Pieces)
     End Sub
 
+    <Fact>
+    Public Sub EditorSplitsATypedPieceAtTheCaret()
+        EditSong("Fixture song")
+        Dim Lyrics = Ui(Function()
+                            ' Typed lines: Mono's TextBox ends them with vbLf. The split button works
+                            ' while the lyrics box has the focus.
+                            Ed.txtPrimaryLanguageLyrics.Focus()
+                            Ed.txtPrimaryLanguageLyrics.Text = "<Chorus>" & vbLf & "first" & vbLf & "second"
+                            Ed.txtPrimaryLanguageLyrics.SelectionStart = ("<Chorus>" & vbLf & "first" & vbLf).Length
+                            Click(Ed, "cmdSplitPiece")
+                            Return Ed.txtPrimaryLanguageLyrics.Text
+                        End Function)
+        Ui(Sub() Click(Ed, "cmdCancel"))
+        Assert.Equal("<Chorus-1>" & vbCrLf & "first" & vbCrLf & vbCrLf & "<Chorus-2>" & vbCrLf & "second", Lyrics)
+    End Sub
+
     ''' <summary>Answers the password dialog: each text in turn is typed and OK clicked.</summary>
     Private Shared Function TypePasswords(ParamArray Texts() As String) As Action(Of Form)
         Return Sub(f) Later(Sub()

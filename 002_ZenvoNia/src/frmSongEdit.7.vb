@@ -10,15 +10,17 @@ Partial Public Class frmSongEdit
         'to call this, we need to get the cursor position to fix later
 
         Dim NewIndex As Integer
+        ' Lines typed under Mono end with a bare line feed. The lines are split on either ending and
+        ' joined again with vbCrLf, so each bare line feed before a caret moves it on by one.
         Dim NewPrimaryStart As Integer
-        NewPrimaryStart = txtPrimaryLanguageLyrics.SelectionStart
+        NewPrimaryStart = txtPrimaryLanguageLyrics.Text.Substring(0, txtPrimaryLanguageLyrics.SelectionStart).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf).Length
         Dim NewAlternateStart As Integer
-        NewAlternateStart = txtAlternateLanguageLyrics.SelectionStart
+        NewAlternateStart = txtAlternateLanguageLyrics.Text.Substring(0, txtAlternateLanguageLyrics.SelectionStart).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf).Length
         Dim LineStartIndex As Integer
         LineStartIndex = 0
         Dim SpitTextArray As String()
 
-        SpitTextArray = Split(txtPrimaryLanguageLyrics.Text, vbCrLf)
+        SpitTextArray = Split(txtPrimaryLanguageLyrics.Text.Replace(vbCrLf, vbLf), vbLf)
 
         Dim tmpString As String
 
@@ -55,7 +57,7 @@ Partial Public Class frmSongEdit
         ' caret.
         NewIndex = 0
         LineStartIndex = 0
-        SpitTextArray = Split(txtAlternateLanguageLyrics.Text, vbCrLf)
+        SpitTextArray = Split(txtAlternateLanguageLyrics.Text.Replace(vbCrLf, vbLf), vbLf)
 
         For Each tmpString In SpitTextArray
             LineStartIndex += tmpString.Length + 2
