@@ -10,31 +10,6 @@ Public Class MacroNetworkSuitcaseTests
         Directory.CreateDirectory(Scratch)
     End Sub
 
-    ''' <summary>Answers Mono's file dialog (its form is a DialogForm) with a full path.</summary>
-    Private Shared Sub PickFile(ByVal F As Form, ByVal FileName As String)
-        Dim All = Descendants(F)
-        Dim NameBox = All.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown)
-        NameBox.Text = FileName
-        All.OfType(Of Button).First(Function(b) {"Open", "Save"}.Contains(b.Text.Replace("&", ""))).PerformClick()
-    End Sub
-
-    ''' <summary>Answers Mono's folder dialog with a folder.</summary>
-    Private Shared Sub PickFolder(ByVal F As Form, ByVal Folder As String)
-        Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-        Dim Dialog = F.GetType().GetField("owner", Flags).GetValue(F)
-        Dialog.GetType().GetField("selectedPath", Flags).SetValue(Dialog, Folder)
-        F.DialogResult = DialogResult.OK
-    End Sub
-
-    Private Shared Function Descendants(ByVal C As Control) As List(Of Control)
-        Dim Result As New List(Of Control)
-        For Each Child As Control In C.Controls
-            Result.Add(Child)
-            Result.AddRange(Descendants(Child))
-        Next
-        Return Result
-    End Function
-
     Private Shared Function Cue() As clsCueController
         Return MainForm().CueControllers(MainForm().ActiveCueListIndex)
     End Function
@@ -68,7 +43,7 @@ Public Class MacroNetworkSuitcaseTests
 
         ' Added to the cue list as a macro item holding the macro text.
         ClearCue()
-        Answers("DialogForm") = Sub(f) PickFile(f, MacroPath)
+        AnswerFileDialog(MacroPath)
         Ui(Sub() Click(Main, "mnuCueListAddMacro"))
         Answers.Remove("DialogForm")
         Assert.Equal("Macro", Ui(Function() Cue().CueList(0).ItemType))
@@ -147,7 +122,7 @@ Public Class MacroNetworkSuitcaseTests
                Click(Main, "mnuAddShowLogo")
            End Sub)
         ' The cue list is saved first, then packed (Mono's dialogs take "/" paths).
-        Answers("DialogForm") = Sub(f) PickFile(f, If(f.Text.Contains("cue list"), CueFile.Replace("\", "/"), SuitcaseFile))
+        Answers("DialogForm") = Sub(f) AnswerDialogForm(f, If(f.Text.Contains("cue list"), CueFile.Replace("\", "/"), SuitcaseFile))
         Try
             Ui(Sub() Click(Main, "mnuPackSuitcase"))
             Assert.True(File.Exists(SuitcaseFile), "suitcase packed")
@@ -182,12 +157,12 @@ Public Class MacroNetworkSuitcaseTests
         Dim Marker = Ui(Function() GetGraphicsFolder()) & "marker " & Guid.NewGuid.ToString("N") & ".txt"
         Directory.CreateDirectory(Path.GetDirectoryName(Marker))
         File.WriteAllText(Marker, "graphics")
-        Answers("DialogForm") = Sub(f) PickFolder(f, Folder)
+        AnswerFileDialog(Folder)
         Try
             Ui(Sub() Click(Main, "mnuBackupGraphicsFolder"))
             Dim Backup = Directory.GetFiles(Folder, "*graphics folder backup*.WHPEB").Single()
             File.Delete(Marker)
-            Answers("DialogForm") = Sub(f) PickFile(f, Backup)
+            AnswerFileDialog(Backup)
             Ui(Sub() Click(Main, "mnuRestoreGraphics"))
             Assert.Equal("graphics", File.ReadAllText(Marker))
             ' A graphics backup is not a data folder backup: the data restore refuses it.
@@ -195,7 +170,7 @@ Public Class MacroNetworkSuitcaseTests
             Ui(Sub() Click(Main, "mnuRestoreDataFolder"))
             Assert.Contains(Messages, Function(m) m.Contains("Not a data folder backup file"))
             ' The data folder is backed up the same way.
-            Answers("DialogForm") = Sub(f) PickFolder(f, Folder)
+            AnswerFileDialog(Folder)
             Ui(Sub() Click(Main, "mnuBackupDataFolder"))
             Dim DataBackup = Directory.GetFiles(Folder, "*data folder backup*.WHPEB").Single()
             Assert.Contains(Ui(Function() GetSongDatabaseFilename()), New ICSharpCode.SharpZipLib.Zip.ZipFile(DataBackup).Cast(Of ICSharpCode.SharpZipLib.Zip.ZipEntry).Select(Function(z) z.Name))

@@ -14,29 +14,6 @@ Public Class SongTests
         Return ZenvoNia.My.MyProject.Forms.frmSongBrowser
     End Function
 
-    ''' <summary>Answers the next file or folder dialog a step opens with a path.</summary>
-    Private Shared Function AnswerFileDialog(ByVal PathToGive As String) As Windows.Forms.Timer
-        Dim T As New Windows.Forms.Timer With {.Interval = 150}
-        AddHandler T.Tick, Sub()
-                               For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
-                                   If F.Visible AndAlso F.GetType().Name = "DialogForm" Then
-                                       T.Stop()
-                                       Dim Dlg = F.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)?.GetValue(F)
-                                       If TypeOf Dlg Is FolderBrowserDialog Then
-                                           CType(Dlg, FolderBrowserDialog).SelectedPath = PathToGive
-                                           F.DialogResult = DialogResult.OK
-                                       Else
-                                           Dim Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                           CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Dlg), ComboBox).Text = PathToGive
-                                           CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Dlg), Button).PerformClick()
-                                       End If
-                                   End If
-                               Next
-                           End Sub
-        T.Start()
-        Return T
-    End Function
-
     ''' <summary>A new song entered in the song editor from the main window and saved with OK.</summary>
     Private Sub AddSongThroughEditor(ByVal Title As String, ByVal Lyrics As String)
         Ui(Sub()
@@ -247,12 +224,10 @@ Public Class SongTests
                    Assert.Contains("Browser song" & vbTab, Clipboard.GetText())
                    Click(Br, "mnuCopyToClipboardNormal")
                    Assert.Contains("Browser song", Clipboard.GetText())
-                   Dim T = AnswerFileDialog(Path.Combine(Dir, "results.txt"))
+                   AnswerFileDialog(Path.Combine(Dir, "results.txt"))
                    Click(Br, "mnuExportToTextFile")
-                   T.Dispose()
-                   T = AnswerFileDialog(Path.Combine(Dir, "results.xls"))
+                   AnswerFileDialog(Path.Combine(Dir, "results.xls"))
                    Click(Br, "mnuExportToExcelFile")
-                   T.Dispose()
                    Click(Br, "cmdClose")
                End With
            End Sub)
@@ -265,9 +240,8 @@ Public Class SongTests
     Private Sub ImportThroughEditor(ByVal MenuName As String, ByVal FileToImport As String)
         Answers("frmTextImportSelect") = Sub(f)
                                              Later(Sub()
-                                                               Dim T = AnswerFileDialog(FileToImport)
+                                                               AnswerFileDialog(FileToImport)
                                                                Click(f, "cmdBrowse")
-                                                               T.Dispose()
                                                            End Sub)
                                          End Sub
         Ui(Sub()
@@ -368,9 +342,8 @@ Public Class SongTests
                                                     End Sub)
         Try
             Ui(Sub()
-                   Dim T = AnswerFileDialog(Other)
+                   AnswerFileDialog(Other)
                    Click(Main, "mnuImportSongsFromAnotherPridaTiaSongFile")
-                   T.Dispose()
                End Sub)
         Finally
             Answers.Remove("frmImport")
@@ -456,16 +429,14 @@ Public Class SongTests
         Dim Dir = Path.Combine(Path.GetTempPath(), "songbackup" & Now.Ticks)
         IO.Directory.CreateDirectory(Dir)
         Ui(Sub()
-               Dim T = AnswerFileDialog(Dir)
+               AnswerFileDialog(Dir)
                Click(Main, "mnuBackupSongFile")
-               T.Dispose()
            End Sub)
         Dim Backup = Directory.GetFiles(Dir, "*.WHPEB").Single()
         AddSongThroughEditor("After backup song", "<Verse 1>" & vbCrLf & "lost")
         Ui(Sub()
-               Dim T = AnswerFileDialog(Backup)
+               AnswerFileDialog(Backup)
                Click(Main, "mnuRestoreSongFile")
-               T.Dispose()
            End Sub)
         Dim Titles = Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList())
         Assert.Contains("Backed up song", Titles)

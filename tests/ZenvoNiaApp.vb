@@ -17,7 +17,7 @@ Public Module ZenvoNiaApp
     Private ReadOnly Loaded As New ManualResetEvent(False)
     Private StartError As Exception
 
-    ''' <summary>Answers by form type name; each open form is answered once.</summary>
+    ''' <summary>Answers by form type name; each shown form is answered once.</summary>
     Public ReadOnly Answers As New Dictionary(Of String, Action(Of Form))
     ''' <summary>Texts of the message boxes that opened; each is closed with its first button.</summary>
     Public ReadOnly Messages As New List(Of String)
@@ -64,14 +64,22 @@ Public Module ZenvoNiaApp
         T.Start()
     End Sub
 
-    ''' <summary>Answers the next file dialog with the given path.</summary>
-    Public Sub AnswerFileDialog(ByVal FileName As String)
-        Answers("DialogForm") = Sub(f)
-                                    Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
-                                    Dim Owner = f.GetType().GetField("owner", Flags).GetValue(f)
-                                    CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = FileName
-                                    CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
-                                End Sub
+    ''' <summary>Answers the next file or folder dialog (Mono's DialogForm) with the given path.</summary>
+    Public Sub AnswerFileDialog(ByVal PathToGive As String)
+        Answers("DialogForm") = Sub(f) AnswerDialogForm(f, PathToGive)
+    End Sub
+
+    ''' <summary>Gives an open file or folder dialog a path and answers it.</summary>
+    Public Sub AnswerDialogForm(ByVal F As Form, ByVal PathToGive As String)
+        Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
+        Dim Owner = F.GetType().GetField("owner", Flags).GetValue(F)
+        If TypeOf Owner Is FolderBrowserDialog Then
+            CType(Owner, FolderBrowserDialog).SelectedPath = PathToGive
+            F.DialogResult = DialogResult.OK
+        Else
+            CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = PathToGive
+            CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
+        End If
     End Sub
 
     ''' <summary>
@@ -124,6 +132,8 @@ Public Module ZenvoNiaApp
     End Sub
 
     Private Sub AnswerOpenForms(sender As Object, e As EventArgs)
+        ' A form shown again after it was hidden (a file dialog a form keeps) is answered again.
+        Answered.RemoveWhere(Function(f) Not f.Visible)
         For Each F As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not F.Visible OrElse Not F.Enabled OrElse Answered.Contains(F) Then Continue For
             Dim Answer As Action(Of Form) = Nothing
