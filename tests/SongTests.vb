@@ -140,6 +140,63 @@ Public Class SongTests
         Assert.Equal("<Chorus-1>" & vbCrLf & "first" & vbCrLf & vbCrLf & "<Chorus-2>" & vbCrLf & "second", Lyrics)
     End Sub
 
+    <Fact>
+    Public Sub SongToolsRulesForTypedLyricsStoredPiecesSubPiecesAndPlayOrders()
+        ' Typed lyrics: a label starts a piece (trimmed, either line end); an alternate language
+        ' piece joins the piece of its title in any case; lyrics without a label are an error.
+        Dim LyricsError As Boolean
+        Dim Pieces = ParseTypedLyrics("<Verse 1>" & vbLf & "a" & vbCrLf & vbCrLf & " <Chorus 1> " & vbLf & "b", "<verse 1>" & vbCrLf & "alt a", LyricsError)
+        Assert.False(LyricsError)
+        Assert.Equal({"Verse 1", "Chorus 1"}, Pieces.Select(Function(p) p.PieceTitle))
+        Assert.Equal({"a", "b"}, Pieces.Select(Function(p) p.PieceText))
+        Assert.Equal("alt a", Pieces(0).AltLangPieceText)
+        ParseTypedLyrics("no label", "", LyricsError)
+        Assert.True(LyricsError)
+
+        ' Stored form: four fields a piece; the delimiter is dropped from a piece's text.
+        Pieces(0).PieceText = "a" & ChrW(1) & "c"
+        Dim Stored = SongTools.LyricStringToSongPieces(SongTools.SongPiecesToLyricString(Pieces))
+        Assert.Equal({"ac", "b"}, Stored.Select(Function(p) p.PieceText))
+        Assert.Equal({"Verse 1", "Chorus 1", "Verse 1"}, SongTools.PlayOrderStringToList(SongTools.PlayOrderListToString({"Verse 1", "Chorus 1", "Verse 1"}.ToList())))
+
+        ' Sub-pieces follow each other by number; "Chorus" is followed by "Chorus-1".
+        Assert.True(SongTools.IsNextSubPiece("chorus 1-2", "chorus 1-3"))
+        Assert.True(SongTools.IsNextSubPiece("chorus", "chorus-1"))
+        Assert.False(SongTools.IsNextSubPiece("chorus 1", "chorus 1"))
+        Assert.False(SongTools.IsNextSubPiece("chorus", "chorus 1-1"))
+        Assert.False(SongTools.IsNextSubPiece("verse 1", "verse 2"))
+        Assert.Equal("Verse 1", SongTools.RemoveSubPart("Verse 1-2"))
+        Assert.Equal("Call-and-response", SongTools.RemoveSubPart("Call-and-response"))
+        Assert.Equal({"", "10"}, {SongTools.JustSubPart("A-1"), SongTools.JustSubPart("A-10")})
+
+        ' Default play order: the first chorus before each verse that is not a sub-piece of the
+        ' one before and once more at the end; without a chorus, verses first.
+        Dim Titled = Function(Titles As String) Titles.Split(","c).Select(Function(t) New clsSongPiece With {.PieceTitle = t}).ToList()
+        Assert.Equal({"Verse 1-1", "Verse 1-2", "Chorus 1", "Verse 2-1", "Chorus 1"}, SongTools.CreateDefaultPlayOrder(Titled("Verse 1-1,Verse 1-2,Verse 2-1,Chorus 1")))
+        Assert.Equal({"Verse 1", "Verse 2", "Bridge"}, SongTools.CreateDefaultPlayOrder(Titled("Verse 1,Bridge,Verse 2")))
+        Assert.Equal("Holy holy Amen", SongTools.RemovePunctuation("Holy, holy! Amen."))
+    End Sub
+
+    <Fact>
+    Public Sub ImportRefusesAnUnreadableFileAndATitleAlreadyInTheLibrary()
+        Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
+        IO.Directory.CreateDirectory(Dir)
+        File.WriteAllText(Path.Combine(Dir, "broken.xml"), "<song><title>Broken")
+        File.WriteAllText(Path.Combine(Dir, "same.xml"), "<song><title>Fixture song</title><lyrics>[V1]" & vbLf & " other words</lyrics></song>")
+        Dim Before = SongsInDatabase().Count
+        Messages.Clear()
+        EditSong("Fixture song")
+        ImportThroughEditor("mnuOpenSongImport", Path.Combine(Dir, "broken.xml"))
+        ImportThroughEditor("mnuOpenSongImport", Path.Combine(Dir, "same.xml"))
+        Ui(Sub() Click(Ed, "cmdOK"))
+        ' (Mono's message box shows its text without a control: a message is known by its caption.)
+        Assert.Contains("OK Error importing song: broken.xml", Messages)
+        Assert.Contains("OK ZenvoNia", Messages)
+        Assert.Equal(2, Messages.Where(Function(m) m = "OK Import results").Count())
+        Assert.Equal(Before, SongsInDatabase().Count)
+        Assert.Contains("Fixture line one", LyricsOf("Fixture song"))
+    End Sub
+
     ''' <summary>Answers the password dialog: each text in turn is typed and OK clicked.</summary>
     Private Shared Function TypePasswords(ParamArray Texts() As String) As Action(Of Form)
         Return Sub(f) Later(Sub()
