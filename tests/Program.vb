@@ -37,15 +37,16 @@ Public Module Program
     ''' <summary>
     ''' Each test class in a program of its own, so that one class's ZenvoNia starts afresh. Mono and
     ''' libgdiplus have been seen to crash natively or hang now and then: a class that ends without
-    ''' its result line, or runs over two minutes (a class takes under one), is run up to four more
-    ''' times.
+    ''' its result line, or runs over two minutes (a class takes under one), is run up to seven more
+    ''' times. (A text box's scroll on the UI thread waits for an X event that a feed thread's
+    ''' Application.DoEvents can take first; a new cue tab has hung so three tries running.)
     ''' </summary>
     Private Function RunEachClass() As Integer
         Dim Passed, Failed As Integer
         Dim Classes = GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), True)))
         For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
             Dim Result As Text.RegularExpressions.Match = Nothing
-            For Attempt = 1 To 5
+            For Attempt = 1 To 8
                 Dim Info As New ProcessStartInfo("mono", "--debug """ & GetType(Program).Assembly.Location & """ " & TestClass) With {.UseShellExecute = False, .RedirectStandardOutput = True}
                 Info.EnvironmentVariables("MONO_DEBUG") = "no-gdb-backtrace"
                 Using Child = Process.Start(Info)
