@@ -244,7 +244,7 @@ Partial Public Class frmSongEdit
     Private Sub PopulatePlayOrderPieces()
         lstPieces.Items.Clear()
         ' Typed lines under Mono end with a bare line feed.
-        Dim Lyrics = Split(Replace(txtPrimaryLanguageLyrics.Text, vbCrLf, vbLf), vbLf)
+        Dim Lyrics = Split(CrLfLineEnds(txtPrimaryLanguageLyrics.Text), vbCrLf)
         For I = 0 To Lyrics.Count - 1
             If SongTools.IsPieceLabel(Lyrics(I)) Then
                 Dim NewString = Replace(Lyrics(I), "<", "")

@@ -10,17 +10,17 @@ Partial Public Class frmSongEdit
         'to call this, we need to get the cursor position to fix later
 
         Dim NewIndex As Integer
-        ' Lines typed under Mono end with a bare line feed. The lines are split on either ending and
-        ' joined again with vbCrLf, so each bare line feed before a caret moves it on by one.
+        ' Lines typed under Mono end with a bare line feed. Every line end is made vbCrLf, as the
+        ' text is joined again below, so each bare line feed before a caret moves it on by one.
         Dim NewPrimaryStart As Integer
-        NewPrimaryStart = txtPrimaryLanguageLyrics.Text.Substring(0, txtPrimaryLanguageLyrics.SelectionStart).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf).Length
+        NewPrimaryStart = CrLfLineEnds(txtPrimaryLanguageLyrics.Text.Substring(0, txtPrimaryLanguageLyrics.SelectionStart)).Length
         Dim NewAlternateStart As Integer
-        NewAlternateStart = txtAlternateLanguageLyrics.Text.Substring(0, txtAlternateLanguageLyrics.SelectionStart).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf).Length
+        NewAlternateStart = CrLfLineEnds(txtAlternateLanguageLyrics.Text.Substring(0, txtAlternateLanguageLyrics.SelectionStart)).Length
         Dim LineStartIndex As Integer
         LineStartIndex = 0
         Dim SpitTextArray As String()
 
-        SpitTextArray = Split(txtPrimaryLanguageLyrics.Text.Replace(vbCrLf, vbLf), vbLf)
+        SpitTextArray = Split(CrLfLineEnds(txtPrimaryLanguageLyrics.Text), vbCrLf)
 
         Dim tmpString As String
 
@@ -57,7 +57,7 @@ Partial Public Class frmSongEdit
         ' caret.
         NewIndex = 0
         LineStartIndex = 0
-        SpitTextArray = Split(txtAlternateLanguageLyrics.Text.Replace(vbCrLf, vbLf), vbLf)
+        SpitTextArray = Split(CrLfLineEnds(txtAlternateLanguageLyrics.Text), vbCrLf)
 
         For Each tmpString In SpitTextArray
             LineStartIndex += tmpString.Length + 2

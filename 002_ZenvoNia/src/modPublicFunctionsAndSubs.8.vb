@@ -82,16 +82,22 @@ Partial Module modPublicFunctionsAndSubs
     End Function
 
     ''' <summary>
+    ''' Text with every line ending vbCrLf. A multiline TextBox under Mono ends typed lines with a
+    ''' bare line feed; text set by the program keeps vbCrLf.
+    ''' </summary>
+    Friend Function CrLfLineEnds(ByVal PassedText As String) As String
+        Return ("" & PassedText).Replace(vbCrLf, vbLf).Replace(vbLf, vbCrLf)
+    End Function
+
+    ''' <summary>
     ''' Lines before the first label are skipped, and each piece runs from its label up to the line
     ''' before the next label.
     ''' </summary>
     Friend Function ParseTypedLyrics(ByVal PassedLyrics As String, ByVal PassedAltLangLyrics As String, ByRef ErrorFlag As Boolean, Optional ByVal PassedChords As String = "") As List(Of clsSongPiece)
         ErrorFlag = False
-        ' A multiline TextBox under Mono ends typed lines with a bare line feed, so every line end
-        ' is made vbCrLf before the lines are split.
-        PassedLyrics = Replace(Replace(PassedLyrics, vbCrLf, vbLf), vbLf, vbCrLf)
-        PassedAltLangLyrics = Replace(Replace(PassedAltLangLyrics, vbCrLf, vbLf), vbLf, vbCrLf)
-        PassedChords = Replace(Replace(PassedChords, vbCrLf, vbLf), vbLf, vbCrLf)
+        PassedLyrics = CrLfLineEnds(PassedLyrics)
+        PassedAltLangLyrics = CrLfLineEnds(PassedAltLangLyrics)
+        PassedChords = CrLfLineEnds(PassedChords)
         Dim TilReturnList As New List(Of clsSongPiece)
 
         Dim i As Integer = 0
