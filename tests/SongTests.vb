@@ -179,8 +179,7 @@ Public Class SongTests
 
     <Fact>
     Public Sub ImportRefusesAnUnreadableFileAndATitleAlreadyInTheLibrary()
-        Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
-        IO.Directory.CreateDirectory(Dir)
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)).FullName
         File.WriteAllText(Path.Combine(Dir, "broken.xml"), "<song><title>Broken")
         File.WriteAllText(Path.Combine(Dir, "same.xml"), "<song><title>Fixture song</title><lyrics>[V1]" & vbLf & " other words</lyrics></song>")
         Dim Before = SongsInDatabase().Count
@@ -263,8 +262,7 @@ Public Class SongTests
     <Fact>
     Public Sub SongBrowserFiltersAddsToCueAndExportsResults()
         AddSongThroughEditor("Browser song", "<Verse 1>" & vbCrLf & "uniquebrowserword here")
-        Dim Dir = Path.Combine(Path.GetTempPath(), "songbrowser" & Now.Ticks)
-        IO.Directory.CreateDirectory(Dir)
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songbrowser" & Now.Ticks)).FullName
         Messages.Clear()
         Ui(Sub()
                Click(Main, "mnuSongBrowser")
@@ -314,8 +312,7 @@ Public Class SongTests
 
     <Fact>
     Public Sub SongsExportToTextOpenSongAndOpenLyricsAndImportBack()
-        Dim Dir = Path.Combine(Path.GetTempPath(), "songexport" & Now.Ticks)
-        IO.Directory.CreateDirectory(Dir)
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songexport" & Now.Ticks)).FullName
         Dim Title = "Roundtrip " & Now.Ticks
         AddSongThroughEditor(Title, "<Verse 1>" & vbCrLf & "round line one" & vbCrLf & vbCrLf & "<Chorus>" & vbCrLf & "round chorus")
         Messages.Clear()
@@ -357,8 +354,7 @@ Public Class SongTests
 
     <Fact>
     Public Sub SongsImportFromCcliTextPastedTextAndPtf()
-        Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
-        IO.Directory.CreateDirectory(Dir)
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)).FullName
         Dim Id = Now.Ticks
         File.WriteAllText(Path.Combine(Dir, "ccli.txt"), "Ccli song " & Id & vbCrLf & vbCrLf & "Verse 1" & vbCrLf & "ccli words" & vbCrLf & vbCrLf & "CCLI Song # 12345" & vbCrLf & "For use solely with the SongSelect Terms of Use.")
         Dim Ptf = Path.Combine(Dir, "Ptf song " & Id & ".ptf")
@@ -379,8 +375,7 @@ Public Class SongTests
 
     <Fact>
     Public Sub SongsImportFromAnotherSongFile()
-        Dim Dir = Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)
-        IO.Directory.CreateDirectory(Dir)
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)).FullName
         Dim Id = Now.Ticks
         AddSongThroughEditor("Ptf song " & Id, "<Verse 1>" & vbCrLf & "ptf words")
         ' A copy of the library is another song file; the song deleted since is imported back from it.
@@ -483,8 +478,7 @@ Public Class SongTests
     <Fact>
     Public Sub BackupRestoreAndCompactKeepTheSongs()
         AddSongThroughEditor("Backed up song", "<Verse 1>" & vbCrLf & "kept")
-        Dim Dir = Path.Combine(Path.GetTempPath(), "songbackup" & Now.Ticks)
-        IO.Directory.CreateDirectory(Dir)
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songbackup" & Now.Ticks)).FullName
         Ui(Sub()
                AnswerFileDialog(Dir)
                Click(Main, "mnuBackupSongFile")
