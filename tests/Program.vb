@@ -1,10 +1,11 @@
 Imports System.Threading
 Imports Xunit.Runners
 
-' Runs the tests of the class named as the argument, one at a time, and prints "N passed, N failed". The tests run
-' in this program rather than under a test host, so ZenvoNia's AppPath (the folder of the running
-' program) is this folder, where the build copies ZenvoNia's files. Without an argument each test
-' class runs in a program of its own (RunEachClass).
+' Runs the tests of the class named as the first argument, one at a time, but for the test methods
+' named after it, and prints "N passed, N failed". The tests run in this program rather than under
+' a test host, so ZenvoNia's AppPath (the folder of the running program) is this folder, where the
+' build copies ZenvoNia's files. Without an argument each test class runs in a program of its own
+' (RunEachClass).
 Public Module Program
 
     Public Function Main(ByVal Args() As String) As Integer
@@ -22,6 +23,7 @@ Public Module Program
                                             End Sub
             Runner.OnTestSkipped = Sub(info) Console.WriteLine("SKIP " & info.TestDisplayName & ": " & info.SkipReason)
             Runner.OnExecutionComplete = Sub(info) Done.Set()
+            Runner.TestCaseFilter = Function(t) Not Args.Skip(1).Contains(t.TestMethod.Method.Name)
             Runner.Start("Tests." & Args(0), parallel:=False)
             Done.WaitOne()
             While Runner.Status <> AssemblyRunnerStatus.Idle
@@ -38,37 +40,38 @@ Public Module Program
     ''' Each test class in a program of its own, so that one class's ZenvoNia starts afresh. Mono and
     ''' libgdiplus have been seen to crash natively or hang now and then: a class that ends without
     ''' its result line, or runs over two minutes (a class takes under one), is run up to seven more
-    ''' times. (A text box's scroll on the UI thread waits for an X event that a feed thread's
-    ''' Application.DoEvents can take first; a new cue tab has hung so three tries running.)
+    ''' times, for the tests that gave no result yet. (A text box's scroll on the UI thread waits for
+    ''' an X event that a feed thread's Application.DoEvents can take first; a new cue tab has hung so
+    ''' three tries running.)
     ''' </summary>
     Private Function RunEachClass() As Integer
         Dim Passed, Failed As Integer
         Dim Classes = GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), True)))
         For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
-            Dim Result As Text.RegularExpressions.Match = Nothing
+            Dim Finished = False
+            Dim Done As New List(Of String)
             For Attempt = 1 To 8
-                Dim Info As New ProcessStartInfo("mono", "--debug """ & GetType(Program).Assembly.Location & """ " & TestClass) With {.UseShellExecute = False, .RedirectStandardOutput = True}
+                Dim Info As New ProcessStartInfo("mono", "--debug """ & GetType(Program).Assembly.Location & """ " & TestClass & " " & String.Join(" ", Done)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
                 Info.EnvironmentVariables("MONO_DEBUG") = "no-gdb-backtrace"
                 Using Child = Process.Start(Info)
                     AddHandler Child.OutputDataReceived, Sub(s, e)
                                                              If e.Data Is Nothing Then Exit Sub
                                                              Console.WriteLine(e.Data)
-                                                             Dim Line = Text.RegularExpressions.Regex.Match(e.Data, "^(\d+) passed, (\d+) failed$")
-                                                             If Line.Success Then Result = Line
+                                                             Dim Test = Text.RegularExpressions.Regex.Match(e.Data, "^(PASS|FAIL) Tests\.\w+\.(\w+)")
+                                                             If Test.Success Then
+                                                                 Done.Add(Test.Groups(2).Value)
+                                                                 If Test.Groups(1).Value = "PASS" Then Passed += 1 Else Failed += 1
+                                                             End If
+                                                             If Text.RegularExpressions.Regex.IsMatch(e.Data, "^\d+ passed, \d+ failed$") Then Finished = True
                                                          End Sub
                     Child.BeginOutputReadLine()
                     If Not Child.WaitForExit(120000) Then Child.Kill()
                     Child.WaitForExit()
                 End Using
-                If Result IsNot Nothing Then Exit For
+                If Finished Then Exit For
                 Console.WriteLine("(" & TestClass & " ended without a result; try " & Attempt + 1 & ")")
             Next
-            If Result Is Nothing Then
-                Failed += 1
-            Else
-                Passed += CInt(Result.Groups(1).Value)
-                Failed += CInt(Result.Groups(2).Value)
-            End If
+            If Not Finished Then Failed += 1
         Next
         Console.WriteLine(Passed & " passed, " & Failed & " failed")
         Return If(Failed = 0 AndAlso Passed > 0, 0, 1)
