@@ -7,11 +7,14 @@ Imports ZenvoNia
 ' shows is read back from its own buffer (frmStill.bmBuffer) or mini view.
 Public Class FeedTests
 
-    ''' <summary>Pixels of a picture, on a grid of 4, that differ from its top left one.</summary>
+    ''' <summary>
+    ''' Pixels of a picture, on a grid of 4, that differ from its top left one. The outermost pixels
+    ''' are left out: a picture scaled onto the feed blends its edge with what was shown before.
+    ''' </summary>
     Private Shared Function Marked(ByVal Picture As Bitmap) As Integer
-        Dim Corner = Picture.GetPixel(0, 0).ToArgb()
-        For X = 0 To Picture.Width - 1 Step 4
-            For Y = 0 To Picture.Height - 1 Step 4
+        Dim Corner = Picture.GetPixel(4, 4).ToArgb()
+        For X = 4 To Picture.Width - 1 Step 4
+            For Y = 4 To Picture.Height - 1 Step 4
                 If Picture.GetPixel(X, Y).ToArgb() <> Corner Then Marked += 1
             Next
         Next
@@ -121,7 +124,11 @@ Public Class FeedTests
                ZenvoNia.My.Settings.AlarmTime = TimeOfDay.ToShortTimeString
                ZenvoNia.My.Settings.AlarmEnabled = True
            End Sub)
-        Thread.Sleep(1500)
+        ' The timer checks the alarm each second; just after a start the logo has taken over two seconds to show.
+        Dim Until = Now.AddSeconds(10)
+        Do
+            Thread.Sleep(100)
+        Loop Until Now > Until OrElse Shown(Main).GetPixel(10, 10).ToArgb() <> Color.Black.ToArgb()
         ZenvoNia.My.Settings.AlarmEnabled = False
         Assert.True(Ui(Function() Main.lblFeed1Alarm.Visible))
         Assert.NotEqual(Color.Black.ToArgb(), Shown(Main).GetPixel(10, 10).ToArgb())
