@@ -125,10 +125,10 @@ Public Class FeedTests
                ZenvoNia.My.Settings.AlarmEnabled = True
            End Sub)
         ' The timer checks the alarm each second; just after a start the logo has taken over two seconds to show.
-        Dim Until = Now.AddSeconds(10)
-        Do
+        For Wait = 1 To 100
             Thread.Sleep(100)
-        Loop Until Now > Until OrElse Shown(Main).GetPixel(10, 10).ToArgb() <> Color.Black.ToArgb()
+            If Ui(Function() Main.lblFeed1Alarm.Visible) AndAlso Shown(Main).GetPixel(10, 10).ToArgb() <> Color.Black.ToArgb() Then Exit For
+        Next
         ZenvoNia.My.Settings.AlarmEnabled = False
         Assert.True(Ui(Function() Main.lblFeed1Alarm.Visible))
         Assert.NotEqual(Color.Black.ToArgb(), Shown(Main).GetPixel(10, 10).ToArgb())
