@@ -40,12 +40,13 @@ Public Module Program
     ''' Each test class in a program of its own, so that one class's ZenvoNia starts afresh. Mono and
     ''' libgdiplus have been seen to crash natively or hang now and then: a class that ends without
     ''' its result line, or runs over two minutes (a class takes under one), is run up to seven more
-    ''' times, for the tests that gave no result yet. (A text box's scroll on the UI thread waits for
-    ''' an X event that a feed thread's Application.DoEvents can take first; a new cue tab has hung so
-    ''' three tries running.)
+    ''' times, for the tests that gave no result yet, and the tests of a class that gave none at all are
+    ''' named before the last line. (A text box's scroll on the UI thread waits for an X event that a
+    ''' feed thread's Application.DoEvents can take first.)
     ''' </summary>
     Private Function RunEachClass() As Integer
         Dim Passed, Failed As Integer
+        Dim NoResult As New List(Of String)
         Dim Classes = GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), True)))
         For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
             Dim Finished = False
@@ -71,8 +72,13 @@ Public Module Program
                 If Finished Then Exit For
                 Console.WriteLine("(" & TestClass & " ended without a result; try " & Attempt + 1 & ")")
             Next
-            If Not Finished Then Failed += 1
+            If Not Finished Then
+                Failed += 1
+                Dim Tests = Classes.First(Function(t) t.Name = TestClass).GetMethods().Where(Function(m) m.IsDefined(GetType(FactAttribute), True))
+                NoResult.Add("(" & TestClass & ": no result for " & String.Join(", ", Tests.Select(Function(m) m.Name).Except(Done)) & ")")
+            End If
         Next
+        NoResult.ForEach(AddressOf Console.WriteLine)
         Console.WriteLine(Passed & " passed, " & Failed & " failed")
         Return If(Failed = 0 AndAlso Passed > 0, 0, 1)
     End Function

@@ -22,7 +22,6 @@ Public Class clsNotes
     ''' called.
     ''' </summary>
     Friend Sub InitializeTextBox(ByVal PassedPanel As Panel, ByVal PassedTop As Integer)
-        PassedPanel.Controls.Add(MyTextBox)
         With MyTextBox
             .Multiline = True
             .BorderStyle = BorderStyle.FixedSingle
@@ -35,6 +34,7 @@ Public Class clsNotes
             .Height = PassedPanel.ClientSize.Height - PassedTop
             .Anchor = AnchorStyles.Top Or AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right
         End With
+        PassedPanel.Controls.Add(MyTextBox)
     End Sub
     Friend Sub SetVisible(ByVal PassedVisible As Boolean)
         MyTextBox.Visible = PassedVisible

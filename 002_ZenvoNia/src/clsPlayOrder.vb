@@ -27,7 +27,6 @@ Public Class clsPlayOrder
 
   Friend Sub Initialize(ByVal PassedPanel As Panel, ByVal PassedTop As Integer, ByVal PassedHeight As Integer, ByVal PassedSongController As clsSongController)
     MySongController = PassedSongController
-    PassedPanel.Controls.Add(MyTextBox)
     With MyTextBox
       .ContextMenuStrip = frmMain.mnuPlayOrder
       .HideSelection = False
@@ -43,6 +42,7 @@ Public Class clsPlayOrder
       .Anchor = AnchorStyles.Bottom Or AnchorStyles.Left Or AnchorStyles.Right Or AnchorStyles.Top
       HighlightPrevNextButtons()
     End With
+    PassedPanel.Controls.Add(MyTextBox)
   End Sub
   Friend Sub PopulateTextBox()
     With MyTextBox
