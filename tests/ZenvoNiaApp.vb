@@ -77,7 +77,11 @@ Public Module ZenvoNiaApp
             CType(Owner, FolderBrowserDialog).SelectedPath = PathToGive
             F.DialogResult = DialogResult.OK
         Else
-            CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox).Text = PathToGive
+            ' The name box is made wide enough for the whole path first: a text box that scrolls to its
+            ' caret waits in Mono's ScrollWindow for an X event that a feed thread can take first.
+            Dim FileNameBox = CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox)
+            FileNameBox.Width = 4000
+            FileNameBox.Text = PathToGive
             CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
         End If
     End Sub
