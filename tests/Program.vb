@@ -41,7 +41,8 @@ Public Module Program
     ''' libgdiplus have been seen to crash natively or hang now and then: a class that ends without
     ''' its result line, or runs over two minutes (a class takes under one), is run up to seven more
     ''' times, for the tests that gave no result yet, and the tests of a class that gave none at all are
-    ''' named before the last line. (A text box's scroll on the UI thread waits for an X event that a
+    ''' named before the last line, with the program's and the tests' frames of the stacks that Mono
+    ''' printed when the last try hung. (A text box's scroll on the UI thread waits for an X event that a
     ''' feed thread's Application.DoEvents can take first.)
     ''' </summary>
     Private Function RunEachClass() As Integer
@@ -51,6 +52,7 @@ Public Module Program
         For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
             Dim Finished = False
             Dim Done As New List(Of String)
+            Dim Frames As New List(Of String)
             For Attempt = 1 To 8
                 Dim Info As New ProcessStartInfo("mono", "--debug """ & GetType(Program).Assembly.Location & """ " & TestClass & " " & String.Join(" ", Done)) With {.UseShellExecute = False, .RedirectStandardOutput = True}
                 Info.EnvironmentVariables("MONO_DEBUG") = "no-gdb-backtrace"
@@ -64,9 +66,15 @@ Public Module Program
                                                                  If Test.Groups(1).Value = "PASS" Then Passed += 1 Else Failed += 1
                                                              End If
                                                              If Text.RegularExpressions.Regex.IsMatch(e.Data, "^\d+ passed, \d+ failed$") Then Finished = True
+                                                             If e.Data.StartsWith("Full thread dump") Then Frames.Clear()
+                                                             If Text.RegularExpressions.Regex.IsMatch(e.Data, "^\s+at (ZenvoNia|Tests)\.") Then Frames.Add(e.Data.Trim())
                                                          End Sub
                     Child.BeginOutputReadLine()
-                    If Not Child.WaitForExit(120000) Then Child.Kill()
+                    If Not Child.WaitForExit(120000) Then
+                        ' Mono prints the stack of each thread on SIGQUIT.
+                        Process.Start("kill", "-QUIT " & Child.Id).WaitForExit()
+                        If Not Child.WaitForExit(5000) Then Child.Kill()
+                    End If
                     Child.WaitForExit()
                 End Using
                 If Finished Then Exit For
@@ -76,6 +84,7 @@ Public Module Program
                 Failed += 1
                 Dim Tests = Classes.First(Function(t) t.Name = TestClass).GetMethods().Where(Function(m) m.IsDefined(GetType(FactAttribute), True))
                 NoResult.Add("(" & TestClass & ": no result for " & String.Join(", ", Tests.Select(Function(m) m.Name).Except(Done)) & ")")
+                NoResult.AddRange(Frames.Take(40))
             End If
         Next
         NoResult.ForEach(AddressOf Console.WriteLine)
