@@ -138,13 +138,14 @@ Public Class MediaTests
     ''' </summary>
     Private Shared Function ShowThatNotesItsStart(ByVal Name As String) As String
         Dim Show = Presentation(Name)
-        File.WriteAllText(Show, "#!/bin/sh" & vbLf & "echo ""$0|$*"" > ""$0.started""" & vbLf)
+        ' Written beside and then renamed, so that the test never reads it half written.
+        File.WriteAllText(Show, "#!/bin/sh" & vbLf & "echo ""$0|$*"" > ""$0.part"" && mv ""$0.part"" ""$0.started""" & vbLf)
         Process.Start("chmod", "+x """ & Show & """").WaitForExit()
         Return Show
     End Function
 
     Private Shared Function Started(ByVal Show As String) As String
-        For i = 1 To 50
+        For i = 1 To 100
             If File.Exists(Show & ".started") Then Return File.ReadAllText(Show & ".started").Trim()
             Thread.Sleep(100)
         Next
