@@ -171,6 +171,11 @@ Public Class MediaTests
                    Main.PowerPointAddOrShow(Show)
                End Sub)
             Assert.Equal(Show & "|/s", Started(Show))
+            ' The feed's own worker takes it off the top, and may not have started on that yet.
+            For i = 1 To 100
+                If Not Ui(Function() Main.Feed1.frmStill.TopMost) Then Exit For
+                Thread.Sleep(100)
+            Next
             Assert.False(Ui(Function() Main.Feed1.frmStill.TopMost))
             Assert.Equal(1, CInt(ZenvoNia.My.MySettings.Default.PPTDefaultFeedToTurnOff))
             Assert.True(Ui(Function() Main.Enabled))
