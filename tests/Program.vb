@@ -48,8 +48,9 @@ Public Module Program
     Private Function RunEachClass() As Integer
         Dim Passed, Failed As Integer
         Dim NoResult As New List(Of String)
-        Dim Classes = GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(Function(m) m.IsDefined(GetType(FactAttribute), True)))
-        For Each TestClass In Classes.Select(Function(t) t.Name).OrderBy(Function(n) n)
+        Dim IsTest = Function(m As Reflection.MethodInfo) m.IsDefined(GetType(FactAttribute), True)
+        For Each TestType In GetType(Program).Assembly.GetTypes().Where(Function(t) t.GetMethods().Any(IsTest)).OrderBy(Function(t) t.Name)
+            Dim TestClass = TestType.Name
             Dim Finished = False
             Dim Done As New List(Of String)
             Dim Frames As New List(Of String)
@@ -82,8 +83,7 @@ Public Module Program
             Next
             If Not Finished Then
                 Failed += 1
-                Dim Tests = Classes.First(Function(t) t.Name = TestClass).GetMethods().Where(Function(m) m.IsDefined(GetType(FactAttribute), True))
-                NoResult.Add("(" & TestClass & ": no result for " & String.Join(", ", Tests.Select(Function(m) m.Name).Except(Done)) & ")")
+                NoResult.Add("(" & TestClass & ": no result for " & String.Join(", ", TestType.GetMethods().Where(IsTest).Select(Function(m) m.Name).Except(Done)) & ")")
                 NoResult.AddRange(Frames.Take(40))
             End If
         Next
