@@ -125,10 +125,7 @@ Public Class FeedTests
                ZenvoNia.My.Settings.AlarmEnabled = True
            End Sub)
         ' The timer checks the alarm each second; just after a start the logo has taken over two seconds to show.
-        For Wait = 1 To 100
-            Thread.Sleep(100)
-            If Ui(Function() Main.lblFeed1Alarm.Visible) AndAlso Shown(Main).GetPixel(10, 10).ToArgb() <> Color.Black.ToArgb() Then Exit For
-        Next
+        WaitUntil(Function() Ui(Function() Main.lblFeed1Alarm.Visible) AndAlso Shown(Main).GetPixel(10, 10).ToArgb() <> Color.Black.ToArgb(), 100)
         ZenvoNia.My.Settings.AlarmEnabled = False
         Assert.True(Ui(Function() Main.lblFeed1Alarm.Visible))
         Assert.NotEqual(Color.Black.ToArgb(), Shown(Main).GetPixel(10, 10).ToArgb())
@@ -374,10 +371,7 @@ Public Class FeedTests
         Assert.Equal("Timer:  00:00:02", TimerText())
         Assert.False(Ui(Function() Main.lblFeed1Alarm.Visible))
         Ui(Sub() Click(Main, "mnuTimerStart"))
-        For Wait = 1 To 40
-            If Ui(Function() Main.lblFeed1Alarm.Visible) Then Exit For
-            Thread.Sleep(100)
-        Next
+        WaitUntil(Function() Ui(Function() Main.lblFeed1Alarm.Visible), 40)
         Assert.True(Ui(Function() Main.lblFeed1Alarm.Visible))
         Assert.Equal("Timer:  00:00:00", TimerText())
         Ui(Sub()

@@ -172,10 +172,7 @@ Public Class MediaTests
                End Sub)
             Assert.Equal(Show & "|/s", Started(Show))
             ' The feed's own worker takes it off the top, and may not have started on that yet.
-            For i = 1 To 100
-                If Not Ui(Function() Main.Feed1.frmStill.TopMost) Then Exit For
-                Thread.Sleep(100)
-            Next
+            WaitUntil(Function() Not Ui(Function() Main.Feed1.frmStill.TopMost), 100)
             Assert.False(Ui(Function() Main.Feed1.frmStill.TopMost))
             Assert.Equal(1, CInt(ZenvoNia.My.MySettings.Default.PPTDefaultFeedToTurnOff))
             Assert.True(Ui(Function() Main.Enabled))
@@ -183,10 +180,7 @@ Public Class MediaTests
             Answers.Remove("frmPPTOptions")
             Ui(Sub() Main.Timer1.Enabled = True)
         End Try
-        For i = 1 To 300
-            If Ui(Function() Main.Feed1.frmStill.TopMost) Then Exit For
-            Thread.Sleep(100)
-        Next
+        WaitUntil(Function() Ui(Function() Main.Feed1.frmStill.TopMost), 300)
         Assert.True(Ui(Function() Main.Feed1.frmStill.TopMost))
         Assert.False(PowerPointFeedDisabled)
     End Sub

@@ -58,10 +58,7 @@ Public Class OwnClassesTests
                Assert.True(Feed1.frmMessage.Visible)
                FeedControllerAux.EndMessage(New List(Of clsProjector) From {Feed1})
            End Sub)
-        For i = 1 To 50
-            If Not Ui(Function() Feed1.frmMessage.Visible) Then Exit For
-            Threading.Thread.Sleep(100)
-        Next
+        WaitUntil(Function() Not Ui(Function() Feed1.frmMessage.Visible), 50)
         Ui(Sub()
                Assert.False(Feed1.frmMessage.Visible)
                ZenvoNia.My.MySettings.Default.AlarmCurrentAction = "Do nothing"

@@ -64,6 +64,14 @@ Public Module ZenvoNiaApp
         T.Start()
     End Sub
 
+    ''' <summary>Waits a tenth of a second at a time, up to the given number of tenths, for the condition to hold.</summary>
+    Public Sub WaitUntil(ByVal Condition As Func(Of Boolean), ByVal Tenths As Integer)
+        For Tenth = 1 To Tenths
+            If Condition() Then Exit Sub
+            Thread.Sleep(100)
+        Next
+    End Sub
+
     ''' <summary>Answers the next file or folder dialog (Mono's DialogForm) with the given path.</summary>
     Public Sub AnswerFileDialog(ByVal PathToGive As String)
         Answers("DialogForm") = Sub(f) AnswerDialogForm(f, PathToGive)
