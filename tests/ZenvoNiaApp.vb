@@ -81,17 +81,15 @@ Public Module ZenvoNiaApp
     Public Sub AnswerDialogForm(ByVal F As Form, ByVal PathToGive As String)
         Const Flags = Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic
         Dim Owner = F.GetType().GetField("owner", Flags).GetValue(F)
+        ' The path goes to the dialog itself, not into its name box: the box selects its text, and a
+        ' text box that scrolls to its caret waits in Mono's ScrollWindow for an X event that a feed
+        ' thread can take first.
         If TypeOf Owner Is FolderBrowserDialog Then
             CType(Owner, FolderBrowserDialog).SelectedPath = PathToGive
-            F.DialogResult = DialogResult.OK
         Else
-            ' The name box is made wide enough for the whole path first: a text box that scrolls to its
-            ' caret waits in Mono's ScrollWindow for an X event that a feed thread can take first.
-            Dim FileNameBox = CType(GetType(FileDialog).GetField("fileNameComboBox", Flags).GetValue(Owner), ComboBox)
-            FileNameBox.Width = 4000
-            FileNameBox.Text = PathToGive
-            CType(GetType(FileDialog).GetField("openSaveButton", Flags).GetValue(Owner), Button).PerformClick()
+            CType(Owner, FileDialog).FileName = PathToGive
         End If
+        F.DialogResult = DialogResult.OK
     End Sub
 
     ''' <summary>
