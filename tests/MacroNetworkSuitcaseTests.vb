@@ -196,10 +196,7 @@ Public Class MacroNetworkSuitcaseTests
             Ui(Sub() ZenvoNia.My.MySettings.Default.DataPath = Folder)
             Ui(Sub() Click(Main, "mnuViewSharedLocations"))
             ' The window is not modal: it is answered on a later tick.
-            For Waited = 0 To 50
-                If Ui(Function() Status) <> "" Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
+            WaitUntil(Function() Ui(Function() Status) <> "", 51)
             Assert.Equal(Folder, Shown)
             Assert.Equal("Data folder status: Relocated", Status)
         Finally
@@ -245,10 +242,7 @@ Public Class MacroNetworkSuitcaseTests
                                                  End Sub
         Try
             Ui(Sub() Click(Main, "mnuNetworkRemoteControlStartSlaveMode"))
-            For Waited = 0 To 50
-                If Ui(Function() Main.Feed1.CurrentTaskText) = Text Then Exit For
-                Threading.Thread.Sleep(100)
-            Next
+            WaitUntil(Function() Ui(Function() Main.Feed1.CurrentTaskText) = Text, 51)
             Assert.Equal(Text, Ui(Function() Main.Feed1.CurrentTaskText))
             Assert.True(Ui(Function() Main.Feed1.NetworkSlaveInProgress))
         Finally

@@ -145,11 +145,8 @@ Public Class MediaTests
     End Function
 
     Private Shared Function Started(ByVal Show As String) As String
-        For i = 1 To 100
-            If File.Exists(Show & ".started") Then Return File.ReadAllText(Show & ".started").Trim()
-            Thread.Sleep(100)
-        Next
-        Return ""
+        WaitUntil(Function() File.Exists(Show & ".started"), 100)
+        Return If(File.Exists(Show & ".started"), File.ReadAllText(Show & ".started").Trim(), "")
     End Function
 
     <Fact>
