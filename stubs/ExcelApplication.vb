@@ -1,7 +1,8 @@
 ' Stand-in for Microsoft Excel's automation object ("Excel.Application"), which the song browser's
 ' export makes through CreateObject. There is no COM here: Mono's CreateObject makes the class whose
 ' ProgId fits. It keeps the workbooks, sheets and cells it is given, and SaveAs writes the sheet's
-' cells to the named file as text rows (one line a row, cells separated by tabs).
+' cells to the named file as text rows (one line a row, cells separated by tabs), adding Excel's
+' default extension (.xls) to a name that has none, as Excel does.
 Imports System.IO
 Imports System.Runtime.InteropServices
 
@@ -82,6 +83,7 @@ Namespace Global.ExcelStandIn
 
         ''' <summary>Writes rows 1 to the last used row, each with columns 1 to the last used column.</summary>
         Public Sub SaveAs(ByVal FileName As String)
+            If Path.GetExtension(FileName) = "" Then FileName &= ".xls"
             Dim LastRow As Integer = 0, LastColumn As Integer = 0
             For Each Cell As Point In Values.Keys
                 LastRow = Math.Max(LastRow, Cell.Y)

@@ -287,7 +287,7 @@ Public Class SongTests
                End With
            End Sub)
         Assert.Contains("Browser song", File.ReadAllText(Path.Combine(Dir, "results.txt")))
-        Assert.Contains("Browser song", File.ReadAllText(Directory.GetFiles(Dir).Single(Function(f) Not f.EndsWith(".txt"))))
+        Assert.Contains("Browser song", File.ReadAllText(Path.Combine(Dir, "results.xls")))
         Assert.Equal(2, Messages.Where(Function(m) m = "OK Success").Count())
     End Sub
 
@@ -350,6 +350,21 @@ Public Class SongTests
             Answers.Remove("frmPrompt")
             Ui(Sub() Click(Ed, "cmdOK"))
         End Try
+    End Sub
+
+    <Fact>
+    Public Sub OpenSongAndOpenLyricsExportsKeepLyricLinesWholeAndDateTheChange()
+        Dim Song = NewSong("Exported lines", "export line one" & vbCrLf & "export line two")
+        Ui(Sub()
+               Using Export As New frmTextExport
+                   Assert.Contains(vbCrLf & " export line two" & vbCrLf, Export.ExportStringOpenSong(Song, False, False))
+                   Dim Lyrics = Export.ExportStringOpenLyrics(Song, False, False)
+                   Assert.Contains(vbCrLf & "        export line two<br/>", Lyrics)
+                   Dim Doc As New System.Xml.XmlDocument
+                   Doc.LoadXml(Lyrics)
+                   Assert.InRange((DateTimeOffset.Now - System.Xml.XmlConvert.ToDateTimeOffset(Doc.DocumentElement.GetAttribute("modifiedDate"))).TotalMinutes, -1, 1)
+               End Using
+           End Sub)
     End Sub
 
     <Fact>

@@ -321,7 +321,7 @@ Partial Class frmSongBrowser
         '
         Me.clbColumns.CheckOnClick = True
         Me.clbColumns.FormattingEnabled = True
-        Me.clbColumns.Items.AddRange(New Object() {"Title", "Author", "Publisher", "Category", "Key", "HymnalNumber", "Firstline", "Copyright", "Notes", "Custom1", "Custom2"})
+        Me.clbColumns.Items.AddRange(New Object() {"Title", "Author", "Publisher", "Category", "Key", "HymnalNumber", "FirstLine", "Copyright", "Notes", "Custom1", "Custom2"})
         Me.clbColumns.Location = New System.Drawing.Point(64, 45)
         Me.clbColumns.Name = "clbColumns"
         Me.clbColumns.Size = New System.Drawing.Size(193, 184)

@@ -188,7 +188,7 @@ Public Class frmSongBrowser
                 Else
                     MySongList.Sort(clsSongTools.SortKeyDescending())
                 End If
-            Case "Number"
+            Case "HymnalNumber"
                 If LCase(P(1)) = "ascending" Then
                     MySongList.Sort(clsSongTools.SortHymnalNumberAscending())
                 Else

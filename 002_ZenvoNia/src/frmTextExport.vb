@@ -277,7 +277,7 @@ Public Class frmTextExport
             RetVal = "<song xmlns=""http://openlyrics.info/namespace/2009/song""" & vbCrLf & "      version=""0.8""" & vbCrLf
             RetVal = RetVal & "      createdIn=""" & Application.ProductName & " " & Application.ProductVersion & """" & vbCrLf
             RetVal = RetVal & "      modifiedIn=""" & Application.ProductName & " " & Application.ProductVersion & """" & vbCrLf
-            RetVal = RetVal & "      modifiedDate=""" & Date.UtcNow.ToString("yyyy-MM-ddTHH:mm:ss") & TimeZone.CurrentTimeZone.GetUtcOffset(Now).Hours.ToString("00") & ":00"">"
+            RetVal = RetVal & "      modifiedDate=""" & Date.Now.ToString("yyyy-MM-ddTHH:mm:sszzz") & """>"
 
             '//Start with the properties tag
             RetVal = RetVal + vbCrLf & "  <properties>"
@@ -354,7 +354,7 @@ Public Class frmTextExport
                 PieceText = Piece.PieceText
 
                 '//Build the lines in this piece of lyrics
-                LyricsLines = PieceText.Split(vbCrLf).ToList
+                LyricsLines = Split(PieceText, vbCrLf).ToList
 
                 '//If we are including chords then try to add them
                 If PassedIncludeChords Then
@@ -366,7 +366,7 @@ Public Class frmTextExport
                         PieceNotes = Piece.Notes
 
                         '//Build the lines in this piece of chords
-                        ChordLines = PieceNotes.Split(vbCrLf).ToList
+                        ChordLines = Split(PieceNotes, vbCrLf).ToList
                     Else
                         '//Clear the chords
                         ChordLines.Clear()
@@ -417,7 +417,7 @@ Public Class frmTextExport
 
         '//Remove any cr/lfs just in case
         PassedLyricsLine = PassedLyricsLine.Replace(vbCrLf, "")
-        ' CR and LF are each removed on their own, so a stray CR or LF left on a line by the split
+        ' CR and LF are each removed on their own, so a stray CR or LF left on a line
         ' is stripped before columns are counted. A leftover character would shift every chord by
         ' one column.
         PassedChordLine = PassedChordLine.Replace(vbCrLf, "")
@@ -597,7 +597,7 @@ Public Class frmTextExport
                 Dim PieceText As String = Piece.PieceText
 
                 '//Build the lines of OpenSong lyrics in this lyrics piece
-                LyricsLines = PieceText.Split(vbCrLf).ToList
+                LyricsLines = Split(PieceText, vbCrLf).ToList
 
                 '//If we are including chords then try to add them
                 If PassedIncludeChords Then
@@ -609,7 +609,7 @@ Public Class frmTextExport
                         Dim PieceNotes As String = Piece.Notes
 
                         '//Build the lines in this piece of chords
-                        ChordLines = PieceNotes.Split(vbCrLf).ToList
+                        ChordLines = Split(PieceNotes, vbCrLf).ToList
 
                     Else
                         '//Clear the chords
