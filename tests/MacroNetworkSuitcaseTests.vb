@@ -25,12 +25,11 @@ Public Class MacroNetworkSuitcaseTests
     End Sub
 
     <Fact>
-    Public Sub MacroRecordingIsRefusedInDemoModeAndAMacroIsAddedToTheCue()
+    Public Sub MacroRecordingIsRefusedInDemoModeAndAMacroIsRecordedAndAddedToTheCue()
         Dim Main = MainForm()
-        Dim MacroFile = Ui(Function() GetMacroFolder()) & "Logo macro " & Guid.NewGuid.ToString("N") & ".mro"
+        Dim MacroFile = Ui(Function() GetMacroFolder()) & "Background macro " & Guid.NewGuid.ToString("N") & ".mro"
         ' Mono's file dialog takes "/" paths.
         Dim MacroPath = MacroFile.Replace("\", "/")
-        Directory.CreateDirectory(Path.GetDirectoryName(MacroFile))
         Messages.Clear()
         ' Single-monitor demonstration mode refuses to record.
         Ui(Sub()
@@ -39,7 +38,16 @@ Public Class MacroNetworkSuitcaseTests
            End Sub)
         Assert.Equal(1, Messages.Count)
         Assert.False(Ui(Function() Cue().MacroRecording))
-        File.WriteAllText(MacroFile, "Show logo~1000~~~~~")
+        ' Recorded without it, and saved into the installed macro folder when done.
+        AnswerFileDialog(MacroPath)
+        Ui(Sub()
+               PreviewEverythingMode = False
+               Click(Main, "mnuMacroRecord")
+               Click(Main, "cmdFadeToBackground")
+               Click(Cue().MyMacroRecordingForm, "cmdDone")
+               PreviewEverythingMode = True
+           End Sub)
+        Assert.True(File.Exists(MacroFile), "macro saved")
 
         ' Added to the cue list as a macro item holding the macro text.
         ClearCue()
@@ -47,7 +55,7 @@ Public Class MacroNetworkSuitcaseTests
         Ui(Sub() Click(Main, "mnuCueListAddMacro"))
         Answers.Remove("DialogForm")
         Assert.Equal("Macro", Ui(Function() Cue().CueList(0).ItemType))
-        Assert.StartsWith("Show logo~", Ui(Function() Cue().CueList(0).ItemData))
+        Assert.StartsWith("Clear to background~", Ui(Function() Cue().CueList(0).ItemData))
         ClearCue()
         File.Delete(MacroFile)
     End Sub
@@ -221,20 +229,8 @@ Public Class MacroNetworkSuitcaseTests
         Dim Main = MainForm()
         Dim CommandFile = Ui(Function() GetNetworkRemoteDatabasePath()) & "Network Remote Feed1.whn"
         Dim Text = "From the master " & Guid.NewGuid.ToString("N")
-        ' The master feed writes the text it shows into its command file.
-        Ui(Sub()
-               Main.Feed1.Settings.NetworkRemoteMasterEnable = True
-               Main.TabMedia.SelectedTab = Main.SpontTextPage
-               Main.txtSpontTextPrimary.Text = Text
-               Main.txtSpontTextSecondary.Text = ""
-               Click(Main, "cmdSpontShowNow")
-               ' Shown with the master off, this is not written.
-               Main.Feed1.Settings.NetworkRemoteMasterEnable = False
-               Main.txtSpontTextPrimary.Text = "Only here"
-               Click(Main, "cmdSpontShowNow")
-           End Sub)
-        Assert.Equal("Only here", Ui(Function() Main.Feed1.CurrentTaskText))
-        ' A slave started on that file (the last one used) reads the command on the main timer and shows it.
+        ' A slave started on the installed file (the last one used) reads it on the main timer.
+        File.Copy(AppDomain.CurrentDomain.BaseDirectory & "Data/Network remote control/Network Remote Feed1.whn", CommandFile, True)
         Ui(Sub() ZenvoNia.My.MySettings.Default.NetworkRemoteSlaveFilename = CommandFile)
         Answers("frmNetworkRemoteSlavePrompt") = Sub(f)
                                                      DirectCast(Member(f, "chkFeed1"), CheckBox).Checked = True
@@ -242,6 +238,24 @@ Public Class MacroNetworkSuitcaseTests
                                                  End Sub
         Try
             Ui(Sub() Click(Main, "mnuNetworkRemoteControlStartSlaveMode"))
+            WaitUntil(Function() Ui(Function() NetworkRemoteSlaveController.TableNew IsNot Nothing), 51)
+            ' The master feed writes its first command into that file, and the slave shows it (one
+            ' machine here: the slave's feed is ticked again for the master's cue list, and the main
+            ' timer, which runs the slave, waits until both texts are shown).
+            Ui(Sub()
+                   Main.Timer1.Enabled = False
+                   Cue().chkFeed1.Enabled = True : Cue().chkFeed1.Checked = True
+                   Main.Feed1.Settings.NetworkRemoteMasterEnable = True
+                   Main.TabMedia.SelectedTab = Main.SpontTextPage
+                   Main.txtSpontTextPrimary.Text = Text
+                   Main.txtSpontTextSecondary.Text = ""
+                   Click(Main, "cmdSpontShowNow")
+                   ' Shown with the master off, this is not written.
+                   Main.Feed1.Settings.NetworkRemoteMasterEnable = False
+                   Main.txtSpontTextPrimary.Text = "Only here"
+                   Click(Main, "cmdSpontShowNow")
+                   Main.Timer1.Enabled = True
+               End Sub)
             WaitUntil(Function() Ui(Function() Main.Feed1.CurrentTaskText) = Text, 51)
             Assert.Equal(Text, Ui(Function() Main.Feed1.CurrentTaskText))
             Assert.True(Ui(Function() Main.Feed1.NetworkSlaveInProgress))

@@ -171,6 +171,7 @@ Public Module ZenvoNiaApp
                 File.Copy(FileName, Target)
             End If
         Next
+        Directory.CreateDirectory(DataFolder & "macros")
         Dim NetworkFolder = Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "/ZenvoNia Edition/Network remote control/"
         Directory.CreateDirectory(NetworkFolder)
         For FeedNumber = 1 To 5

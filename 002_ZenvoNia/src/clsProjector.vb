@@ -278,7 +278,7 @@ Partial Public Class clsProjector
             ' This branch is taken when a background image exists.
             If frmStill.BackgroundImage Is Nothing = False Then
                 ' The file is always written in BMP format, whatever extension the name has.
-                frmStill.BackgroundImage.Save(PassedFilename, System.Drawing.Imaging.ImageFormat.Bmp)
+                frmStill.BackgroundImage.Save(IO.Path.GetFullPath(PassedFilename.Replace("\"c, IO.Path.DirectorySeparatorChar)), System.Drawing.Imaging.ImageFormat.Bmp)
             Else
                 'return a black image if there is no background image
                 Dim tmpGraphics As Graphics
@@ -290,7 +290,7 @@ Partial Public Class clsProjector
                 tmpGraphics.Dispose()
 
 
-                tmpBitmap.Save(PassedFilename, System.Drawing.Imaging.ImageFormat.Bmp)
+                tmpBitmap.Save(IO.Path.GetFullPath(PassedFilename.Replace("\"c, IO.Path.DirectorySeparatorChar)), System.Drawing.Imaging.ImageFormat.Bmp)
                 tmpBitmap.Dispose()
             End If
         Catch ex As Exception

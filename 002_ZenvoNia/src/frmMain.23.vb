@@ -146,14 +146,15 @@ Partial Public Class frmMain
 
                     If Not PassedProcess.MyProcess Is Nothing Then
                         ' Polls every 250 ms on the UI thread. The form does not respond until the
-                        ' launched process has a main window.
-                        Do Until PassedProcess.MyProcess.MainWindowHandle <> 0 OrElse PassedProcess.MyProcess.HasExited
+                        ' launched process has a main window. Mono gives no window handle, so there
+                        ' the wait ends at once and the window is left where it opens.
+                        Do Until PassedProcess.MyProcess.MainWindowHandle <> 0 OrElse PassedProcess.MyProcess.HasExited OrElse Type.GetType("Mono.Runtime") IsNot Nothing
                             'need to wait for .MainWindowHandle to return a value or the Move and Show window commands below do weird unexpected things, this can take a short amout of time after the above line in some cases, but normally returns instantaneouly (I think this may happen with heavy apps)
                             'have to put the sleep command here (rather than just waiting 0.5 seconds once at the end of this sub) because some apps seem to react weird if you resize the window before they take focus. E.g. wmp
                             Thread.Sleep(250) 'so that we are not hogging the processor time while we wait
                         Loop
 
-                        If Not SelectedFeed(0) Is Nothing Then 'we sould always have a selected feed because this function should not run if there are no feeds enabled
+                        If Not SelectedFeed(0) Is Nothing AndAlso PassedProcess.MyProcess.MainWindowHandle <> 0 Then 'we sould always have a selected feed because this function should not run if there are no feeds enabled
                             Select Case PassedProcess.RunWindowMode
                                 Case clsProcess.WindowMode.Maximized
                                     MoveWindow(PassedProcess.MyProcess.MainWindowHandle, SelectedFeed(0).frmStill.Location.X, SelectedFeed(0).frmStill.Location.Y, SelectedFeed(0).frmStill.Width, SelectedFeed(0).frmStill.Height, 0)
@@ -171,7 +172,7 @@ Partial Public Class frmMain
                             End Select
                         End If
 
-                        ' Runs after the window is placed, and also when no feed was found.
+                        ' Runs after the window is placed, and also when no feed or no window handle was found.
                         FeedControllerAux.ClearToTransparant(SelectedFeed)
                     End If
                     ' Titles are what later close and duplicate checks match on, so the list entry

@@ -14,7 +14,7 @@ CREATE TABLE songs.UsageTracking (ID INTEGER PRIMARY KEY AUTOINCREMENT, UseDate 
 
 ATTACH 'Network remote control/Network Remote Feed1.whn' AS remote;
 CREATE TABLE remote.Command (CommandID INTEGER PRIMARY KEY, CommandData TEXT);
-INSERT INTO remote.Command VALUES (0, 'No command');
+INSERT INTO remote.Command VALUES (-1, 'No command');
 
 -- Rows 0 and 1 are not verses. Each book gets 3 chapters of 5 verses of placeholder text.
 ATTACH 'Bible versions/King James' AS bible;
