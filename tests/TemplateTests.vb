@@ -218,6 +218,41 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
+    Public Sub BackgroundPictureChosenInTheEditorIsShownInThePreview()
+        Dim Main = MainForm()
+        Dim Picture = Path.Combine(Path.GetTempPath(), "Use" & Guid.NewGuid.ToString("N") & ".png")
+        Using B As New Drawing.Bitmap(8, 6)
+            Drawing.Graphics.FromImage(B).Clear(Drawing.Color.Red)
+            B.Save(Picture)
+        End Using
+        Answers("frmPRJBrowser") = Sub(f)
+                                       CType(f, frmPRJBrowser).SelectedPRJFilename = TemplateFile("Cross in sky.prj")
+                                       Click(f, "cmdOK")
+                                   End Sub
+        AnswerFileDialog(Picture)
+        Try
+            Ui(Sub() Handler(Main, "mnuEditProjectorDisplayTemplates_Click"))
+            Dim Preview = Ui(Function()
+                                 ' Cross in sky uses no picture: one is chosen and "Don't use background pic" cleared.
+                                 Dim Editor = Application.OpenForms.OfType(Of frmPRJEdit).Single
+                                 Editor.optEditExisting.Checked = True
+                                 Click(Editor, "cmdNext")
+                                 Click(Editor, "cmdBackgroundPicVid")
+                                 Editor.chkNoBackground.Checked = False
+                                 Return New Drawing.Bitmap(Editor.picPreview.BackgroundImage)
+                             End Function)
+            ' The picture's red, not the template's navy base colour (the preview is drawn translucent).
+            Dim Pixel = Preview.GetPixel(Preview.Width - 2, Preview.Height \ 2)
+            Assert.True(Pixel.R > 200 And Pixel.B < 50, Pixel.ToString)
+        Finally
+            Answers.Remove("frmPRJBrowser")
+            Answers.Remove("DialogForm")
+            Ui(Sub() Application.OpenForms.OfType(Of frmPRJEdit).ToList.ForEach(Sub(f) f.Dispose()))
+            File.Delete(Picture)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ClosingTheEditorWithChangesAsksBeforeDiscardingThem()
         Dim Main = MainForm()
         Ui(Sub() Handler(Main, "mnuEditProjectorDisplayTemplates_Click"))

@@ -54,12 +54,12 @@ Partial Public Class frmMain
             ' The form is hidden before Show(Me) so that Show is only called on a hidden form,
             ' with this form as owner. The picture list is filled after it is shown.
             frmVJ.Visible = False
-            frmVJ.Show(Me)
-            frmVJ.PopulatePRJSelectPictures()
-            VJModeEnabled = True
             If frmVJ.WindowState = FormWindowState.Minimized Then
                 frmVJ.WindowState = FormWindowState.Normal
             End If
+            frmVJ.Show(Me)
+            frmVJ.PopulatePRJSelectPictures()
+            VJModeEnabled = True
         Else
             MsgBox("Video Jockey mode requires at least one projector feed. See the 'Multiple Monitors Help' help topic for more information about Window's multiple monitor setup.", MsgBoxStyle.Information, "Only one monitor detected")
         End If

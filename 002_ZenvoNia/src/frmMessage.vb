@@ -17,12 +17,13 @@ Public Class frmMessage
 
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        Me.Hide()
+        Me.Close()
     End Sub
 
     Private Sub frmMessage_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
-        ' Only a user close is turned into a hide. Other close reasons still close the form.
-        If e.CloseReason = CloseReason.UserClosing Then
+        ' Only a user close of a modeless message is turned into a hide. Other close reasons, and a
+        ' shown dialog (whose owner Mono enables again only when it is closed), still close it.
+        If e.CloseReason = CloseReason.UserClosing And Not Me.Modal Then
             e.Cancel = True
             Me.Hide()
         End If

@@ -112,6 +112,7 @@ Partial Public Class frmPRJEdit
         With MyPDT
             '--- Page 2 Background ---
             .BackgroundFilename = BackGroundSelection
+            .UseBackgroundImage = Not chkNoBackground.Checked
             ' Colours are stored as OLE colour integers in BGR order: red becomes 255 (&H0000FF)
             ' and blue 16711680 (&HFF0000). SetControls converts them back with FromOle.
             .BackColor = ColorTranslator.ToOle(picBackgroundColor.BackColor)

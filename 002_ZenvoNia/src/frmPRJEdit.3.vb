@@ -146,6 +146,7 @@ Partial Public Class frmPRJEdit
     Private Sub cmdCreateTemplatesManually_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCreateTemplatesManually.Click
         BackGroundSelection = Filenames(0)
         PreviousBackGroundSelection = BackGroundSelection
+        chkNoBackground.Checked = False
         ImportBackgroundIndex = 0
         Me.Text = "Creating projector display template for: " & BackGroundSelection
 
@@ -177,6 +178,7 @@ Partial Public Class frmPRJEdit
             NewPDT = New clsPDT
             FeedControllerAux.OpenPDT(NewPDT, PassedBaseTemplate, False, 0)
             NewPDT.BackgroundFilename = PassedBackground
+            NewPDT.UseBackgroundImage = True
             NewPDT.SaveToPRJ(PassedNewTemplateFilename, True)
         Catch
         End Try
