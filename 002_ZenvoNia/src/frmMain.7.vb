@@ -324,6 +324,19 @@ Partial Public Class frmMain
     End Sub
 
 
+    ''' <summary>
+    ''' The feed threads' message pump. Under Mono every thread that pumps messages reads the events
+    ''' of the one X connection, and a text box, list or scroll bar that scrolls on the UI thread waits
+    ''' in XplatUIX11.ScrollWindow for the expose event of that scroll: a feed thread that pumps then
+    ''' can take it, and the UI thread waits for ever. So a feed thread pumps only while the UI thread
+    ''' waits for messages (Mono's wake_waiting). Where there is no such field, the feeds pump as before.
+    ''' </summary>
+    Private Shared ReadOnly UiThreadWaiting As Reflection.FieldInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("wake_waiting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+
+    Private Shared Sub FeedDoEvents()
+        If UiThreadWaiting Is Nothing OrElse CBool(UiThreadWaiting.GetValue(Nothing)) Then Application.DoEvents()
+    End Sub
+
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
 
         ' Initialization runs only once per worker. Later runs go straight to the task loop.
@@ -435,13 +448,13 @@ Partial Public Class frmMain
             End Select
             ' DoEvents around the 1 ms sleep keeps messages pumped, and the sleep stops an idle
             ' loop from spinning at full speed.
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
 
             Threading.Thread.Sleep(1)
 
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
         Loop While (Feed1.Settings.FeedDetected = True) Or (My.Settings.PrimaryMonitorFeed = "Feed 1")
 
         Feed1.frmTrans.Dispose()
@@ -552,13 +565,13 @@ Partial Public Class frmMain
                     Feed2.DisplayImageToFile(Feed2.CurrentTaskText)
                     Feed2.CurrentTaskType = ""
             End Select
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
 
             Threading.Thread.Sleep(1)
 
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
         Loop While (Feed2.Settings.FeedDetected = True) Or (My.Settings.PrimaryMonitorFeed = "Feed 2")
         Feed2.frmTrans.Dispose()
 
@@ -665,13 +678,13 @@ Partial Public Class frmMain
                     Feed3.DisplayImageToFile(Feed3.CurrentTaskText)
                     Feed3.CurrentTaskType = ""
             End Select
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
 
             Threading.Thread.Sleep(1)
 
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
         Loop While (Feed3.Settings.FeedDetected = True) Or (My.Settings.PrimaryMonitorFeed = "Feed 3")
         Feed3.frmTrans.Dispose()
 

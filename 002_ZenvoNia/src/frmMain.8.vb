@@ -103,11 +103,11 @@ Partial Public Class frmMain
             End Select
             ' DoEvents around a 1 ms sleep keeps messages pumped while the loop polls for the next
             ' task without spinning at full speed.
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
             System.Threading.Thread.Sleep(1)
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
         Loop While feed4.Settings.FeedDetected = True Or My.Settings.PrimaryMonitorFeed = "Feed 4"
         ' The feed's forms and mini-view bitmap are disposed only after the loop has stopped
         ' issuing tasks to them.
@@ -206,11 +206,11 @@ Partial Public Class frmMain
                     feed5.DisplayImageToFile(feed5.CurrentTaskText)
                     feed5.CurrentTaskType = ""
             End Select
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
             System.Threading.Thread.Sleep(1)
-            Application.DoEvents()
-            Application.DoEvents()
+            FeedDoEvents()
+            FeedDoEvents()
         Loop While feed5.Settings.FeedDetected = True Or My.Settings.PrimaryMonitorFeed = "Feed 5"
         feed5.frmTrans.Dispose()
         feed5.frmStill.Dispose()
