@@ -117,7 +117,7 @@ Public Class BibleTests
             Ui(Sub() Main.cboBibleVersionsSource.SelectedIndex = 1)
             Answers.Remove("frmOpenSongImport")
             Assert.Equal("Tiny OpenSong.xml", Ui(Function() Main.cboBibleVersions.SelectedItem.ToString))
-            Assert.Equal({"Genesis", "Psalms"}, Ui(Function() Main.cboFromBook.Items.Cast(Of String).Take(2).ToArray))
+            Assert.Equal({"Genesis", "Psalms"}, Ui(Function() Main.cboFromBook.Items.Cast(Of String).ToArray))
             Ui(Sub() TypeReference(Main, "Gen 1:2-2:1"))
             Assert.Equal({"Genesis 1:2", "Genesis 2:1"}, Verses(Main).Select(Function(v) v.BookTitle & " " & v.ChapterNumber & ":" & v.VerseNumber))
             Assert.Contains("Third.", Verses(Main)(1).VerseText)
@@ -211,7 +211,8 @@ Public Class BibleTests
         Dim Main = BibleTab()
         Ui(Sub()
                Handler(Main, "cmdBibleCopyPaste_Click")
-               Main.txtBibleCopyPaste.Text = "Mark 1:1" & vbCrLf & "The beginning of the gospel."
+               ' Typed with Enter: Mono's text box ends the line with a bare line feed.
+               Main.txtBibleCopyPaste.Text = "Mark 1:1" & vbLf & "The beginning of the gospel."
                Handler(Main, "cmdBibleCopyPasteSelect_Click")
            End Sub)
         Assert.Equal("Mark 1:1", Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).CurrentBibleVerseListReference))

@@ -379,6 +379,7 @@ Public Class SongTests
         Assert.Equal("12345", SongsInDatabase().Single(Function(s) s.Title = "Ccli song " & Id).CCLINumber)
         ImportThroughEditor("mnuSundayPlusImport", Ptf)
         Assert.Contains("ptf words", LyricsOf("Ptf song " & Id))
+        Assert.Equal("P. Writer", SongsInDatabase().Single(Function(s) s.Title = "Ptf song " & Id).Author)
         Ui(Sub()
                Clipboard.SetText("Pasted song " & Id & vbCrLf & vbCrLf & "Verse 1" & vbCrLf & "pasted words" & vbCrLf & vbCrLf & "CCLI Song # 777")
                Click(Ed, "mnuPasteFromCCLI")
@@ -479,6 +480,14 @@ Public Class SongTests
             Assert.DoesNotContain("Fixture song", Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList()))
             Ui(Sub() Click(Main, "SongDatabaseStatsToolStripMenuItem"))
             Assert.Contains(Messages, Function(m) m.Contains("Song file stats"))
+            ' Select takes a file in the data folder as the dialog gives it, and refuses one elsewhere.
+            AnswerFileDialog(Path.Combine(Path.GetTempPath(), Original))
+            Ui(Sub() Click(Ed, "mnuSelectDatabase"))
+            Assert.Equal(Name & ".mdb", ZenvoNia.My.MySettings.Default.SongDatabaseFilename)
+            AnswerFileDialog(Environment.GetFolderPath(Environment.SpecialFolder.CommonDocuments) & "/ZenvoNia Edition/data/" & Original)
+            Ui(Sub() Click(Ed, "mnuSelectDatabase"))
+            Assert.Equal(Original, ZenvoNia.My.MySettings.Default.SongDatabaseFilename)
+            Assert.Contains("Fixture song", Ui(Function() Main.SongList.Select(Function(s) s.Title).ToList()))
         Finally
             Answers.Remove("frmNewSongFile")
             Ui(Sub()

@@ -296,12 +296,15 @@ Public Class clsBibleData
     End Function
 
     ''' <summary>
-    ''' Fills the caller's arrays in place by position. Books and BookChapters need a slot per book,
-    ''' and ChapterVerses needs a column per chapter. An index past the bounds throws, the rest
-    ''' stays unfilled, and ErrorDescription holds the message.
+    ''' Empties the caller's arrays, then fills them in place by position. Books and BookChapters
+    ''' need a slot per book, and ChapterVerses needs a column per chapter. An index past the bounds
+    ''' throws, the rest stays empty, and ErrorDescription holds the message.
     ''' </summary>
     Friend Sub PopulateBookNameChapterVerseQtyFromXML(ByVal XMLVersion As String, ByVal Books() As String, ByVal BookChapters() As UInt16, ByVal ChapterVerses(,) As UInt16)
         ErrorClear()
+        Array.Clear(Books, 0, Books.Length)
+        Array.Clear(BookChapters, 0, BookChapters.Length)
+        Array.Clear(ChapterVerses, 0, ChapterVerses.Length)
 
         Dim NodeList As XmlNodeList
         Dim NodeList2 As XmlNodeList

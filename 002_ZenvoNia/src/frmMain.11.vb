@@ -382,6 +382,8 @@ Partial Public Class frmMain
         Dim ReferenceAndHymnText(), ReferenceAndHymnTextAlt() As String
         ReferenceAndHymnTextAlt = Nothing
         ReferenceAndHymnText = Nothing
+        txtBibleCopyPaste.Text = CrLfLineEnds(txtBibleCopyPaste.Text)
+        txtBibleCopyPasteAltLang.Text = CrLfLineEnds(txtBibleCopyPasteAltLang.Text)
         If txtBibleCopyPaste.Text = "" Then
             MsgBox("Paste bible text into box with the reference (IE: John3:16) on the first line by itself, then click 'Select'.", MsgBoxStyle.Information, "No bible text")
         Else

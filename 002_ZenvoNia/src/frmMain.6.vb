@@ -1315,7 +1315,7 @@ Partial Public Class frmMain
             If Not lcmdln = "" Then
                 If lcmdln.Contains("/autorun") Then
                     lshowautorun = True
-                    lcmdln = lcmdln.Replace("/autorun", "")
+                    lcmdln = lcmdln.Replace("/autorun", "").Trim
                     'get rid of the autorun argument
                 End If
                 lcmdln = lcmdln.Replace(Chr(34), "")

@@ -921,7 +921,7 @@ Public Class frmTextImportSelect
 
         'Look for Author
         NewSong.Author = ""
-        ' Only the first author line is used. The "Author" label is removed case-insensitively.
+        ' Only the first author line is used. The "Author" and "By:" labels are removed case-insensitively.
         For i = 0 To SA.Count - 1
             If frmSongEdit.IsAuthorLine(SA(i)) Then
                 AuthorFound = True
@@ -929,6 +929,7 @@ Public Class frmTextImportSelect
                 NewSong.Author = Replace(NewSong.Author, "Author :", "", , , CompareMethod.Text)
                 NewSong.Author = Replace(NewSong.Author, "Author:", "", , , CompareMethod.Text)
                 NewSong.Author = Replace(NewSong.Author, "Author", "", , , CompareMethod.Text)
+                NewSong.Author = Replace(NewSong.Author, "By:", "", , , CompareMethod.Text)
                 NewSong.Author = Trim(NewSong.Author)
                 SA.RemoveAt(i)
                 If NewSong.Author = "" Or NewSong.Author.ToUpper = "BY" Or NewSong.Author.ToUpper = "BY:" Or NewSong.Author.ToUpper = "BY :" Then
