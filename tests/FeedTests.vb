@@ -432,4 +432,22 @@ Public Class FeedTests
         Ui(Sub() Main.chkMessageFlash.Checked = False)
     End Sub
 
+    <Fact>
+    Public Sub TextBoxesScrollOnTheUiThreadWhileTheFeedsRun()
+        ' A feed thread that pumped messages while a text box scrolled took the scroll's expose
+        ' event, and the UI thread waited for it for ever (seen within 300 scrolls every time).
+        Dim Main = MainForm()
+        Dim Lines = String.Join(vbCrLf, Enumerable.Range(1, 60).Select(Function(i) "scrolled line " & i))
+        Ui(Sub() Main.TabMedia.SelectedTab = Main.SpontTextPage)
+        For Round = 1 To 300
+            Ui(Sub()
+                   Main.txtSpontTextPrimary.Text = Lines
+                   Main.txtSpontTextPrimary.SelectionStart = If(Round Mod 2 = 0, 0, Lines.Length)
+                   Main.txtSpontTextPrimary.ScrollToCaret()
+               End Sub)
+            Thread.Sleep(5)
+        Next
+        Assert.Equal(Lines, Ui(Function() Main.txtSpontTextPrimary.Text))
+    End Sub
+
 End Class
