@@ -450,4 +450,21 @@ Public Class FeedTests
         Assert.Equal(Lines, Ui(Function() Main.txtSpontTextPrimary.Text))
     End Sub
 
+    <Fact>
+    Public Sub AClickOnTheProjectedTextHidesItAndLeavesNoFeedWindowShowing()
+        Dim Main = MainForm()
+        Ui(Sub()
+               Main.TabMedia.SelectedTab = Main.SpontTextPage
+               Main.txtSpontTextPrimary.Text = "Click me away"
+               Click(Main, "cmdSpontShowNow")
+           End Sub)
+        Assert.True(Ui(Function() Main.Feed0.frmStill.Visible))
+        Ui(Sub()
+               Dim OnClick = GetType(frmTextOverlay).GetMethod("frmTextOverlay_MouseDown", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic)
+               OnClick.Invoke(Main.Feed0.frmStill, {Main.Feed0.frmStill, New MouseEventArgs(MouseButtons.Left, 1, 10, 10, 0)})
+           End Sub)
+        ' X draws a window at opacity 0 solid, so no feed window may stay shown over the main window.
+        Assert.Equal({False, False, False, False}, Ui(Function() {Main.Feed0.frmStill.Visible, Main.Feed0.frmTrans.Visible, Main.Feed1.frmStill.Visible, Main.Feed1.frmTrans.Visible}))
+    End Sub
+
 End Class

@@ -2719,6 +2719,8 @@ Public Class clsFeedController
                 If PassedVisible Then PassedFeed.VideoForm.BringToFront()
             Catch
             End Try
+            ' The text window goes back over the display window, which X draws solid at opacity 0.
+            PassedFeed.BringToFront()
 
             If PassedFeed.ShowingClock And PassedVisible Then
                 ShowClock(TempFeedList, frmMain.CurrentFeedClockTime)

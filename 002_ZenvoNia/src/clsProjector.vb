@@ -565,7 +565,8 @@ Partial Public Class clsProjector
             '## NOT PICTURE PREVIEW TO FILE OR PRIMARY PICTURE BOX ##'
             ' Display the image
             frmTrans.BackgroundImage = frmStill.bmBuffer
-            ' At opacity 0 the form is shown but stays invisible until its opacity is raised.
+            ' At opacity 0 the form stays invisible until its opacity is raised, but only a visible
+            ' feed shows it: X without a compositing manager draws it solid whatever its opacity.
             frmTrans.Opacity = 0
             Try
                 ' DoEvents lets pending window messages, including repaints, run before the form
@@ -574,7 +575,7 @@ Partial Public Class clsProjector
             Catch ex As Exception
 
             End Try
-            frmTrans.Show()
+            frmTrans.Visible = Visible
             Me.frmMessage.BringToFront()
             Try
                 Application.DoEvents()

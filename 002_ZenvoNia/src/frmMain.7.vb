@@ -183,10 +183,10 @@ Partial Public Class frmMain
 
                     MySongView.IsVisible = False
 
-                    ' With NoFadeTransitions set, Opacity 0 hides the preview at once instead of
-                    ' fading it.
+                    ' With NoFadeTransitions set, the preview is hidden at once instead of faded.
                     If NoFadeTransitions Then
                         MySongView.Opacity = 0
+                        MySongView.Visible = False
                     Else
                         FadeFormOut(MySongView, 2, False)
                     End If
@@ -223,6 +223,7 @@ Partial Public Class frmMain
 
             If NoFadeTransitions Then
                 MySongView.Opacity = 0
+                MySongView.Visible = False
             Else
                 FadeFormOut(MySongView, 2, False)
             End If
@@ -245,6 +246,7 @@ Partial Public Class frmMain
 
             If NoFadeTransitions Then
                 MySongView.Opacity = 0
+                MySongView.Visible = False
             Else
                 FadeFormOut(MySongView, 2, False)
             End If
@@ -270,6 +272,7 @@ Partial Public Class frmMain
 
             If NoFadeTransitions Then
                 MySongView.Opacity = 0
+                MySongView.Visible = False
             Else
                 FadeFormOut(MySongView, 2, False)
             End If

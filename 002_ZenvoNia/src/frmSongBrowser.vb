@@ -42,10 +42,12 @@ Public Class frmSongBrowser
         SetMyColors()
         'the preview window is shown transparent until a song is previewed
         MySongView.OwnerForm = Me
-        ' The preview form is created once and shown fully transparent. PreviewSong later
-        ' positions it and makes it visible.
+        ' The preview form is created once, owned by this form, then hidden (X without a
+        ' compositing manager draws a window at opacity 0 solid). PreviewSong later positions it
+        ' and makes it visible.
         MySongView.Opacity = 0
         MySongView.Show(Me)
+        MySongView.Visible = False
         'add database name to form title
         Text &= NoPath(NoExt(GetSongDatabasePathAndFilename))
         ' Copied, not shared, for the same reason as in cmdClearFilter_Click: MySongList gets

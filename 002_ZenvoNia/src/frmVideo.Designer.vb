@@ -61,6 +61,7 @@ Partial Class frmVideo
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.None
         Me.Name = "frmVideo"
         Me.ShowInTaskbar = False
+        Me.StartPosition = System.Windows.Forms.FormStartPosition.Manual
         Me.Text = "Display"
         CType(Me.AxVideoCapX1, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
