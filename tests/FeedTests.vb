@@ -433,6 +433,29 @@ Public Class FeedTests
     End Sub
 
     <Fact>
+    Public Sub TheMessageBannerIsDrawnOnTheScreen()
+        ' Mono's libgdiplus drew nothing of a 24-bit picture that filled the banner's picture box.
+        Dim Main = MainForm()
+        Dim Window = Ui(Function() Main.Feed0.frmMessage)
+        Ui(Sub()
+               Main.TabMedia.SelectedTab = Main.MessagePage
+               Main.chkMessageFeed1.Checked = True
+               Main.optMessageBanner.Checked = True
+               Main.optMessageBannerBottom.Checked = True
+               Main.txtMessage.Text = "Parents of Sam to the nursery"
+               Click(Main, "cmdMessageShowNow")
+           End Sub)
+        Dim Drawn = Ui(Function()
+                           Dim Area = Window.picMessage.RectangleToScreen(Window.picMessage.ClientRectangle)
+                           Dim Picture As New Bitmap(Area.Width, Area.Height)
+                           Graphics.FromImage(Picture).CopyFromScreen(Area.Location, Point.Empty, Area.Size)
+                           Return Picture
+                       End Function)
+        Ui(Sub() Click(Main, "cmdMessageStop"))
+        Assert.True(Marked(Drawn) > 10)
+    End Sub
+
+    <Fact>
     Public Sub TextBoxesScrollOnTheUiThreadWhileTheFeedsRun()
         ' A feed thread that pumped messages while a text box scrolled took the scroll's expose
         ' event, and the UI thread waited for it for ever (seen within 300 scrolls every time).

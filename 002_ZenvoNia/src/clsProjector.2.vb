@@ -90,6 +90,9 @@ Partial Public Class clsProjector
         ' Scroll step is a tenth of the monitor width, for example 1920 pixels gives 192.
         frmMessage.ScrollPixels = Monitor.Width / 10
         ResizebmpMiniView()
+        ' The text window owns the message window, which a window manager then keeps over it: the
+        ' active text window, borderless and as big as the screen, is otherwise kept over every window.
+        frmMessage.Owner = frmStill
 
 
         'At application startup, hide for Feed 0.

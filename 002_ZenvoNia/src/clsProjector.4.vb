@@ -330,7 +330,8 @@ Partial Public Class clsProjector
 		TotalWidth = (LongestLineSize(Message.Text, frmMessage.lblMeasure)) + (frmMessage.lblMeasure.Font.Height)
 		TotalHeight = CInt((NumberOfLines(Message.Text, vbCrLf) * frmMessage.lblMeasure.Font.Height) + ((NumberOfLines(Message.Text, "|") - 1) * MessageLineSpacing) + FormTotalBorderWidth)
 
-		frmMessage.bmpMessage = New Bitmap(TotalWidth, TotalHeight, Imaging.PixelFormat.Format24bppRgb)
+		' 32 bits a pixel: Mono's libgdiplus draws nothing of a 24-bit picture that fills the picture box.
+		frmMessage.bmpMessage = New Bitmap(TotalWidth, TotalHeight, Imaging.PixelFormat.Format32bppRgb)
 
 		Select Case Message.Location
 
