@@ -54,6 +54,40 @@ Public Class MediaTests
     End Sub
 
     <Fact>
+    Public Sub VideoClipLoopsUpToItsOutPointAndWithoutLoopStopsThere()
+        Dim Main = MainForm()
+        Dim Player = Ui(Function() Main.Feed1.VideoForm.AxVideoCapX1)
+        ' The in point stays at the start: one at a later point moves the position bar, which Mono
+        ' can hang on.
+        Ui(Sub()
+               ShowTab(Main.cmdVideoPlayerPlay)
+               Main.OpenVideoFile(Wav("video loop", 3000))
+               Main.AxVideoCapX2VideoPlayer.PlayerSetPos(1000)
+               Handler(Main, "cmdVideoPlayerMarkEnd_Click", EventArgs.Empty)
+               Main.AxVideoCapX2VideoPlayer.PlayerSetPos(0)
+               Main.chkVideoPlayerLoop.Checked = True
+               Main.chkVideoPlayerFeed1.Checked = True
+               Main.MyVideoPlayerPlayClick()
+           End Sub)
+        ' Half a second past the out point, the feed and the tab's player have gone round again.
+        Thread.Sleep(1500)
+        Assert.InRange(Ui(Function() Player.PlayerGetPos()), 0, 1000)
+        Assert.InRange(Ui(Function() Main.AxVideoCapX2VideoPlayer.PlayerGetPos()), 0, 1000)
+        Ui(Sub()
+               Main.MyVideoPlayerPlayClick()
+               Main.chkVideoPlayerLoop.Checked = False
+               Main.MyVideoPlayerPlayClick()
+           End Sub)
+        WaitUntil(Function() Ui(Function() Main.VideoPlayerPlayState) = "Paused", 20)
+        Assert.Equal("Paused", Ui(Function() Main.VideoPlayerPlayState))
+        Assert.InRange(Ui(Function() Player.PlayerGetPos()), 1000, 1300)
+        Ui(Sub()
+               Main.chkVideoPlayerFeed1.Checked = False
+               Click(Main, "cmdVideoPlayerResetInOutPoints")
+           End Sub)
+    End Sub
+
+    <Fact>
     Public Sub AudioPlaylistGoesOnToTheNextClipAndLoopsBackToTheFirst()
         Dim Main = MainForm()
         Dim First = Wav("audio first", 1000), Second = Wav("audio second", 1000)
@@ -113,22 +147,40 @@ Public Class MediaTests
         Return FileName
     End Function
 
+    ''' <summary>A .pptx file, a zip of parts, with the given number of slides.</summary>
+    Private Shared Function PowerPointFile(ByVal Slides As Integer) As String
+        Dim FileName = Path.Combine(Path.GetTempPath(), "media " & Guid.NewGuid().ToString("N") & " import.pptx")
+        Using Zip As New ICSharpCode.SharpZipLib.Zip.ZipOutputStream(File.Create(FileName))
+            For Each Part In {"ppt/presentation.xml", "ppt/slides/_rels/slide1.xml.rels"}.Concat(Enumerable.Range(1, Slides).Select(Function(n) "ppt/slides/slide" & n & ".xml"))
+                Zip.PutNextEntry(New ICSharpCode.SharpZipLib.Zip.ZipEntry(Part))
+            Next
+        End Using
+        Return FileName
+    End Function
+
     <Fact>
-    Public Sub PowerPointImportHandsThePresentationToPowerPointAndGivesTheMainWindowBack()
+    Public Sub PowerPointImportShowsEachSlideAsAPictureInThePictureBrowser()
         Dim Main = MainForm()
-        Dim Show = Presentation("import.ppt")
+        Dim Show = PowerPointFile(3)
         Answers("frmPPTOptions") = Sub(f)
                                        CType(Member(f, "optImport"), RadioButton).Checked = True
                                        Click(f, "cmdShowNow")
                                    End Sub
+        Messages.Clear()
         Try
             Ui(Sub() Main.PowerPointAddOrShow(Show))
         Finally
             Answers.Remove("frmPPTOptions")
         End Try
-        Assert.Equal(Show, PowerPointStandIn.Presentations.LastOpened)
-        Assert.Equal(Show, Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).MyPictureBrowser.LastImportedPowerPointFilename))
+        Dim Browser = Ui(Function() Main.CueControllers(Main.ActiveCueListIndex).MyPictureBrowser)
+        Assert.Empty(Messages)
+        Assert.True(Ui(Function() Browser.Visible AndAlso Browser.PicsOrPPT = "PPT"))
+        Assert.Equal(3, Ui(Function() Browser.PRJSelectors.Count))
+        Using Slide = Image.FromStream(New MemoryStream(File.ReadAllBytes(Browser.Files(0))))
+            Assert.Equal(New Size(1024, 768), Slide.Size)
+        End Using
         Assert.StartsWith("Import|0|", ZenvoNia.My.MySettings.Default.PPTOptions)
+        Ui(Sub() Browser.Close())
         Assert.True(Ui(Function() Main.Enabled))
     End Sub
 

@@ -1015,7 +1015,7 @@ Public Class clsFeedController
     ''' Plays a file, or "Live" for the live input, on every listed feed. Feeds that show another
     ''' clip, another video background or a web page are first faded to black with the video default
     ''' transition; PassedForceRestart does this for every feed. A file is reopened only when it
-    ''' differs or a restart is forced. In and out points of -1 keep the form's current values.
+    ''' differs or a restart is forced. In and out points of -1 both keep the form's current values.
     ''' </summary>
     Friend Sub VideoPlay(ByVal PassedVideoFile As String, ByVal PassedFeedList As List(Of clsProjector), Optional ByVal ResetToBeginning As Boolean = False, Optional ByVal PassedTransitions As List(Of clsTransition) = Nothing, Optional ByVal SetToLoop As Boolean = False, Optional ByVal PassedIncludeUIVideoPlayer As Boolean = True, Optional ByVal PassedVideoClipStretchOverride As String = "", Optional ByVal PassedMuteAudio As Boolean = False, Optional ByVal PassedForceRestart As Boolean = False, Optional ByVal PassedInPoint As Double = -1, Optional ByVal PassedOutPoint As Double = -1)
         GC.Collect()
@@ -1096,16 +1096,16 @@ Public Class clsFeedController
                                 SetVideoControlSizeToVideoForm(MyFeed)
                             End If
                             .AxVideoCapX1.PlayerClose()
-                            If PassedInPoint <> -1 Then
-                                MyFeed.VideoForm.InPoint = PassedInPoint
-                            End If
-                            If PassedOutPoint <> -1 Then
-                                MyFeed.VideoForm.OutPoint = PassedOutPoint
-                            End If
                             .OpenVideoFile(PassedVideoFile, MyFeed.Settings.LiveVideoDeviceIndex)
                         End With
                     Catch
                     End Try
+                End If
+                ' Opening a file clears its points, so they are set after it: out first, as the in
+                ' point's setter works out ClipLength from both.
+                If PassedInPoint <> -1 Or PassedOutPoint <> -1 Then
+                    MyFeed.VideoForm.OutPoint = PassedOutPoint
+                    MyFeed.VideoForm.InPoint = PassedInPoint
                 End If
 
                 MyFeed.VideoBackground = True

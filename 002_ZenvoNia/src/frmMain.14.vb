@@ -271,8 +271,8 @@ Partial Public Class frmMain
                 Catch
                 End Try
 
-                ' The last argument is True only when the tab's player sits at position 0.
-                CueControllers(ActiveCueListIndex).MyFeedController.VideoPlay(VideoPlayerCLip, PlayingFeedList, AxVideoCapX2VideoPlayer.PlayerGetPos = 0)
+                ' The third argument is True only when the tab's player sits at position 0.
+                CueControllers(ActiveCueListIndex).MyFeedController.VideoPlay(VideoPlayerCLip, PlayingFeedList, AxVideoCapX2VideoPlayer.PlayerGetPos = 0, Nothing, chkVideoPlayerLoop.Checked, PassedInPoint:=VideoInPoint, PassedOutPoint:=VideoOutPoint)
                 cmdVideoPlayerPlay.Image = GetImage("Pause")
             Else
                 If CueControllers(ActiveCueListIndex).MacroRecording Then CueControllers(ActiveCueListIndex).MyMacroController.RecordEvent("Video stop")

@@ -641,7 +641,7 @@ Partial Public Class frmMain
     ''' <summary>
     ''' Runs every 250 ms: the song preview once quick-find typing pauses, the tool-strip clock,
     ''' time on the current item and recording length, the feed clock (re-shown when its minute
-    ''' text changes), the count-up/count-down timer, the alarm and the feed PowerPoint ran on once it closes. The timer stops when it reaches its interval; the alarm rings once in its minute.
+    ''' text changes), the count-up/count-down timer, the alarm, the video tab's clip at its out point and the feed PowerPoint ran on once it closes. The timer stops when it reaches its interval; the alarm rings once in its minute.
     ''' </summary>
     Private Sub Timer1_Tick(sender As System.Object, e As System.EventArgs) Handles Timer1.Tick
         lblCurrentTime.Text = TimeOfDay.ToString("h:mmtt").ToLower
@@ -692,6 +692,12 @@ Partial Public Class frmMain
         Else
             'a dismissed alarm can ring again once its minute has passed
             AlarmDismissed = False
+        End If
+
+        'the video tab's clip stops at its out point (else its end), or goes back to its in point when it loops
+        Dim VideoEnd As Integer = If(VideoOutPoint > 0, VideoOutPoint, VideoClipLength)
+        If VideoPlayerPlayState = "Playing" AndAlso VideoEnd > 0 AndAlso AxVideoCapX2VideoPlayer.PlayerGetPos >= VideoEnd Then
+            If chkVideoPlayerLoop.Checked Then AxVideoCapX2VideoPlayer.PlayerSetPos(Math.Max(VideoInPoint, 0)) Else MyVideoPlayerPlayClick()
         End If
 
         'PowerPoint has closed: the feed it ran on goes back on top

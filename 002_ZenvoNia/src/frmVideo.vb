@@ -40,6 +40,17 @@ Public Class frmVideo
         End Get
     End Property
 
+    Private WithEvents OutPointTimer As New System.Windows.Forms.Timer With {.Interval = 50, .Enabled = True}
+
+    ''' <summary>
+    ''' A playing clip with an out point stops there, or goes back to its in point when it loops.
+    ''' </summary>
+    Private Sub OutPointTimer_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles OutPointTimer.Tick
+        If VideoPlayerPlayState = "Playing" AndAlso OutPoint > 0 AndAlso AxVideoCapX1.PlayerGetPos >= OutPoint Then
+            If LoopPlayback Then AxVideoCapX1.PlayerSetPos(Math.Max(InPoint, 0)) Else PlayerStop()
+        End If
+    End Sub
+
     Private Sub frmVideo_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         ProjectorWidth = Me.Width
         ProjectorHeight = Me.Height
@@ -369,8 +380,8 @@ Public Class frmVideo
         Try
             ' Only files loop. Live video never reaches the rewind.
             If LoopPlayback And Filename <> "Live" Then
-                ' Rewinds only once the position has reached ClipLength. It always seeks to 0, not
-                ' to InPoint.
+                ' Rewinds only once the position has reached ClipLength, to the in point (0 when
+                ' there is none).
                 If AxVideoCapX1.PlayerGetPos >= ClipLength Then
                     'We may have to send it back to the presentation app
                     ActiveWindowHandle = -1
@@ -385,7 +396,7 @@ Public Class frmVideo
                     Catch
                     End Try
 
-                    AxVideoCapX1.PlayerSetPos(0)
+                    AxVideoCapX1.PlayerSetPos(Math.Max(InPoint, 0))
 
                     ' Focus is handed back only if a window was captured before the seek.
                     If ActiveWindowHandle <> -1 Then

@@ -52,9 +52,7 @@ Public Class frmWirelessPresenter
 
                 End If
 
-                ' Dispose does not raise FormClosing, which is why the mode flag is cleared above
-                ' instead of being left to the closing handler.
-                Me.Dispose()
+                Me.Close()
 
             Case Keys.B                     'Fade to black/logo
 
