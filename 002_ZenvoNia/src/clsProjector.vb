@@ -551,7 +551,8 @@ Partial Public Class clsProjector
             If PreviewPicToFileFilename <> "" Then
                 Try
                     modPublicFunctionsAndSubs.FileDelete(PreviewPicToFileFilename)
-                    bmpMiniView.Save(PreviewPicToFileFilename)
+                    ' GDI+ takes the path literally, so it gets the platform's separators.
+                    bmpMiniView.Save(PreviewPicToFileFilename.Replace("\"c, IO.Path.DirectorySeparatorChar))
                 Catch ex As Exception
 
                 End Try

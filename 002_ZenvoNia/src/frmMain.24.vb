@@ -52,12 +52,18 @@ Partial Public Class frmMain
         ' mode. Both cases show the same message.
         If Not PreviewEverythingMode And Feed1.Settings.FeedDetected Then
             ' The form is hidden before Show(Me) so that Show is only called on a hidden form,
-            ' with this form as owner. The picture list is filled after it is shown.
+            ' with this form as owner. The picture list is filled after it is shown. The mode is
+            ' off until then: under Mono a minimized window still reads as minimized while it is
+            ' shown again (the window manager restores it afterwards, with no Resize), so
+            ' frmVJ_Resize would hide it again, and the restore button is put away here.
             frmVJ.Visible = False
+            VJModeEnabled = False
             If frmVJ.WindowState = FormWindowState.Minimized Then
                 frmVJ.WindowState = FormWindowState.Normal
             End If
             frmVJ.Show(Me)
+            cmdRestoreVJ.Visible = False
+            tsSepVidJockey.Visible = False
             frmVJ.PopulatePRJSelectPictures()
             VJModeEnabled = True
         Else
