@@ -332,12 +332,21 @@ Partial Public Class frmMain
     ''' of the one X connection, and a text box, list or scroll bar that scrolls on the UI thread waits
     ''' in XplatUIX11.ScrollWindow for the expose event of that scroll: a feed thread that pumps then
     ''' can take it, and the UI thread waits for ever. So a feed thread pumps only while the UI thread
-    ''' waits for messages (Mono's wake_waiting). Where there is no such field, the feeds pump as before.
+    ''' waits for messages (Mono's wake_waiting), and holds the X driver's lock meanwhile, which the UI
+    ''' thread takes before it reads the next message. Where there are no such fields, the feeds pump
+    ''' as before.
     ''' </summary>
     Private Shared ReadOnly UiThreadWaiting As Reflection.FieldInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("wake_waiting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+    Private Shared ReadOnly XlibLock As Reflection.FieldInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("XlibLock", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
 
     Private Shared Sub FeedDoEvents()
-        If UiThreadWaiting Is Nothing OrElse CBool(UiThreadWaiting.GetValue(Nothing)) Then Application.DoEvents()
+        If UiThreadWaiting Is Nothing OrElse XlibLock Is Nothing Then
+            Application.DoEvents()
+        Else
+            SyncLock XlibLock.GetValue(Nothing)
+                If CBool(UiThreadWaiting.GetValue(Nothing)) Then Application.DoEvents()
+            End SyncLock
+        End If
     End Sub
 
     Private Sub BackgroundWorker1_DoWork(ByVal sender As Object, ByVal e As DoWorkEventArgs) Handles BackgroundWorker1.DoWork
