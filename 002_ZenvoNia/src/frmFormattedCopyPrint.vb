@@ -303,6 +303,7 @@ Public Class frmFormattedCopyPrint
         MySongView.OwnerForm = Me
         MySongView.Opacity = 0
         MySongView.Show(Me)
+        MySongView.Visible = False
         Dim styles As New FontStyle
         styles = FontStyle.Regular
         If My.Settings.PrinterFontBold Then styles = FontStyle.Bold

@@ -14,6 +14,7 @@ Partial Public Class frmMain
             MySongView.IsVisible = False
             If NoFadeTransitions Then
                 MySongView.Opacity = 0
+                MySongView.Visible = False
             Else
                 FadeFormOut(MySongView, 2, False)
             End If
@@ -28,6 +29,7 @@ Partial Public Class frmMain
             MySongView.IsVisible = False
             If NoFadeTransitions Then
                 MySongView.Opacity = 0
+                MySongView.Visible = False
             Else
                 FadeFormOut(MySongView, 2, False)
             End If

@@ -400,6 +400,7 @@ Partial Public Class frmMain
                 MySongView.IsVisible = False
                 If NoFadeTransitions Then
                     MySongView.Opacity = 0
+                    MySongView.Visible = False
                 Else
                     FadeFormOut(MySongView)
                 End If
@@ -412,6 +413,7 @@ Partial Public Class frmMain
             MySongView.IsVisible = False
             If NoFadeTransitions Then
                 MySongView.Opacity = 0
+                MySongView.Visible = False
             Else
                 FadeFormOut(MySongView)
             End If

@@ -141,6 +141,7 @@ Public Class frmShowTitleOn
 
         'Show the MySongView control.
         MySongView.Show(Me)
+        MySongView.Visible = False
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
