@@ -490,4 +490,18 @@ Public Class FeedTests
         Assert.Equal({False, False, False, False}, Ui(Function() {Main.Feed0.frmStill.Visible, Main.Feed0.frmTrans.Visible, Main.Feed1.frmStill.Visible, Main.Feed1.frmTrans.Visible}))
     End Sub
 
+    <Fact>
+    Public Sub PictureDialogsListLowerCaseFileNames()
+        ' Mono matches a dialog's filter patterns with case: *.JPG alone hid a user's photo.jpg.
+        Dim Filter As String = Nothing
+        MainForm()
+        Answers("DialogForm") = Sub(f)
+                                    Filter = CType(f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), FileDialog).Filter
+                                    f.DialogResult = DialogResult.Cancel
+                                End Sub
+        Ui(Sub() InputPictureMulti(""))
+        Answers.Remove("DialogForm")
+        Assert.Contains("|*.JPG;*.jpg;*.JPEG;*.jpeg|", Filter)
+    End Sub
+
 End Class

@@ -200,6 +200,9 @@ Partial Module modPublicFunctionsAndSubs
                                    ByVal PassedDefaultExtention As String, ByVal PassedFileMustExist As Boolean,
                                    ByVal PassedFilter As String) As String()
 
+        ' Mono matches a filter's patterns with case, so each upper-case pattern is also given in
+        ' lower case (*.JPG also as *.jpg).
+        PassedFilter = Text.RegularExpressions.Regex.Replace(PassedFilter, "\*\.[A-Z0-9]+(?=[;|]|$)", Function(m) m.Value & ";" & m.Value.ToLower)
         ' FileName is cleared so no earlier name is preselected.
         Dim OpenDialog As New OpenFileDialog With {
             .Multiselect = True,
@@ -347,6 +350,9 @@ Partial Module modPublicFunctionsAndSubs
                                     ByVal PassedDefaultExtention As String, ByVal PassedFileMustExist As Boolean,
                                     ByVal PassedFilter As String,
                                     ByVal PassedOpenOrSave As String, Optional ByVal PassedInitialFilename As String = "") As String
+        ' Mono matches a filter's patterns with case, so each upper-case pattern is also given in
+        ' lower case (*.JPG also as *.jpg).
+        PassedFilter = Text.RegularExpressions.Regex.Replace(PassedFilter, "\*\.[A-Z0-9]+(?=[;|]|$)", Function(m) m.Value & ";" & m.Value.ToLower)
         Dim OpenDialog As New OpenFileDialog
         Dim SaveDialog As New SaveFileDialog
 
