@@ -94,6 +94,7 @@ Public Class FeedTests
         Assert.Equal("Potluck", Stored.Title)
         Assert.Equal("Framed", Stored.TextBoxStyle)
         Assert.Contains("Potluck after the service", Ui(Function() Main.Feed1.CurrentTaskText))
+        WaitUntil(Function() Marked(Shown(Main)) > 100, 100)
         Assert.True(Marked(Shown(Main)) > 100)
         Ui(Sub()
                Click(Main, "cmdAnnouncementClear")
@@ -104,13 +105,15 @@ Public Class FeedTests
     <Fact>
     Public Sub FeedStatusWindowUnlocksABusyFeed()
         Dim Main = MainForm()
-        Ui(Sub()
-               Main.Feed1.Busy = True
-               Main.Feed1.Locked = True
-               Click(Main, "mnuFeedStatusDisplay")
-               Click(ZenvoNia.My.MyProject.Forms.frmFeedStatus, "cmdUnlockUnbusy")
-           End Sub)
-        Assert.False(Ui(Function() Main.Feed1.Busy Or Main.Feed1.Locked))
+        ' The feed's own work (a fade the test before began) sets Busy again while it runs.
+        WaitUntil(Function() Not Ui(Function() Main.Feed1.Busy), 100)
+        Assert.False(Ui(Function()
+                            Main.Feed1.Busy = True
+                            Main.Feed1.Locked = True
+                            Click(Main, "mnuFeedStatusDisplay")
+                            Click(ZenvoNia.My.MyProject.Forms.frmFeedStatus, "cmdUnlockUnbusy")
+                            Return Main.Feed1.Busy Or Main.Feed1.Locked
+                        End Function))
         Ui(Sub() Click(ZenvoNia.My.MyProject.Forms.frmFeedStatus, "cmdClose"))
     End Sub
 
@@ -136,6 +139,8 @@ Public Class FeedTests
                Click(Main, "cmdFadeToBlack")
            End Sub)
         Assert.False(Ui(Function() Main.lblFeed2Alarm.Visible))
+        ' The feed fades the logo out on its own thread; the next test starts from black.
+        WaitUntil(Function() Shown(Main).GetPixel(10, 10).ToArgb() = Color.Black.ToArgb() And Not Ui(Function() Main.Feed1.Busy), 100)
     End Sub
 
     <Fact>
@@ -497,7 +502,7 @@ Public Class FeedTests
         MainForm()
         Answers("DialogForm") = Sub(f)
                                     Filter = CType(f.GetType().GetField("owner", Reflection.BindingFlags.Instance Or Reflection.BindingFlags.NonPublic).GetValue(f), FileDialog).Filter
-                                    f.DialogResult = DialogResult.Cancel
+                                    AnswerDialogForm(f, Path.GetTempFileName())
                                 End Sub
         Ui(Sub() InputPictureMulti(""))
         Answers.Remove("DialogForm")

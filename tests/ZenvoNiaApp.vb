@@ -86,10 +86,25 @@ Public Module ZenvoNiaApp
         ' thread can take first.
         If TypeOf Owner Is FolderBrowserDialog Then
             CType(Owner, FolderBrowserDialog).SelectedPath = PathToGive
-        Else
-            CType(Owner, FileDialog).FileName = PathToGive
+            F.DialogResult = DialogResult.OK
+            Return
         End If
-        F.DialogResult = DialogResult.OK
+        ' Mono's file dialog makes the listed pictures' thumbnails on a thread that holds a lock while
+        ' it waits for this thread, and closing the dialog takes that lock: the dialog is closed only
+        ' while the lock is free, else a moment later.
+        Dim FileView = GetType(FileDialog).GetField("mwfFileView", Flags).GetValue(Owner)
+        Dim Thumbnails = FileView.GetType().GetField("thumbCreator", Flags).GetValue(FileView)
+        Dim ThumbnailLock = If(Thumbnails Is Nothing, New Object, Thumbnails.GetType().GetField("lockobject", Flags).GetValue(Thumbnails))
+        If Not Monitor.TryEnter(ThumbnailLock) Then
+            Later(Sub() AnswerDialogForm(F, PathToGive))
+            Return
+        End If
+        Try
+            CType(Owner, FileDialog).FileName = PathToGive
+            F.DialogResult = DialogResult.OK
+        Finally
+            Monitor.Exit(ThumbnailLock)
+        End Try
     End Sub
 
     ''' <summary>
