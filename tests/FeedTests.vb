@@ -391,19 +391,24 @@ Public Class FeedTests
         Assert.False(Ui(Function() Main.lblFeed1Alarm.Visible))
     End Sub
 
-    <Fact>
-    Public Sub MessageScrollsOrFlashesOnTheChosenFeedStopsAndIsRememberedAndCued()
-        Dim Main = MainForm()
-        Dim Window = Ui(Function() Main.Feed0.frmMessage)
+    ''' <summary>Shows the nursery message as a banner on Feed 1 from the Message tab.</summary>
+    Private Shared Sub ShowBanner(ByVal Main As frmMain, ByVal Position As RadioButton, ByVal Scroll As Boolean)
         Ui(Sub()
                Main.TabMedia.SelectedTab = Main.MessagePage
                Main.chkMessageFeed1.Checked = True
                Main.optMessageBanner.Checked = True
-               Main.optMessageBannerTop.Checked = True
-               Main.chkMessageScroll.Checked = True
+               Position.Checked = True
+               Main.chkMessageScroll.Checked = Scroll
                Main.txtMessage.Text = "Parents of Sam to the nursery"
                Click(Main, "cmdMessageShowNow")
            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub MessageScrollsOrFlashesOnTheChosenFeedStopsAndIsRememberedAndCued()
+        Dim Main = MainForm()
+        Dim Window = Ui(Function() Main.Feed0.frmMessage)
+        ShowBanner(Main, Main.optMessageBannerTop, True)
         Assert.True(Ui(Function() Window.Visible))
         Assert.True(Marked(Ui(Function() CType(Window.bmpMessage.Clone(), Bitmap))) > 10)
         Dim Left = Ui(Function() Window.picMessage.Left)
@@ -442,14 +447,7 @@ Public Class FeedTests
         ' Mono's libgdiplus drew nothing of a 24-bit picture that filled the banner's picture box.
         Dim Main = MainForm()
         Dim Window = Ui(Function() Main.Feed0.frmMessage)
-        Ui(Sub()
-               Main.TabMedia.SelectedTab = Main.MessagePage
-               Main.chkMessageFeed1.Checked = True
-               Main.optMessageBanner.Checked = True
-               Main.optMessageBannerBottom.Checked = True
-               Main.txtMessage.Text = "Parents of Sam to the nursery"
-               Click(Main, "cmdMessageShowNow")
-           End Sub)
+        ShowBanner(Main, Main.optMessageBannerBottom, False)
         Dim Drawn = Ui(Function()
                            Dim Area = Window.picMessage.RectangleToScreen(Window.picMessage.ClientRectangle)
                            Dim Picture As New Bitmap(Area.Width, Area.Height)
