@@ -336,8 +336,9 @@ Partial Public Class frmMain
     ''' thread takes before it reads the next message. Where there are no such fields, the feeds pump
     ''' as before.
     ''' </summary>
-    Private Shared ReadOnly UiThreadWaiting As Reflection.FieldInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("wake_waiting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
-    Private Shared ReadOnly XlibLock As Reflection.FieldInfo = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")?.GetField("XlibLock", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+    Private Shared ReadOnly XplatUIX11 As Type = GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUIX11")
+    Private Shared ReadOnly UiThreadWaiting As Reflection.FieldInfo = XplatUIX11?.GetField("wake_waiting", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+    Private Shared ReadOnly XlibLock As Reflection.FieldInfo = XplatUIX11?.GetField("XlibLock", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
 
     Private Shared Sub FeedDoEvents()
         If UiThreadWaiting Is Nothing OrElse XlibLock Is Nothing Then
