@@ -278,7 +278,7 @@ Partial Public Class clsProjector
             ' This branch is taken when a background image exists.
             If frmStill.BackgroundImage Is Nothing = False Then
                 ' The file is always written in BMP format, whatever extension the name has.
-                frmStill.BackgroundImage.Save(IO.Path.GetFullPath(PassedFilename.Replace("\"c, IO.Path.DirectorySeparatorChar)), System.Drawing.Imaging.ImageFormat.Bmp)
+                frmStill.BackgroundImage.Save(PlatformPath(PassedFilename), System.Drawing.Imaging.ImageFormat.Bmp)
             Else
                 'return a black image if there is no background image
                 Dim tmpGraphics As Graphics
@@ -290,7 +290,7 @@ Partial Public Class clsProjector
                 tmpGraphics.Dispose()
 
 
-                tmpBitmap.Save(IO.Path.GetFullPath(PassedFilename.Replace("\"c, IO.Path.DirectorySeparatorChar)), System.Drawing.Imaging.ImageFormat.Bmp)
+                tmpBitmap.Save(PlatformPath(PassedFilename), System.Drawing.Imaging.ImageFormat.Bmp)
                 tmpBitmap.Dispose()
             End If
         Catch ex As Exception
@@ -551,8 +551,7 @@ Partial Public Class clsProjector
             If PreviewPicToFileFilename <> "" Then
                 Try
                     modPublicFunctionsAndSubs.FileDelete(PreviewPicToFileFilename)
-                    ' GDI+ takes the path literally, so it gets the platform's separators.
-                    bmpMiniView.Save(PreviewPicToFileFilename.Replace("\"c, IO.Path.DirectorySeparatorChar))
+                    bmpMiniView.Save(PlatformPath(PreviewPicToFileFilename))
                 Catch ex As Exception
 
                 End Try

@@ -392,7 +392,7 @@ Partial Public Class frmSongEdit
         TempFromDB = InputFileSingle("Select the song database file file you would like to switch to", GetDataFolder(False), ".mdb", True, "PridaTia song database files|*.mdb", "Open", "")
         If TempFromDB <> "" Then
             'selected something, does it pass the smell test? Can't be outside of the usual data folder, MUST be in the data folder.
-            If IO.Path.GetFullPath(PathOnly(TempFromDB).Replace("\", IO.Path.DirectorySeparatorChar)) <> IO.Path.GetFullPath(GetDataFolder(False).Replace("\", IO.Path.DirectorySeparatorChar)) Then
+            If PlatformPath(PathOnly(TempFromDB)) <> PlatformPath(GetDataFolder(False)) Then
                 MsgBox("PridaTia song database files must be in the PridaTia data folder. Move the file to the PridaTia data folder at: " & GetDataFolder(False) & " and try again.")
             Else
                 My.Settings.SongDatabaseFilename = NoPath(TempFromDB)

@@ -18,6 +18,13 @@ Partial Module modPublicFunctionsAndSubs
         ' directly, as with "LiveVideoPreview.jpg", and Image.FromFile finds them under Mono too.
         Return IO.Path.GetDirectoryName(Application.ExecutablePath) & IO.Path.DirectorySeparatorChar
     End Function
+    ''' <summary>
+    ''' The full path with the platform's separators: GDI+ and path comparisons take a "\" path
+    ''' literally under Mono.
+    ''' </summary>
+    Friend Function PlatformPath(ByVal PassedPath As String) As String
+        Return IO.Path.GetFullPath(PassedPath.Replace("\"c, IO.Path.DirectorySeparatorChar))
+    End Function
     Private Function MyGetMyDocumentsFolder() As String
         Return Environment.GetFolderPath(Environment.SpecialFolder.Personal) & "\"
     End Function

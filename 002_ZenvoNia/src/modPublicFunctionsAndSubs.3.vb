@@ -195,14 +195,19 @@ Partial Module modPublicFunctionsAndSubs
             PassedForm.Visible = True
         End If
     End Sub
+    ''' <summary>
+    ''' Mono matches a filter's patterns with case, so each upper-case pattern is also given in
+    ''' lower case (*.JPG also as *.jpg).
+    ''' </summary>
+    Private Function WithLowerCasePatterns(ByVal PassedFilter As String) As String
+        Return Text.RegularExpressions.Regex.Replace(PassedFilter, "\*\.[A-Z0-9]+(?=[;|]|$)", Function(m) m.Value & ";" & m.Value.ToLower)
+    End Function
     'same as standard InputFileSingle but uses .Mutltiselect to allow more than one selection
     Friend Function InputFileMulti(ByVal PassedTitle As String, ByVal PassedInitialDirectory As String,
                                    ByVal PassedDefaultExtention As String, ByVal PassedFileMustExist As Boolean,
                                    ByVal PassedFilter As String) As String()
 
-        ' Mono matches a filter's patterns with case, so each upper-case pattern is also given in
-        ' lower case (*.JPG also as *.jpg).
-        PassedFilter = Text.RegularExpressions.Regex.Replace(PassedFilter, "\*\.[A-Z0-9]+(?=[;|]|$)", Function(m) m.Value & ";" & m.Value.ToLower)
+        PassedFilter = WithLowerCasePatterns(PassedFilter)
         ' FileName is cleared so no earlier name is preselected.
         Dim OpenDialog As New OpenFileDialog With {
             .Multiselect = True,
@@ -350,9 +355,7 @@ Partial Module modPublicFunctionsAndSubs
                                     ByVal PassedDefaultExtention As String, ByVal PassedFileMustExist As Boolean,
                                     ByVal PassedFilter As String,
                                     ByVal PassedOpenOrSave As String, Optional ByVal PassedInitialFilename As String = "") As String
-        ' Mono matches a filter's patterns with case, so each upper-case pattern is also given in
-        ' lower case (*.JPG also as *.jpg).
-        PassedFilter = Text.RegularExpressions.Regex.Replace(PassedFilter, "\*\.[A-Z0-9]+(?=[;|]|$)", Function(m) m.Value & ";" & m.Value.ToLower)
+        PassedFilter = WithLowerCasePatterns(PassedFilter)
         Dim OpenDialog As New OpenFileDialog
         Dim SaveDialog As New SaveFileDialog
 
