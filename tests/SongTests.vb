@@ -66,9 +66,12 @@ Public Class SongTests
             Thread.Sleep(700)
             Ui(Sub() Application.DoEvents())
         Next
+        ' The preview stays up a second later: showing it must not give it the focus, which hides it.
+        Thread.Sleep(1000)
         Ui(Sub()
                Assert.Equal("Quickfind hymn", Main.lvwSongs.SelectedItems(0).Text)
                Assert.True(Main.MySongView.IsVisible)
+               Assert.True(Main.MySongView.Visible)
                Assert.Equal("Quickfind hymn", Main.MySongView.CurrentItemTitle)
                Main.txtZoom.Text = ""
            End Sub)

@@ -7,6 +7,13 @@ Public Class frmSongView
     Friend IsVisible As Boolean = False
     Friend OwnerForm As Windows.Forms.Form
     Friend CurrentItemTitle As String
+    ' Mono's Form focuses its first control when it is shown, and a focused preview hides itself
+    ' (the GotFocus handlers below), so the preview is disabled while it is shown.
+    Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
+        Enabled = False
+        MyBase.SetVisibleCore(value)
+        Enabled = True
+    End Sub
     ''' <summary>
     ''' Passedx becomes the popup's left edge and Passedy its vertical centre. With a pointer at y =
     ''' 400 and a height of 200, Top is 300.
