@@ -8,7 +8,8 @@ Public Class frmSongView
     Friend OwnerForm As Windows.Forms.Form
     Friend CurrentItemTitle As String
     ' Mono's Form focuses its first control when it is shown, and a focused preview hides itself
-    ' (the GotFocus handlers below), so the preview is disabled while it is shown.
+    ' (the GotFocus handlers below), so the preview is disabled only while Visible changes and is
+    ' enabled again at once, so a click into it still focuses and hides it.
     Protected Overrides Sub SetVisibleCore(ByVal value As Boolean)
         Enabled = False
         MyBase.SetVisibleCore(value)
