@@ -67,10 +67,13 @@ Public Class frmLogView
         ' Put the filnames into the lstbox.
         ' First clear all items in the lstBox.
         lstLogFiles.Items.Clear()
+        If Not IO.Directory.Exists(LogFolder()) Then Exit Sub
         For Each VBFile As String In My.Computer.FileSystem.GetFiles(LogFolder())
             ' Strips the extension, then the folder, so "...\logs\Error.txt" gives "Error". The
             ' load handler rebuilds the path from LogFolder plus ".txt".
-            lstLogFiles.Items.Add(NoPath(NoExt(VBFile)))
+            If String.Equals(IO.Path.GetExtension(VBFile), ".txt", StringComparison.OrdinalIgnoreCase) Then
+                lstLogFiles.Items.Add(NoPath(NoExt(VBFile)))
+            End If
         Next
     End Sub
 
