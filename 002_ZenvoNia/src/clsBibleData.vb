@@ -199,6 +199,19 @@ Public Class clsBibleData
 
                 TempVerseList = New List(Of clsBibleVerse)
 
+                ' An empty end book or chapter means the range stays within the start book or
+                ' chapter.
+                Dim EndBookTitle As String = PassedPassage.ToBook
+                Dim EndBookNum As Integer = PassedToBookNum
+                Dim EndChapter As String = PassedPassage.ToChapter
+                If PassedPassage.ToChapter = "" Then
+                    EndChapter = BookNodes(FromBook).ChildNodes(FromChapter).Attributes(ElementNameChapter).Value.Trim
+                End If
+                If PassedPassage.ToChapter = "" Or PassedPassage.ToBook = "" Then
+                    EndBookTitle = BookNodes(FromBook).Attributes(BookTitle).Value.Trim
+                    EndBookNum = PassedFromBookNum
+                End If
+
                 Do
                     'Add a verse to the VerseList
 
@@ -246,7 +259,7 @@ Public Class clsBibleData
                     End If
 
 
-                Loop Until VerseOverloadProtection >= 100 Or ((TempVerse.BookTitle.ToUpper.Trim = PassedPassage.ToBook.ToUpper.Trim Or FromBook = PassedToBookNum) And (TempVerse.ChapterNumber = PassedPassage.ToChapter) And (TempVerse.VerseNumber = PassedPassage.ToVerse))
+                Loop Until VerseOverloadProtection >= 100 Or ((TempVerse.BookTitle.ToUpper.Trim = EndBookTitle.ToUpper.Trim Or FromBook = EndBookNum) And (TempVerse.ChapterNumber = EndChapter) And (TempVerse.VerseNumber = PassedPassage.ToVerse))
 
                 Return TempVerseList
 
@@ -435,6 +448,7 @@ Public Class clsBibleData
                 ' A new adapter is needed on every open, because CloseDatabaseFileNew disposes the
                 ' previous one.
                 DataAdapterNew = New OleDbDataAdapter(SqlStringNew, ConNew)
+                CommandBuilderNew = New OleDbCommandBuilder(DataAdapterNew)
                 DataAdapterNew.Fill(DatasetNew, "BibleTable")
                 NumberOfRowsNew = DatasetNew.Tables("BibleTable").Rows.Count
                 TableNew = DatasetNew.Tables("BibleTable")
@@ -572,6 +586,7 @@ Public Class clsBibleData
             End If
 
         Catch Ex As Exception
+            CloseDatabaseFileNew()
             GetPassageFromDatabase = Nothing
         End Try
 
