@@ -155,7 +155,9 @@ Public Class clsBibleWebService
                     ' text has arrived.
                     allDone.WaitOne(1000)
 
-                    InternalReturnValueXML = State.requestData.ToString()
+                    SyncLock State.requestData
+                        InternalReturnValueXML = State.requestData.ToString()
+                    End SyncLock
                     ' An empty body counts as failure even if the call itself raised no error.
                     If InternalReturnValueXML <> "" Then
                         ReturnValue = True
@@ -165,6 +167,12 @@ Public Class clsBibleWebService
                             FailMessage = "Timeout."
                         End If
                         ErrorMessage = "Web service call failed: " & FailMessage
+                    End If
+                    If Not ResponseComplete Then
+                        MyRequest.Abort()
+                    End If
+                    If State.response IsNot Nothing Then
+                        State.response.Close()
                     End If
                 Catch ex As Exception
                     ReturnValue = False
@@ -220,8 +228,10 @@ Public Class clsBibleWebService
 
         Catch exp As WebException
             FailMessage = exp.Message
+            ResponseComplete = True
         Catch exp As Exception
             FailMessage = exp.Message
+            ResponseComplete = True
         End Try
     End Sub
 
@@ -235,8 +245,10 @@ Public Class clsBibleWebService
             Dim responseStream As Stream = myRequestState.responseStream
             Dim read As Integer = responseStream.EndRead(asyncResult)
             If read > 0 Then
-                myRequestState.requestData.Append( _
-                    Encoding.UTF8.GetString(myRequestState.bufferRead, 0, read))
+                SyncLock myRequestState.requestData
+                    myRequestState.requestData.Append( _
+                        Encoding.UTF8.GetString(myRequestState.bufferRead, 0, read))
+                End SyncLock
                 Dim asynchronousResult As IAsyncResult = responseStream.BeginRead( _
                    myRequestState.bufferRead, 0, BUFFER_SIZE, AddressOf ReadCallBack, myRequestState)
             Else
@@ -245,15 +257,17 @@ Public Class clsBibleWebService
                     stringContent = myRequestState.requestData.ToString()
                 End If
                 responseStream.Dispose()
+                ResponseComplete = True
                 allDone.Set()
             End If
 
         Catch exp As WebException
             FailMessage = exp.Message
+            ResponseComplete = True
         Catch exp As Exception
             FailMessage = exp.Message
+            ResponseComplete = True
         End Try
-        ResponseComplete = True
     End Sub
 
     ''' <summary>
@@ -380,8 +394,8 @@ Public Class clsBibleWebService
                         ' starts one character later, so it moves forward through the response.
                         FromPos = InStr(FromPos + 1, Me.ReturnValue, Chr(34) & "text" & Chr(34) & ":", CompareMethod.Text)
                         ToPos = InStr(FromPos + 1, Me.ReturnValue, Chr(34) & "}", CompareMethod.Text)
-                        ' Stops early when no closing quote and brace follows the key.
-                        If ToPos <= FromPos Then
+                        ' Stops early when the key is not found or no closing quote and brace follows it.
+                        If FromPos <= 0 OrElse ToPos <= FromPos Then
                             Exit For
                         End If
                         ' The key is 7 characters long and the value is assumed to start right
