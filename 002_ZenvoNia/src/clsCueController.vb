@@ -320,15 +320,15 @@ Friend Class clsCueController
     End Sub
     Friend Sub LoadCue(Optional ByVal PassedCueFilename As String = "",
                        Optional ByVal RefreshSongs As Boolean = True)
-        ' Result starts as vbNo, so a list with no unsaved changes goes straight to opening. Only
-        ' Cancel on the prompt stops the load.
+        ' Result starts as vbNo, so a list with no unsaved changes goes straight to opening.
+        ' Cancel on the prompt, or a save that does not complete, stops the load.
         Dim Result As Integer = vbNo
         Dim NewName As String = PassedCueFilename
         If Dirty Then
             Result = MsgBox("There are unsaved changes in this cue list. Would you like to save the changes first? Click 'Yes' to save changes, 'No' to discard changes, or 'Cancel' to abort", vbYesNoCancel, "Save changes first?")
             If Result = vbYes Then
-                ' The load carries on whatever SaveCue returns.
-                SaveCue()
+                ' The load stops when SaveCue does not complete.
+                If Not SaveCue() Then Result = vbCancel
             End If
         End If
         If Result <> vbCancel Then
@@ -376,9 +376,9 @@ Friend Class clsCueController
                     Next
                 End If
                 ' This StreamWriter constructor creates or replaces the file and writes UTF-8.
-                Dim sw As New System.IO.StreamWriter(PassedFilename)
-                sw.Write(StringToSave)
-                sw.Dispose()
+                Using sw As New System.IO.StreamWriter(PassedFilename)
+                    sw.Write(StringToSave)
+                End Using
                 SaveCueListToFile = True
                 Dirty = False
             Catch ex As Exception
@@ -972,13 +972,13 @@ Friend Class clsCueController
     Private Sub CloseButton_MouseClick(sender As Object, e As System.Windows.Forms.MouseEventArgs) _
     Handles CloseButton.MouseClick
         ' Closing is refused while this is the only cue list. Cancel on the prompt keeps the tab;
-        ' Yes saves and then removes it whatever the save returned.
+        ' Yes saves and then removes it only when the save succeeds.
         If frmMain.CueControllers.Count > 1 Then
             Dim Result As Integer = vbNo
             If Dirty Then
                 Result = MsgBox("There are unsaved changes in this cue list. Would you like to save the changes first? Click 'Yes' to save changes, 'No' to discard changes, or 'Cancel' to abort", vbYesNoCancel, "Save changes?")
                 If Result = vbYes Then
-                    SaveCue()
+                    If Not SaveCue() Then Result = vbCancel
                 End If
             End If
             If Result <> vbCancel Then
@@ -1531,7 +1531,7 @@ Friend Class clsCueController
         i = 0
         j = 0
 
-        ' Labelled text must begin with a label line. Each label starts a new verse whose
+        ' Lines before the first label line are skipped. Each label starts a new verse whose
         ' Reference is the label without its angle brackets. Body lines are appended to the verse
         ' opened by the latest label.
         If SongTools.HasPieceLabel(PassedText) Then
@@ -1543,7 +1543,7 @@ Friend Class clsCueController
                     End If
                     TmpBibleVerse = New clsBibleVerse
                     TmpBibleVerse.Reference = LineItem.Replace("<", "").Replace(">", "")
-                Else
+                ElseIf Not TmpBibleVerse Is Nothing Then
                     ' Concatenating with "" turns Nothing into an empty string. The first body
                     ' line of a verse therefore puts the reference line in front, plus a blank
                     ' line when BibleBlankLineAfterReference is on.
@@ -1826,7 +1826,7 @@ Friend Class clsCueController
                         If .ToChapter <> "" AndAlso .ToChapter <> .FromChapter Then
                             .AltLangTitle &= .ToChapter & ":"
                         End If
-                        If .ToVerse <> .FromVerse Then
+                        If .ToVerse <> .FromVerse OrElse (.ToChapter <> "" AndAlso .ToChapter <> .FromChapter) Then
                             .AltLangTitle &= .ToVerse
                         End If
                     End If
