@@ -308,13 +308,15 @@ Public Class clsCueControllerListView
             e.Effect = DragDropEffects.Move
             ' both list views drag the same collection type, so the source is told apart by which
             ' control on frmMain has focus, here the one named lvwSongs.
+            DoingFileDrop = False
             If frmMain.ActiveControl.Name = "lvwSongs" Then
                 DoingDragFromOtherListView = True
             Else
                 DoingDragFromOtherListView = False
             End If
         ElseIf e.Data.GetFormats.Contains(DataFormats.FileDrop) Then
-            ' DoingFileDrop stays set until DragDrop clears it at the end of the file branch.
+            ' DoingFileDrop stays set until DragDrop clears it at the end of the file branch, or
+            ' until a list drag enters.
             e.Effect = DragDropEffects.Move
             DoingFileDrop = True
         End If
@@ -355,13 +357,12 @@ Public Class clsCueControllerListView
 
     Private Sub MyListView_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles MyListView.MouseClick
         frmMain.cmdRemoveFromCue.Enabled = (MyListView.SelectedItems.Count > 0)
-        If frmMain.CueControllers(frmMain.ActiveCueListIndex).CueList(MyListView.SelectedItems.Item(0).Index).ItemType = "Song" Then
+        If MyListView.SelectedItems.Count > 0 AndAlso frmMain.CueControllers(frmMain.ActiveCueListIndex).CueList(MyListView.SelectedItems.Item(0).Index).ItemType = "Song" Then
             Dim CurrentSong As Integer = -1
             Try
                 ' FindItemWithText returns Nothing when no row matches, so .Index throws and the
-                ' Catch handles it as "song not found". FindItemWithText matches on the start of
-                ' the text, so a title that begins another song's title also counts as found.
-                CurrentSong = frmMain.lvwSongs.FindItemWithText(frmMain.CueControllers(frmMain.ActiveCueListIndex).CueList(MyListView.SelectedItems.Item(0).Index).Title).Index
+                ' Catch handles it as "song not found". Only a row with the whole title matches.
+                CurrentSong = frmMain.lvwSongs.FindItemWithText(frmMain.CueControllers(frmMain.ActiveCueListIndex).CueList(MyListView.SelectedItems.Item(0).Index).Title, True, 0, False).Index
             Catch ex As Exception
                 ' the not-found prompt appears only when the ShowSongNotFoundPrompt setting is on.
                 ' CurrentSong stays -1 either way.
@@ -565,6 +566,7 @@ Public Class clsCueControllerListView
                     Filename = MyCueController.CueList(Me.MyListView.SelectedItems.Item(0).Index).ItemData
                     AllSymbolsToSpecialFolders(Filename)
                     If FileExists(Filename) = True Then
+                        PreviewImage.Dispose()
                         PreviewImage = CType(LoadImageFromFile(Filename, False, -1, -1), Bitmap)
                         With MySongView
                             PreviewMousex = Windows.Forms.Control.MousePosition.X
@@ -584,6 +586,7 @@ Public Class clsCueControllerListView
                         ' shown afterwards may rely on it.
                         PreviewImage.Dispose()
                     Else
+                        PreviewImage.Dispose()
                         MsgBox("Could not find cue list item: " & NoPath(Filename), MsgBoxStyle.OkOnly, "File not found")
                     End If
                 Case "Picture slideshow"
@@ -1638,8 +1641,8 @@ Public Class clsCueControllerListView
                     frmMain.mnuCueList.Items.Item("mnuCueListShowTitleAuthorCopyrightOn").Visible = True
                     frmMain.mnuCueList.Items("mnuCueListSep3").Visible = True
                     ' import is offered only when a single song is selected and no song list row
-                    ' starts with its title.
-                    If MyListView.SelectedItems.Count = 1 AndAlso IsNothing(frmMain.lvwSongs.FindItemWithText(frmMain.CueControllers(frmMain.ActiveCueListIndex).CueList(MyListView.SelectedItems.Item(0).Index).Title)) Then
+                    ' has its title.
+                    If MyListView.SelectedItems.Count = 1 AndAlso IsNothing(frmMain.lvwSongs.FindItemWithText(frmMain.CueControllers(frmMain.ActiveCueListIndex).CueList(MyListView.SelectedItems.Item(0).Index).Title, True, 0, False)) Then
                         frmMain.mnuCueListImportSong.Visible = True
                         frmMain.mnuCueListImportSongSeparator.Visible = True
                     End If
@@ -1671,7 +1674,9 @@ Public Class clsCueControllerListView
         ' the timer is switched off first so each click previews once.
         tmrPreview.Enabled = False
 
-        PreviewCurrentCueItem()
+        If MyListView.SelectedItems.Count > 0 Then
+            PreviewCurrentCueItem()
+        End If
 
     End Sub
 
