@@ -131,6 +131,7 @@ Public Class clsCueItem
     Friend Sub PopulateFromVerseList(ByVal PassedVerseList As List(Of clsBibleVerse), ByVal PassedReference As String)
         If Not (PassedVerseList Is Nothing) Then
             If PassedVerseList.Count > 0 Then
+                InternalItemData = ""
                 For Each MyBibleVerse As clsBibleVerse In PassedVerseList
                     ' Each verse is followed by one delimiter character, so removing one trailing
                     ' character below strips exactly the last one. For example, "v1|v2|" becomes
