@@ -89,6 +89,7 @@ Public Class clsExcelWrite
         ' Excel cells are one-based while Rows is zero-based, so Cells(1,1) takes Rows(0)(0).
         Dim MyRowIndex As Integer = 1
         Dim MyCellIndex As Integer = 1
+        Dim ExcelApp As Object = Nothing
         Try
             'Start with the file itself.
             If FileIO.FileSystem.FileExists(PassedFilename) Then
@@ -106,7 +107,6 @@ Public Class clsExcelWrite
             End If
 
             'Open Excel
-            Dim ExcelApp As Object = Nothing
             Try
                 ' Fails when Excel is not installed, because the ProgID cannot be created.
                 ExcelApp = CreateObject("Excel.Application")
@@ -134,7 +134,7 @@ Public Class clsExcelWrite
                     For Each MyString As String In MyRow
                         MyWorksheet.Cells(MyRowIndex, MyCellIndex) = Rows(MyRowIndex - 1)(MyCellIndex - 1)
                         'Now check to see if this the last cell in the row, and if so resize the column to auto-width
-                        If MyRowIndex = MyRow.Count Then
+                        If MyCellIndex = MyRow.Count Then
                             .Columns.Range(MyWorksheet.Cells(MyRowIndex, MyCellIndex), MyWorksheet.Cells(MyRowIndex, MyCellIndex)).EntireColumn.AutoFit()
                         End If
                         MyCellIndex += 1
@@ -152,6 +152,14 @@ Public Class clsExcelWrite
             Return True
         Catch ex As Exception
             ErrorMessage = ex.Message
+            If ExcelApp IsNot Nothing Then
+                Try
+                    ExcelApp.DisplayAlerts = False
+                    ExcelApp.Quit()
+                Catch
+                End Try
+                ExcelApp = Nothing
+            End If
             Return False
         End Try
 
