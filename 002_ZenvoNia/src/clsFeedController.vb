@@ -1129,9 +1129,9 @@ Public Class clsFeedController
             If ResetToBeginning Then
                 Try
                     ' Rewinds the first feed, or the main form's player when the list is empty.
-                    ' When the UI player is included, VideoSyncFeeds later takes the start
-                    ' position from the UI player.
-                    If PassedFeedList.Count > 0 Or Not PassedIncludeUIVideoPlayer Then
+                    ' When the UI player is included, it is rewound instead, because
+                    ' VideoSyncFeeds later takes the start position from the UI player.
+                    If PassedFeedList.Count > 0 And Not PassedIncludeUIVideoPlayer Then
                         PassedFeedList(0).VideoForm.SetPlayerPosition(0)
                     Else
                         frmMain.AxVideoCapX2VideoPlayer.PlayerSetPos(0)
@@ -2145,9 +2145,12 @@ Public Class clsFeedController
             WaitForFeedsBusy(PassedFeedList)
 
             ' A pending cancel is consumed here and at each later stage. The flag is reset and the
-            ' sub returns, so nothing after that point runs for this call.
+            ' remaining stages are skipped for this call, while Feed0, the timer, the cursor and
+            ' any swapped templates are still put back.
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
+                frmMain.Feed0.Locked = False
+                If DisableMainTimer Then frmMain.Timer1.Enabled = ActiveMessageState
                 Exit Sub
             End If
 
@@ -2186,9 +2189,17 @@ Public Class clsFeedController
                             MyCommand.HymnalNumber = PassedHymnalNumber
                             MyCommand.UpNextTitle = PassedUpNextTitle
                             MyCommand.UpNextLine = PassedUpNextLine
-                            ' Here the transition is taken by the feed's position in
-                            ' PassedFeedList. The later stages take it by FeedNumber - 1.
-                            MyCommand.Transition = Transitions(PassedFeedList.IndexOf(MyFeed)).Clone()
+                            ' The transition is chosen as in the later stages, by FeedNumber - 1,
+                            ' with Feed 0 handled the same way as there.
+                            If .Settings.FeedNumber = 0 Then
+                                If PreviewEverythingMode Then
+                                    MyCommand.Transition = Transitions(GetFeedFromFeedName(My.Settings.PrimaryMonitorFeed).Settings.FeedNumber - 1).Clone()
+                                Else
+                                    MyCommand.Transition = Feed0Transition().Clone()
+                                End If
+                            Else
+                                MyCommand.Transition = Transitions(.Settings.FeedNumber - 1).Clone()
+                            End If
                             .MyNetworkRemoteController.SendRemoteCommand(MyCommand)
                         End If
                     End With
@@ -2232,7 +2243,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             CurrentPDTList = New List(Of clsPDT)
@@ -2271,7 +2282,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             ' A line holding only "*" separates the main text from the alternate-language text.
@@ -2371,7 +2382,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             For Each MyFeed In PassedFeedList
@@ -2446,7 +2457,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             For Each MyFeed In PassedFeedList
@@ -2517,7 +2528,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             For Each MyFeed In PassedFeedList
@@ -2552,7 +2563,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             If NewPDTSyncVideoFeedList.Count > 1 Then
@@ -2581,7 +2592,7 @@ Public Class clsFeedController
 
             If CancelCurrentOperation Then
                 CancelCurrentOperation = False
-                Exit Sub
+                GoTo EndOfStages
             End If
 
             For Each MyFeed In PassedFeedList
@@ -2620,8 +2631,9 @@ Public Class clsFeedController
                 End With
             Next
 
+EndOfStages:
             ' Puts back the feeds' own PDT objects that were parked before the slide was drawn.
-            If Not PassedPDTs Is Nothing Then
+            If Not PassedPDTs Is Nothing AndAlso NewPDTList IsNot Nothing Then
                 For Each MyFeed In PassedFeedList
                     MyFeed.PDT = NewPDTList(PassedFeedList.IndexOf(MyFeed))
                 Next
@@ -2771,7 +2783,7 @@ Public Class clsFeedController
         TempFeedList.Add(PassedFeed)
         WaitForFeedsBusy(TempFeedList)
         If PassedFeed Is frmMain.Feed0 Then
-            PassedFeed.frmStill.TopMost = True
+            PassedFeed.frmStill.TopMost = PassedValue
         Else
             PassedFeed.CurrentTaskText = PassedValue.ToString()
             PassedFeed.CurrentTaskTitle = ""
@@ -2812,33 +2824,38 @@ Public Class clsFeedController
                 MyCurrentVideoFile = PassedFeed.VideoForm.Filename
                 ' The overlay must be read before CreateVideoPictureFileForPreview overwrites the
                 ' same file.
-                Dim OverlayImage As Bitmap = LoadImageFromFile(PassedFilename)
-                OverlayImage.MakeTransparent(TransparantBackgroundColor)
+                Using OverlayImage As Bitmap = LoadImageFromFile(PassedFilename)
+                    OverlayImage.MakeTransparent(TransparantBackgroundColor)
 
-                If PassedFeed.VideoForm.Filename = "Live" Then
-                    ' For live input the feed is cleared to black at speed 50 through
-                    ' FeedControllerAux before the grab, and MyCurrentVideoFrame stays 0.
-                    FeedControllerAux.ClearAll(Color.Black, TempFeedList, False, 50)
+                    If PassedFeed.VideoForm.Filename = "Live" Then
+                        ' For live input the feed is cleared to black at speed 50 through
+                        ' FeedControllerAux before the grab, and MyCurrentVideoFrame stays 0.
+                        FeedControllerAux.ClearAll(Color.Black, TempFeedList, False, 50)
+                        WaitForFeedsBusy(TempFeedList)
+                    Else
+                        MyCurrentVideoFrame = PassedFeed.VideoForm.AxVideoCapX1.PlayerGetPos()
+                    End If
+
                     WaitForFeedsBusy(TempFeedList)
-                Else
-                    MyCurrentVideoFrame = PassedFeed.VideoForm.AxVideoCapX1.PlayerGetPos()
-                End If
 
-                WaitForFeedsBusy(TempFeedList)
+                    CreateVideoPictureFileForPreview(MyCurrentVideoFile, PassedFeed.Settings.LiveVideoDeviceIndex, PassedFilename, , MyCurrentVideoFrame)
 
-                CreateVideoPictureFileForPreview(MyCurrentVideoFile, PassedFeed.Settings.LiveVideoDeviceIndex, PassedFilename, , MyCurrentVideoFrame)
-
-                Dim NewImage As New Bitmap(OverlayImage.Width, OverlayImage.Height, Drawing.Imaging.PixelFormat.Format32bppArgb)
-                MyGraphics = Graphics.FromImage(NewImage)
-
-                ' This reads back the video frame just written, not the overlay.
-                MyGraphics.DrawImage(LoadImageFromFile(PassedFilename), 0, 0, OverlayImage.Width, OverlayImage.Height)
-                MyGraphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
-                MyGraphics.DrawImage(OverlayImage, 0, 0, OverlayImage.Width, OverlayImage.Height)
-                MyGraphics.Dispose()
-                NewImage.Save(PassedFilename)
-                OverlayImage.Dispose()
-                NewImage.Dispose()
+                    Using NewImage As New Bitmap(OverlayImage.Width, OverlayImage.Height, Drawing.Imaging.PixelFormat.Format32bppArgb)
+                        MyGraphics = Graphics.FromImage(NewImage)
+                        Using MyGraphics
+                            ' This reads back the video frame just written, not the overlay.
+                            Using FrameImage As Bitmap = LoadImageFromFile(PassedFilename)
+                                MyGraphics.DrawImage(FrameImage, 0, 0, OverlayImage.Width, OverlayImage.Height)
+                            End Using
+                            MyGraphics.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
+                            MyGraphics.DrawImage(OverlayImage, 0, 0, OverlayImage.Width, OverlayImage.Height)
+                            MyGraphics.Dispose()
+                        End Using
+                        NewImage.Save(PassedFilename)
+                        OverlayImage.Dispose()
+                        NewImage.Dispose()
+                    End Using
+                End Using
             Catch
             End Try
         End If
