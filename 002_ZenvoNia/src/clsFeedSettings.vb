@@ -568,6 +568,7 @@ Public Class clsFeedSettings
         Try
             ' The match uses the stored name without the delimiter stripping done by the FeedName
             ' setter. An unmatched name loads nothing and the current values stay.
+            LoadFromMySettings = True
             Select Case InternalFeedName
                 Case "Feed 0"
                     LoadFromMySettings = LoadfromString(My.Settings.Feed0Settings)
@@ -582,7 +583,7 @@ Public Class clsFeedSettings
                 Case "Feed 5"
                     LoadFromMySettings = LoadfromString(My.Settings.Feed5Settings)
             End Select
-            Return True
+            Return LoadFromMySettings
         Catch ex As Exception
             ErrorNumber = Err.Number
             ErrorDescription = Err.Description
