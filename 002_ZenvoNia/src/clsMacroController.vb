@@ -200,6 +200,9 @@ Public Class clsMacroController
         If RestoreAudioPlayAfterPause Then frmMain.MycmdAudioPlayerPlay()
         If RestoreCDPlayAfterPause Then frmMain.MycmdCDPlay()
         If RestoreVideoPlayAfterPause Then MyCueController.MyFeedController.VideoPlay(CurrentVideoFilename, MyCueController.Feeds, False, Nothing, False, False, "", False, False, -1.0, -1.0)
+        RestoreAudioPlayAfterPause = False
+        RestoreCDPlayAfterPause = False
+        RestoreVideoPlayAfterPause = False
         PausedDelay = MillisecondsLeftToWait
         Paused = False
     End Sub
@@ -518,9 +521,9 @@ Public Class clsMacroController
                 ' one string per event. MacroToString writes the same format.
                 If Not Eventindex = MacroEventsList.Count - 1 Then OutputString &= Delimiter
             Next
-            Dim OutputStream As New IO.StreamWriter(PassedFilename)
-            OutputStream.Write(OutputString)
-            OutputStream.Dispose()
+            Using OutputStream As New IO.StreamWriter(PassedFilename)
+                OutputStream.Write(OutputString)
+            End Using
             Dirty = False
         Catch ex As Exception
             ErrorOccurred = True
