@@ -143,7 +143,7 @@ Public Class clsMessage
         ' CBool throw InvalidCastException.
         InternalFlash = CBool(TempArray(2))
         InternalScroll = CBool(TempArray(3))
-        Me.InternalDuration = CDec(CInt(TempArray(4)))
+        Me.InternalDuration = CDec(TempArray(4))
         ' Colors travel as their Integer value, so a non-numeric field throws here.
         Me.InternalBackColor = CInt(TempArray(5))
         Me.InternalTextColor = CInt(TempArray(6))
