@@ -53,7 +53,7 @@ Public Class clsNetworkRemoteController
     Friend Function SendRemoteCommand(ByVal PassedCommand As clsNetworkRemoteCommand) As Boolean
         'Write a new remote network command to the database.
         'On entry the feed controller object identifies which projector feed is being targeted.
-        SendRemoteCommand = True
+        SendRemoteCommand = False
         If OpenDatabaseFileNew() Then
             Try
                 RowNew = DatasetNew.Tables.Item("Command").Rows(0) 'Set to first row - there is only one row
@@ -72,8 +72,8 @@ Public Class clsNetworkRemoteController
                 SendRemoteCommand = False
                 ErrorDescription = ex.Message
             End Try
-            CloseDatabaseFileNew()
         End If
+        CloseDatabaseFileNew()
     End Function
     Friend Function OpenDatabaseFileNew() As Boolean
         'On entry, MyFeed determines which database is being accessed
