@@ -85,8 +85,8 @@ Public Class clsPDT
     Friend ErrorDescription As String
 
     ''' <summary>
-    ''' Copies every field into a new template. bmpBackground must not be Nothing, because calling
-    ''' Clone on it then throws, and a new clsPDT starts with it Nothing.
+    ''' Copies every field into a new template. A bmpBackground of Nothing stays Nothing in the
+    ''' clone, as a new clsPDT starts with it Nothing.
     ''' </summary>
     Friend Function Clone() As clsPDT
         Dim Template As New clsPDT
@@ -119,9 +119,9 @@ Public Class clsPDT
             .AlternateFontUnderline = Me.AlternateFontUnderline
             .AlternateFontItalic = Me.AlternateFontItalic
             .AlternateFontSizeAdjust = Me.AlternateFontSizeAdjust
-            ' This copies the reference, so the clone and the original share one clsRegion, and
-            ' changing a percent through either changes both.
-            .DisplayRegion = Me.DisplayRegion
+            ' This copies the region's values, so the clone gets its own clsRegion, and changing
+            ' a percent through one does not change the other.
+            .DisplayRegion.LoadFromString(Me.DisplayRegion.ToStringForSave)
             .OverrideBibleMasterFontSizeAdjustUsed = Me.OverrideBibleMasterFontSizeAdjustUsed
             .MeasureBMP = Me.MeasureBMP.Clone
             .ErrorNumber = Me.ErrorNumber
@@ -147,7 +147,7 @@ Public Class clsPDT
             .ShadeColor = Me.ShadeColor
             .ShadeDirection = Me.ShadeDirection
             .BackgroundFilename = Me.BackgroundFilename
-            .bmpBackground = Me.bmpBackground.Clone
+            If Me.bmpBackground IsNot Nothing Then .bmpBackground = Me.bmpBackground.Clone
             .Filename = Me.Filename
             .LoopVideoBackgrounds = Me.LoopVideoBackgrounds
             .UseFrame = Me.UseFrame
@@ -217,14 +217,16 @@ Public Class clsPDT
                 ' is the first one that reaches or passes the width. A string exactly as wide at
                 ' 48 returns 48 without entering the loop.
                 Size = Size + 1
-                MeasureFont = New Font(PassedFontName, Size, FontStyle.Bold)
+                MeasureFont.Dispose()
+                MeasureFont = New Font(PassedFontName, Size, If(PassedFontBold, FontStyle.Bold, FontStyle.Regular))
             Loop
         Else 'It does not work
             ' Shrinks until the string fits or Size reaches 4. At Size 5 a string that still does
             ' not fit goes one step to 4 and stops, so a tiny or negative target yields 4.
             Do Until g.MeasureString(Measure, MeasureFont).Width <= PassedProjectorWidth Or Size < 5
                 Size = Size - 1
-                MeasureFont = New Font(PassedFontName, Size, FontStyle.Bold)
+                MeasureFont.Dispose()
+                MeasureFont = New Font(PassedFontName, Size, If(PassedFontBold, FontStyle.Bold, FontStyle.Regular))
             Loop
         End If 'This loop should be 1 too big
         CalculateFontSize = Size
@@ -253,7 +255,7 @@ Public Class clsPDT
         Try
             Print(FileNumber, "PridaTia! projector setup file" & vbCrLf)
             If LCase(PathOnly(BackgroundFilename)) = LCase(Application.StartupPath & "\graphics\") Then _
-             BackgroundFilename = GetGraphicsFolder(False) & BackgroundFilename
+             BackgroundFilename = GetGraphicsFolder(False) & NoPath(BackgroundFilename)
             ' This overwrites the BackgroundFilename field, so after saving the in-memory value
             ' holds the converted form. LoadFromPrj reverses it with
             ' ConvertSymbolToFullDefaultGraphicsPath.
@@ -383,6 +385,7 @@ CloseFile:
             ErrorNumber = Err.Number
             ErrorDescription = Err.Description
             LoadFromPrj = False
+            FileClose(FileNumber)
             Exit Function
         End Try
         Try 'load the PDT data into the called variables
@@ -630,6 +633,7 @@ CloseFile:
             ' with a 1024x768 drawing. Only the first three letters choose the style, and an
             ' unmatched prefix leaves the new bitmap undrawn.
             If GradientType <> "" And GradientType <> "None" Then
+                If bmpBackground IsNot Nothing Then bmpBackground.Dispose()
                 bmpBackground = New Bitmap(1024, 768, Imaging.PixelFormat.Format32bppArgb)
                 Dim p1, p2 As New Point
                 Dim g As Graphics = Graphics.FromImage(bmpBackground)
@@ -668,6 +672,7 @@ CloseFile:
             Or BackgroundFilename = "" _
             Or BackgroundFilename = "None" Then
                 'No background at all. Simple color and no background graphic
+                If bmpBackground IsNot Nothing Then bmpBackground.Dispose()
                 bmpBackground = New Bitmap(1024, 768, Imaging.PixelFormat.Format24bppRgb)
                 ' With no image in use, any picture loaded above is replaced by this plain fill.
                 Dim g As Graphics = Graphics.FromImage(bmpBackground)
