@@ -166,9 +166,8 @@ Public Class clsPlayOrder
   Private Sub MyTextBox_MouseDoubleClick(ByVal sender As Object, ByVal A As System.Windows.Forms.MouseEventArgs) Handles MyTextBox.MouseDoubleClick
     If MySongController.Enabled And Enabled Then
       Try
-        ' Estimates the line from Y divided by font height, rounded by CInt: Y 25 with height 16
-        ' gives 2. Results of 0 are ignored.
-        Dim LineNumber As Integer = CInt(A.Y / MyTextBox.Font.Height)
+        ' Converts the 0-based line under the pointer to a 1-based position.
+        Dim LineNumber As Integer = MyTextBox.GetLineFromCharIndex(MyTextBox.GetCharIndexFromPosition(A.Location)) + 1
         If LineNumber > 0 And LineNumber <= NumberOfLines(MyTextBox.Text, vbCrLf) Then
           GotoPosition(LineNumber, False)
         End If
