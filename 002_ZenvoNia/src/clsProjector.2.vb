@@ -140,9 +140,15 @@ Partial Public Class clsProjector
                 .Opacity = 1
                 .BackColor = Color.Black
 
+                Dim OldBuffer As Bitmap = .bmBuffer
+                Dim OldGraphics As Graphics = .gBuffer
                 .bmBuffer = New Bitmap(Monitor.Width, Monitor.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
                 .bmBuffer.MakeTransparent(TransparantBackgroundColor) 'Make whole bitmap transparent - solid colors wil remain opaque
                 .gBuffer = Graphics.FromImage(.bmBuffer)
+                If OldGraphics IsNot Nothing Then OldGraphics.Dispose()
+                ' frmTrans may still show the old buffer itself, as DrawText hands it over.
+                If frmTrans.BackgroundImage Is OldBuffer Then frmTrans.BackgroundImage = Nothing
+                If OldBuffer IsNot Nothing Then OldBuffer.Dispose()
                 .gBuffer.Clear(TransparantBackgroundColor)
 
                 .gBuffer.CompositingQuality = System.Drawing.Drawing2D.CompositingQuality.HighSpeed
@@ -198,12 +204,16 @@ Partial Public Class clsProjector
     Friend Sub ResizebmpMiniView(Optional ByVal PassedWidth As Integer = 0, Optional ByVal PassedHeight As Integer = 0)
         Try
             'Set MiniView size
+            Dim OldMiniView As Bitmap = bmpMiniView
+            Dim OldMiniViewGraphics As Graphics = gMiniView
             If PassedWidth = 0 Then
                 bmpMiniView = New Bitmap(picMiniView.Width, picMiniView.Height, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
             Else
                 bmpMiniView = New Bitmap(PassedWidth, PassedHeight, System.Drawing.Imaging.PixelFormat.Format32bppArgb)
             End If
             gMiniView = Graphics.FromImage(bmpMiniView)
+            If OldMiniViewGraphics IsNot Nothing Then OldMiniViewGraphics.Dispose()
+            If OldMiniView IsNot Nothing Then OldMiniView.Dispose()
             gMiniView.CompositingQuality = System.Drawing.Drawing2D.CompositingQuality.HighSpeed
             gMiniView.SmoothingMode = System.Drawing.Drawing2D.SmoothingMode.HighSpeed
             gMiniView.TextRenderingHint = System.Drawing.Text.TextRenderingHint.AntiAlias
