@@ -429,6 +429,8 @@ Partial Public Class clsProjector
 
             End If
 
+            Dim OldStillImage As Image = frmStill.BackgroundImage
+
             ' With transitions disabled, an in transition still makes the same final swap to
             ' bmBuffer without animating, and an out transition changes nothing on screen.
             If Settings.EnableTransitions Then
@@ -1694,6 +1696,8 @@ Partial Public Class clsProjector
                             ' pbxTransition1 gets its own clone of bmBuffer. The Try at the end
                             ' disposes this clone without touching bmBuffer itself.
                             .Image = DirectCast(frmStill.bmBuffer.Clone(), Image)
+                            ' A copy that a picture left on frmTrans is freed; bmBuffer itself, from DrawText, is not.
+                            If frmTrans.BackgroundImage IsNot Nothing AndAlso frmTrans.BackgroundImage IsNot frmStill.bmBuffer Then frmTrans.BackgroundImage.Dispose()
                             frmTrans.BackgroundImage = Nothing
                             Try
                                 ' frmStill.BackgroundImage can be Nothing here. Calling Clone on
@@ -1752,6 +1756,9 @@ Partial Public Class clsProjector
                             frmTrans.pbxTransition2.Image.Dispose()
                         Catch
                         End Try
+                        Dim OldTransImage As Image = frmTrans.BackgroundImage
+                        frmTrans.BackgroundImage = Nothing
+                        If OldTransImage IsNot Nothing Then OldTransImage.Dispose()
                         Application.DoEvents()
 
                     Case "FlyInUp"
@@ -1790,6 +1797,7 @@ Partial Public Class clsProjector
                             .Width = frmTrans.Width
                             .Height = frmTrans.Height
                             .Image = DirectCast(frmStill.bmBuffer.Clone(), Image)
+                            If frmTrans.BackgroundImage IsNot Nothing AndAlso frmTrans.BackgroundImage IsNot frmStill.bmBuffer Then frmTrans.BackgroundImage.Dispose()
                             frmTrans.BackgroundImage = Nothing
                             Try
                                 frmTrans.BackgroundImage = DirectCast(frmStill.BackgroundImage.Clone(), Image)
@@ -1836,6 +1844,9 @@ Partial Public Class clsProjector
                             frmTrans.pbxTransition2.Image.Dispose()
                         Catch
                         End Try
+                        Dim OldTransImage As Image = frmTrans.BackgroundImage
+                        frmTrans.BackgroundImage = Nothing
+                        If OldTransImage IsNot Nothing Then OldTransImage.Dispose()
                         Application.DoEvents()
 
                     Case "FlyInRight"
@@ -1874,6 +1885,7 @@ Partial Public Class clsProjector
                             .Width = frmTrans.Width
                             .Height = frmTrans.Height
                             .Image = DirectCast(frmStill.bmBuffer.Clone(), Image)
+                            If frmTrans.BackgroundImage IsNot Nothing AndAlso frmTrans.BackgroundImage IsNot frmStill.bmBuffer Then frmTrans.BackgroundImage.Dispose()
                             frmTrans.BackgroundImage = Nothing
                             Try
                                 frmTrans.BackgroundImage = DirectCast(frmStill.BackgroundImage.Clone(), Image)
@@ -1920,6 +1932,9 @@ Partial Public Class clsProjector
                             frmTrans.pbxTransition2.Image.Dispose()
                         Catch
                         End Try
+                        Dim OldTransImage As Image = frmTrans.BackgroundImage
+                        frmTrans.BackgroundImage = Nothing
+                        If OldTransImage IsNot Nothing Then OldTransImage.Dispose()
                         Application.DoEvents()
 
                     Case "FlyInLeft"
@@ -1959,6 +1974,7 @@ Partial Public Class clsProjector
                             .Width = frmTrans.Width
                             .Height = frmTrans.Height
                             .Image = DirectCast(frmStill.bmBuffer.Clone(), Image)
+                            If frmTrans.BackgroundImage IsNot Nothing AndAlso frmTrans.BackgroundImage IsNot frmStill.bmBuffer Then frmTrans.BackgroundImage.Dispose()
                             frmTrans.BackgroundImage = Nothing
                             Try
                                 frmTrans.BackgroundImage = DirectCast(frmStill.BackgroundImage.Clone(), Image)
@@ -2005,6 +2021,9 @@ Partial Public Class clsProjector
                             frmTrans.pbxTransition2.Image.Dispose()
                         Catch
                         End Try
+                        Dim OldTransImage As Image = frmTrans.BackgroundImage
+                        frmTrans.BackgroundImage = Nothing
+                        If OldTransImage IsNot Nothing Then OldTransImage.Dispose()
                         Application.DoEvents()
 
                 End Select
@@ -2024,6 +2043,8 @@ Partial Public Class clsProjector
                 End If
 
             End If
+
+            If OldStillImage IsNot Nothing AndAlso OldStillImage IsNot frmStill.BackgroundImage Then OldStillImage.Dispose()
 
             ' The final z-order is set only on a real output screen: not in preview mode, not on
             ' the primary monitor, and only while still Visible. frmMessage is raised again after
