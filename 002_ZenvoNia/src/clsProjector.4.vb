@@ -62,7 +62,11 @@ Partial Public Class clsProjector
 
 				' frmTrans gets its own copy, so later redraws of bmBuffer do not change the image
 				' being shown.
+				Dim OldBackgroundImage As Image = frmTrans.BackgroundImage
 				frmTrans.BackgroundImage = CType(frmStill.bmBuffer.Clone, Image)
+				If OldBackgroundImage IsNot Nothing AndAlso OldBackgroundImage IsNot CurrentTaskPicture AndAlso OldBackgroundImage IsNot frmStill.bmBuffer Then
+					OldBackgroundImage.Dispose()
+				End If
 
 				Try
 					' Lets pending paint messages run before the transition starts. Errors here
@@ -96,7 +100,9 @@ Partial Public Class clsProjector
 				' black background.
 				frmStill.gBuffer.DrawImage(CurrentTaskPicture, 0, 0, frmStill.ClientSize.Width, frmStill.ClientSize.Height)
 
+				Dim OldBackgroundImage As Image = frmTrans.BackgroundImage
 				frmTrans.BackgroundImage = CType(frmStill.bmBuffer.Clone, Image)
+				If OldBackgroundImage IsNot Nothing AndAlso OldBackgroundImage IsNot frmStill.bmBuffer Then OldBackgroundImage.Dispose()
 
 				Try
 					Application.DoEvents()
@@ -244,6 +250,9 @@ Partial Public Class clsProjector
 		Next
 
 		myGraphics.Dispose()
+		DropShadowBrush.Dispose()
+		OutlineBrush.Dispose()
+		TextBrush.Dispose()
 	End Sub
 
 	''' <summary>
@@ -328,7 +337,7 @@ Partial Public Class clsProjector
 
 		' One font height is added as horizontal padding beyond the longest line.
 		TotalWidth = (LongestLineSize(Message.Text, frmMessage.lblMeasure)) + (frmMessage.lblMeasure.Font.Height)
-		TotalHeight = CInt((NumberOfLines(Message.Text, vbCrLf) * frmMessage.lblMeasure.Font.Height) + ((NumberOfLines(Message.Text, "|") - 1) * MessageLineSpacing) + FormTotalBorderWidth)
+		TotalHeight = CInt((NumberOfLines(Message.Text, vbCrLf) * frmMessage.lblMeasure.Font.Height) + ((NumberOfLines(Message.Text, "|") - 1) * (MessageLineSpacing * frmMessage.lblMeasure.Font.Height)) + FormTotalBorderWidth)
 
 		' 32 bits a pixel: Mono's libgdiplus draws nothing of a 24-bit picture that fills the picture box.
 		frmMessage.bmpMessage = New Bitmap(TotalWidth, TotalHeight, Imaging.PixelFormat.Format32bppRgb)
@@ -394,7 +403,7 @@ Partial Public Class clsProjector
 				LeftPos = VideoForm.Left + VideoForm.Width - LeftIndent
 				SingleLine = 0
 				ScrollText = False
-				TopPos -= Settings.TextMarginTop
+				TopPos -= Settings.TextMarginBottom
 				LeftPos -= Settings.TextMarginRight
 
 			Case "LowerLeft"
@@ -406,7 +415,7 @@ Partial Public Class clsProjector
 				LeftIndent = CInt(TotalWidth + (FormTotalBorderWidth / 2))
 				SingleLine = 0
 				ScrollText = False
-				TopPos -= Settings.TextMarginTop
+				TopPos -= Settings.TextMarginBottom
 				LeftPos += Settings.TextMarginLeft
 
 		End Select
