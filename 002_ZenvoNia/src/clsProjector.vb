@@ -545,6 +545,33 @@ Partial Public Class clsProjector
         'For the preview to file, we use a black background showing a white frame and in preview to picture box a small center text area
         '## PREVIEW TO FILE ##'
         DrawTextOnGraphics(gMiniView, CurrentTaskText, FontMain, FontAlternate, BrushMainText, BrushAlternateText, PDT.ShadeLevel, PDT.ShadeDirection, PDT.OutlineLevel, BrushShade, BrushOutline, PDT.DisplayRegion, PDT.LineSpacing, PDT.HorizCentering, CurrentTaskTitle, FontTitle, BrushTitleText, CurrentTaskAuthor, FontAuthor, BrushAuthorText, CurrentTaskCopyright, FontCopyright, BrushCopyrightText, bmpMiniView.Width, bmpMiniView.Height, Nothing, Not (PreviewPicToFileFilename = ""), bmpMiniView.Width, bmpMiniView.Height)
+        '## Restore the values backed up before the overrides
+        If UseOverrideTitleAuthorBackColor Then
+            PDT.TitleBackColor = TempTitleBackColor
+            PDT.AuthorBackColor = TempAuthorBackColor
+        End If
+        If UseOverrideRegion Then
+            PDT.DisplayRegion = TempRegion
+        End If
+        If UseOverrideFontSizeAdjust Then
+            PDT.MainFontSizeAdjust += TempMainFontSizeAdjust - OverrideFontSizeAdjust
+            PDT.AlternateFontSizeAdjust += TempAltFontSizeAdjust - OverrideFontSizeAdjust
+        End If
+        If UseOverrideTitleAuthorFrameStyle Then
+            PDT.TitleAuthorFrame = TempTAFrameStyle
+        End If
+        If UseOverrideTATransparantBackground Then
+            PDT.TransparantBackgroundTitleAuthor = TempTATransparantBackground
+        End If
+        If UseOverrideHorizCent Then
+            PDT.HorizCentering = TempHorizCent
+        End If
+        If UseOverRideLineSpacing Then
+            PDT.LineSpacing = TempLineSpacing
+        End If
+        If UseOverrideTitleAuthorFrameColor Then
+            PDT.TitleAuthorFrameColor = TempTAFrameColor
+        End If
         '####################'
         If ForPreviewPicOnly = True Then
             'Provide monitors screen with new preview picture for monitor
