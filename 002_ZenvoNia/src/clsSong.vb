@@ -100,9 +100,10 @@ Public Class clsSong
             End If
             Dim SongsPrjDefaults As New List(Of String)
             ' Always yields exactly five entries. A slot whose PRJDefaults flag is "True" reports
-            ' "Default"; otherwise it reports the stored filename at the same index.
+            ' "Default", as does a slot with no stored filename; otherwise it reports the stored
+            ' filename at the same index.
             For intcount As Integer = 0 To 4
-                If m_PRJDefaults(intcount) = "True" Then
+                If m_PRJDefaults(intcount) = "True" OrElse IsNothing(m_ProjectorDisplayTemplateFilenames) OrElse m_ProjectorDisplayTemplateFilenames.Count <= intcount Then
                     SongsPrjDefaults.Add("Default")
                 Else
                     SongsPrjDefaults.Add(m_ProjectorDisplayTemplateFilenames(intcount))
