@@ -654,6 +654,7 @@ Public Class clsSongController
                         TotalOtherHeight += OtherTextBoxList(K).MyTextBox.Height
                     Else
                         OtherLabel(K).Text = Piece.PieceTitle
+                        OtherTextBoxList(K).MyTextBox.Height = DefaultTextBoxHeight
                         TotalOtherHeight += LineHeight + DefaultTextBoxHeight + 1
                     End If
                     If LastOtherTitle <> "" Then
@@ -766,6 +767,8 @@ Public Class clsSongController
             OtherTextBoxList(I).MyTextBox.BorderStyle = BorderStyle.None
             OtherTextBoxList(I).MyTitle = ""
             VerseTextBoxList(I).PriLangText = ""
+            VerseTextBoxList(I).AltLangText = ""
+            OtherTextBoxList(I).PriLangText = ""
             OtherTextBoxList(I).AltLangText = ""
             VerseLabel(I).Text = ""
             OtherLabel(I).Text = ""
