@@ -132,6 +132,7 @@ Public Class clsSongControllerTextBox
                         MySongController.MyCueController.MyFeedController.ShowText(TheText, TranisionList, MySongController.MyCueController.Feeds, "", "", "", "", "", "", "", Nothing, "")
                     End If
                     If MySongController.AnnouncementSelected Then
+                        MySongController.MyCueController.MyFeedController.UseBibleOverrides = False
                         MySongController.MyCueController.MyFeedController.UseAnnouncementOverrides = True
                         MySongController.MyCueController.MyFeedController.ShowText(TheText, TranisionList, MySongController.MyCueController.Feeds, "", "", "", "", "", "", "", Nothing, "")
                     End If
