@@ -274,7 +274,7 @@ Public Class clsSongDatabase
             DatasetUsageTracking.Tables("UsageTracking").Rows.Add(RowUsageTracking)
 
             If SaveOK Then
-                CommitUsageTrackingChangesToDatabase()
+                SaveOK = (CommitUsageTrackingChangesToDatabase() <> 0)
             End If
 
             Return SaveOK
@@ -306,7 +306,10 @@ Public Class clsSongDatabase
 
             Try
 
-                OpenDatabaseFileNew(GetSongDatabasePathAndFilename)
+                If Not OpenDatabaseFileNew(GetSongDatabasePathAndFilename) Then
+                    CloseDatabaseFileNew()
+                    Return False
+                End If
                 Usage = New clsUsage 'empty usage item
                 ' Delete only marks a row, which stays in Rows until Update, so indexes stay
                 ' valid. Each row is read before it is deleted.
@@ -482,6 +485,7 @@ Public Class clsSongDatabase
             ' A new song is always dated today, whatever CreationDate it carried.
             RowNew.Item("CreationDate") = Date.Today
             RowNew.Item("Transition") = SongTools.TransitionListToDelimitedString(PassedSong.Transitions)
+            RowNew.Item("ShowTitleAuthorCopyrightOn") = PassedSong.ShowTitleAuthorCopyrightOn
 
             ' The row is only in the dataset here; AddSongToDatabase writes it with
             ' CommitSongChangesToDatabase.
@@ -526,8 +530,7 @@ Public Class clsSongDatabase
             RowNew.Item("ShowTitleAuthorCopyrightOn") = PassedSong.ShowTitleAuthorCopyrightOn
             RowNew.Item("HymnalNumber") = PassedSong.HymnalNumber
 
-            CommitSongChangesToDatabase()
-            Return True
+            Return (CommitSongChangesToDatabase() <> 0)
         Catch
             ErrorNumber = Err.Number
             ' Error number 5 is reported as a duplicate title.
@@ -563,15 +566,16 @@ Public Class clsSongDatabase
     End Function
 
     ''' <summary>
-    ''' Returns the number of rows written, or 0 when Update throws; the exception is not kept in
-    ''' the error fields.
+    ''' Returns the number of rows written, or 0 when Update throws, with ErrorDescription set and
+    ''' ErrorNumber left as it was.
     ''' </summary>
     Friend Function CommitUsageTrackingChangesToDatabase() As Integer
 
         Try
             CommitUsageTrackingChangesToDatabase = DataAdapterUsageTracking.Update(DatasetUsageTracking, "UsageTracking")
-        Catch
+        Catch ex As Exception
             CommitUsageTrackingChangesToDatabase = 0
+            ErrorDescription = "Error commiting usage changes to database: " & ex.Message
         End Try
 
     End Function
@@ -1496,12 +1500,11 @@ Public Class clsSongDatabase
             SaveOK = AddSongRow(PassedSong)
 
             If SaveOK Then
+                ' The ID drawn during AddSongRow goes back to the caller through the ByRef song.
+                PassedSong.RecordId = CurrentRecordID
                 ' Zero written song rows count as a failed save.
                 SaveOK = (CommitSongChangesToDatabase() <> 0)
             End If
-
-            ' The ID drawn during AddSongRow goes back to the caller through the ByRef song.
-            PassedSong.RecordId = CurrentRecordID
 
             CloseDatabaseFileNew()
 
