@@ -290,8 +290,8 @@ Public Class clsSongTools
         Dim TempArray() As String
         WholeSongFromString = New clsSong
 
-        ' A missing field, a RecordId CLng cannot read or a date CDate cannot read ends the parse
-        ' silently. The song keeps every field set before the failing line and defaults after it.
+        ' A missing field ends the parse silently. The song keeps every field set before the
+        ' failing line and defaults after it. A RecordId or date that cannot be read keeps its default.
         Try
             TempArray = Split(PassedString, "|")
             With WholeSongFromString
@@ -309,20 +309,19 @@ Public Class clsSongTools
                 .ProjectorDisplayTemplateFilenames = ProjDisplayTemplateOrTransitionStringToList(TempArray(11), "*")
                 .Transitions = TransitionStringToList(TempArray(12))
                 .Publisher = TempArray(13)
-                .RecordId = CLng(TempArray(14))
+                If IsNumeric(TempArray(14)) Then .RecordId = CLng(TempArray(14))
                 .Title = TempArray(15)
                 .User1 = TempArray(16)
                 .User2 = TempArray(17)
                 ' CreationDate is written with & and read with CDate, both under the current
                 ' culture, so the text must be read under the culture it was written in.
-                .CreationDate = CDate(TempArray(18))
+                If IsDate(TempArray(18)) Then .CreationDate = CDate(TempArray(18))
                 .PRJDefaults = ProjDisplayTemplateOrTransitionStringToList(TempArray(19), "*")
                 ' Every song read here comes back Dirty, including every Clone.
                 .Dirty = True
-                ' FirstLine is the first line of the first piece. With no pieces, Lyrics(0)
-                ' throws, the Catch ends reading, and ShowTitleAuthorCopyrightOn below is left
+                ' FirstLine is the first line of the first piece. With no pieces it is left
                 ' unset.
-                .FirstLine = GetLine(1, .Lyrics(0).PieceText, vbCrLf)
+                If .Lyrics.Count > 0 Then .FirstLine = GetLine(1, .Lyrics(0).PieceText, vbCrLf)
                 .ShowTitleAuthorCopyrightOn = TempArray(20)
 
             End With
