@@ -9,7 +9,7 @@ Public Class clsWallpaper
 
     Public Function GetWallPaper() As String
 
-        Dim objRegKey As Microsoft.Win32.RegistryKey
+        Dim objRegKey As Microsoft.Win32.RegistryKey = Nothing
         ErrorMessage = ""
         Try
             'Retrieve the registry key.
@@ -21,6 +21,8 @@ Public Class clsWallpaper
         Catch ex As Exception
             ErrorMessage = ex.Message
             GetWallPaper = "Error"
+        Finally
+            If objRegKey IsNot Nothing Then objRegKey.Close()
         End Try
     End Function
 
