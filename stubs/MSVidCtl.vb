@@ -122,6 +122,13 @@ Namespace Global.AxMSVidCtlLib
 
         Private ViewName As String = ""
 
+        Public Event KeyPressEvent(ByVal sender As Object, ByVal e As _IMSVidCtlEvents_KeyPressEvent)
+
+        Protected Overrides Sub OnKeyPress(ByVal e As KeyPressEventArgs)
+            MyBase.OnKeyPress(e)
+            RaiseEvent KeyPressEvent(Me, New _IMSVidCtlEvents_KeyPressEvent With {.keyAscii = AscW(e.KeyChar)})
+        End Sub
+
         Public Sub New()
             BackColor = Color.Black
         End Sub

@@ -110,7 +110,7 @@ Err_Handler:
 
     End Sub
 
-    Private Sub oVideoControl_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSVidCtlLib._IMSVidCtlEvents_KeyPressEvent)
+    Private Sub oVideoControl_KeyPressEvent(ByVal sender As Object, ByVal e As AxMSVidCtlLib._IMSVidCtlEvents_KeyPressEvent) Handles oVideoControl.KeyPressEvent
         'WHPE make the pressing of the ESC key exit out of the DVD full-screen mode (kind of a way for the user to say they are finished with DVD playback )
         If e.keyAscii = Keys.Escape Then
             If DVDPlayState = "Playing" Then Call frmMain.cmdDVDPlay.PerformClick()
@@ -139,7 +139,9 @@ Err_Handler:
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         On Error Resume Next
         If DVDPlayState = "Playing" Then
-            If DVDClipCompareTime(ClipOutTime, oVidWebDVD.CurrentTime) = "Past" Then
+            Dim sCompare As String = ""
+            sCompare = DVDClipCompareTime(ClipOutTime, oVidWebDVD.CurrentTime)
+            If sCompare = "Past" Then
                 ' Disable first so the stop click fires only once.
                 Timer1.Enabled = False
                 frmMain.cmdDVDPlay.PerformClick()
