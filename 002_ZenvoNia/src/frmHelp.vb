@@ -55,7 +55,6 @@ Public Class frmHelp
 
     Private Sub cmdHome_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHome.Click
         GotoTableOfContents()
-        WebBrowser1.GoForward()
     End Sub
 
     Friend Sub GototHelpPage(PassedHelpPage As String)
