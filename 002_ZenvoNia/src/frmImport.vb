@@ -71,6 +71,8 @@ Public Class frmImport
     End Sub
     Private Sub OpenSongFile()
         If FromFile <> "" Then
+            SongList.Clear()
+            clbFrom.Items.Clear()
             If Not DoingOldFormat Then
                 If Not SongData.OpenDatabaseFileNew(FromFile) Then 'We're working with a new format database - convert it.
                     SongData.CloseDatabaseFileNew()
@@ -214,7 +216,7 @@ Public Class frmImport
         SongData.CloseDatabaseFileNew()
     End Sub
     Private Sub clbFrom_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles clbFrom.MouseClick
-        If clbFrom.Items.Count > 0 Then
+        If clbFrom.SelectedIndex >= 0 Then
             txtSongPreview.Text = SongTools.QuickViewText(Me.SongList(Me.clbFrom.SelectedIndex), True, False, False, False, False, "Single")
         End If
     End Sub
@@ -235,6 +237,7 @@ Public Class frmImport
         Me.Width = MyWidth
     End Sub
     Private Sub clbFrom_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles clbFrom.SelectedIndexChanged
+        If clbFrom.SelectedIndex < 0 Then Exit Sub
         txtSongPreview.Text = SongTools.QuickViewText(Me.SongList(Me.clbFrom.SelectedIndex), True, False, False, False, False, "Single")
     End Sub
 End Class
