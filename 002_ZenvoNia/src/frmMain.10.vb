@@ -131,11 +131,15 @@ Partial Public Class frmMain
         lblSongControllerTitle.Width = pnlTextViewOuter1.Width + pnlTextViewOuter2.Width
 
         ' Below 1440 pixels of form width the notes font is 10 pt; otherwise it is 12 pt. A new
-        ' Font is created on every size change.
+        ' Font is created only when the required font differs from the current one.
         If Me.Width < 1440 Then
-            lblDVDPlayerNotes.Font = New Font("Arial", 10)
+            If lblDVDPlayerNotes.Font.Name <> "Arial" OrElse lblDVDPlayerNotes.Font.Size <> 10 Then
+                lblDVDPlayerNotes.Font = New Font("Arial", 10)
+            End If
         Else
-            lblDVDPlayerNotes.Font = New Font("Arial", 12)
+            If lblDVDPlayerNotes.Font.Name <> "Arial" OrElse lblDVDPlayerNotes.Font.Size <> 12 Then
+                lblDVDPlayerNotes.Font = New Font("Arial", 12)
+            End If
         End If
     End Sub
 
@@ -209,7 +213,7 @@ Partial Public Class frmMain
             Catch
             End Try
             frmPRJD.InitializeForEdit(PRJDPassed)
-            frmPRJD.DoingImport = True
+            frmPRJD.DoingImport = False
             frmPRJD.Show(Me)
         End If
     End Sub
