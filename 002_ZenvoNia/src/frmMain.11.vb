@@ -49,7 +49,7 @@ Partial Public Class frmMain
                     PopulateBibleVersions(cboBibleVersions, cboBibleVersionsSource.SelectedIndex, False)
                     My.Settings.BibleVersion = cboBibleVersions.SelectedItem.ToString
                 Else
-                    If Not FileExists(XMLBibleNameToFilename(cboBibleVersions.SelectedItem.ToString)) Then
+                    If cboBibleVersions.SelectedItem.ToString <> "Select installed XML Bibles..." AndAlso Not FileExists(XMLBibleNameToFilename(cboBibleVersions.SelectedItem.ToString)) Then
                         If Not DontPromptXMLBibleNotFound Then
                             Ans = MsgBox("The selected Open XML Bible file could not be found. It may have been renamed, moved, or deleted. Do you want to remove this item from the list? CLick 'Yes' to remove '" & My.Settings.BibleVersion & "'.", MsgBoxStyle.YesNo, "XML Bible not found")
                         End If
@@ -507,6 +507,7 @@ Partial Public Class frmMain
         BibleVerse = New clsBibleVerse
         BibleVerseList = New List(Of clsBibleVerse)
         BiblePassage = New clsBiblePassage
+        If lbBibleSearchResults.SelectedIndex = -1 Then Exit Sub
         tmpBibleVerse = CurrentBibleSearchResults(lbBibleSearchResults.SelectedIndex)
         With BibleVerse
             .VerseText = tmpBibleVerse.VerseText
