@@ -149,6 +149,7 @@ Partial Public Class frmMain
                 s = NextAvailableFilename(s)
                 Try
                     FileCopy(GetSongDatabasePathAndFilename, s)
+                    My.Settings.LastBackedUp = Now
                     Try
                         Me.Focus()
                     Catch
@@ -160,7 +161,6 @@ Partial Public Class frmMain
             End If
             .Dispose()
         End With
-        My.Settings.LastBackedUp = Now
 
     End Sub
 
