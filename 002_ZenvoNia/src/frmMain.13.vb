@@ -220,6 +220,7 @@ Partial Public Class frmMain
         'Once restored, the song list and song listview are populated from the database.
 
         Dim DestinationFilename As String
+        Dim RenamedCurrent As Boolean = False
 
         If MsgBox("Your current song database file will be replaced by the backup file you select. Any new songs entered since the backup " _
         & "was made will be lost. Proceed?", vbYesNo, "Confirm replace song database file") = vbYes Then
@@ -255,12 +256,14 @@ Partial Public Class frmMain
                                 ' The rename must come before FileCopy so the database path is
                                 ' free. If no database exists yet, the rename is skipped and the
                                 ' copy simply creates the file. If FileCopy then fails, the
-                                ' previous database exists only under the "Copy of" name.
+                                ' previous database is renamed back from the "Copy of" name.
                                 Rename(GetSongDatabasePathAndFilename, DestinationFilename)
+                                RenamedCurrent = True
                             End If
 
                             'Restore song database from backup file
                             FileCopy(.FileName, GetSongDatabasePathAndFilename)
+                            RenamedCurrent = False
                             MsgBox("Song database restore successful.", vbInformation)
 
                             'Refresh
@@ -268,6 +271,10 @@ Partial Public Class frmMain
                             PopulateSongListAndSongListViewFromDatabase()
                             RefreshAfterSongEdit()
                         Catch ex As Exception
+                            If RenamedCurrent Then
+                                If FileIO.FileSystem.FileExists(GetSongDatabasePathAndFilename) Then Kill(GetSongDatabasePathAndFilename)
+                                Rename(DestinationFilename, GetSongDatabasePathAndFilename)
+                            End If
                             DisplayErrorMessage(ex, "Song database restore error")
                         End Try
                     Else
@@ -320,6 +327,7 @@ Partial Public Class frmMain
                 ' first, because the UI does not update again until CreateZip returns.
                 Application.DoEvents()
 
+                Try
                 'Do the backup
                 DestinationPath = .SelectedPath & "\" & "PridaTia data folder backup " & Replace(Now.ToShortDateString, "/", "_") & ".WHPEB"
                 DestinationPath = NextAvailableFilename(DestinationPath)
@@ -337,6 +345,7 @@ Partial Public Class frmMain
                     Fz.CreateZip(DestinationPath, GetDataFolder(False), True, "-\.wav$")
                 End If
 
+                Finally
                 'Indicate complete
                 ProgressBar1.Dispose()
                 Me.Cursor = Cursors.Default
@@ -344,16 +353,17 @@ Partial Public Class frmMain
                 ' The song view is set back to whatever visibility it had before the backup,
                 ' rather than forced visible.
                 MySongView.Visible = WasVisibleTest
+                End Try
                 MsgBox("Data folder successfully backed up. The backup file that was created is named: " & NoPath(DestinationPath) & ".", _
                 MsgBoxStyle.Information, "Data folder backup successful")
+
+                'Restamp as most recently backed up
+                My.Settings.LastBackedUp = Now
             End If
         End With
         FolderDialog1.Dispose()
         Cursor = Cursors.Default
         FolderDialog1 = Nothing
-
-        'Restamp as most recently backed up
-        My.Settings.LastBackedUp = Now
     End Sub
 
 
@@ -381,6 +391,7 @@ Partial Public Class frmMain
                 WasVisibleTest = MySongView.Visible
                 MySongView.Visible = False
                 Application.DoEvents()
+                Try
                 ' The graphics archive uses the same .WHPEB extension as the data backup. Only the
                 ' "graphics folder backup" text in the name tells the two apart.
                 DestinationPath = .SelectedPath & "\" & "PridaTia graphics folder backup " & Replace(Now.ToShortDateString, "/", "_") & ".WHPEB"
@@ -388,9 +399,12 @@ Partial Public Class frmMain
                 Fz.CreateEmptyDirectories = True
                 ' The whole graphics folder is zipped recursively with no filter.
                 Fz.CreateZip(DestinationPath, GetGraphicsFolder(False), True, "")
+                Finally
                 WaitForm.Dispose()
                 Application.DoEvents()
                 MySongView.Visible = WasVisibleTest
+                Me.Cursor = Cursors.Default
+                End Try
                 MsgBox("Graphics folder successfully backed up. The backup file that was created is named: " & NoPath(DestinationPath) & ".", _
                 MsgBoxStyle.Information, "Graphics folder backup successful")
             End If
