@@ -145,6 +145,10 @@ Partial Public Class frmMain
                         End If
                     Catch e
                         DisplayErrorMessage(e, "Audio open error")
+                        AudioPlayerClip = ""
+                        AudioPlayerClipLoaded = False
+                        Me.Cursor = Cursors.Default
+                        Exit Sub
                     End Try
 
                     ' Overwrites the clip's own TotalLength and ClipLength with the measured
@@ -371,7 +375,7 @@ Partial Public Class frmMain
         Else
             AxVideoCapX2VideoPlayer.PlayerSetPos(VideoInPoint)
         End If
-        If FeedList.Count > 0 Then CueControllers(ActiveCueListIndex).MyFeedController.VideoSetPosition(FeedList, 0, VideoPlayerPlayState = "Playing")
+        If FeedList.Count > 0 Then CueControllers(ActiveCueListIndex).MyFeedController.VideoSetPosition(FeedList, If(VideoInPoint > 0, VideoInPoint, 0), VideoPlayerPlayState = "Playing")
         ' The scrollbar is re-read from the player rather than assumed.
         HscrollVideoPlayerPosition.Value = AxVideoCapX2VideoPlayer.PlayerGetPos()
     End Sub
