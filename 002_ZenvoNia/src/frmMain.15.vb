@@ -30,6 +30,7 @@ Partial Public Class frmMain
                 .CuePosition = PassedCueListPos
                 ' Modal, unlike the Impress form, which is shown modeless.
                 .ShowDialog(Me)
+                .Dispose()
             End With
         End If
 
@@ -368,7 +369,10 @@ Partial Public Class frmMain
             txtMessage.Text = .Text
             ' Assigning NumericUpDown.Value above Maximum throws. A longer duration, such as the
             ' 99999 used for show-indefinitely, is replaced by the saved default, and this changes
-            ' the passed message too.
+            ' the passed message too. The show-indefinitely box is set from the stored duration
+            ' first, and the duration box is enabled as a click on it would.
+            chkMessageShowIndef.Checked = (.Duration = 99999)
+            udMessageDuration.Enabled = Not chkMessageShowIndef.Checked
             If .Duration > udMessageDuration.Maximum Then .Duration = My.Settings.MessageDuration
             udMessageDuration.Value = .Duration
         End With
@@ -498,10 +502,12 @@ Partial Public Class frmMain
                 tStr = Replace(MyArr(i), vbCrLf, Chr(4), 1, -1, vbTextCompare)
                 tsMessagePrevious.DropDownItems.Add(tStr)
             Next
-            ' The last drop-down entry is always dropped. With an empty setting that is the single
-            ' empty string Split returns. Otherwise it is the oldest of up to 16 stored messages,
-            ' so at most 15 are offered.
-            tsMessagePrevious.DropDownItems.RemoveAt(tsMessagePrevious.DropDownItems.Count - 1)
+            ' The last drop-down entry is dropped only when empty: the empty string that Split
+            ' returns for an empty setting, which AddMessage keeps last until 16 messages are
+            ' stored. Stored messages are all offered.
+            If tsMessagePrevious.DropDownItems(tsMessagePrevious.DropDownItems.Count - 1).Text = "" Then
+                tsMessagePrevious.DropDownItems.RemoveAt(tsMessagePrevious.DropDownItems.Count - 1)
+            End If
         Catch
 
         End Try
