@@ -55,7 +55,7 @@ Partial Public Class frmMain
             ' Shuffling or looping the whole list needs at least two items.
             AudioListMenuShuffleList.Enabled = (lstAudioFiles.Items.Count > 1)
             AudioListMenuLoopList.Enabled = (lstAudioFiles.Items.Count > 1)
-            lstAudioFiles.ContextMenuStrip.Show(New Point(e.X, e.Y))
+            lstAudioFiles.ContextMenuStrip.Show(lstAudioFiles, New Point(e.X, e.Y))
         End If
     End Sub
 
