@@ -32,6 +32,7 @@ Partial Public Class frmMain
         'make sure clip and list don't loop at the same time
         If mnuAudioLoopCurrentClip.Checked Then
             mnuAudioLoopCurrentList.Checked = False
+            AudioListMenuLoopList.Checked = False
             AudioPlayerLoopList = False
         End If
     End Sub
@@ -44,6 +45,7 @@ Partial Public Class frmMain
         'make sure clip and list don't loop at the same time
         If AudioPlayerLoopList Then
             mnuAudioLoopCurrentClip.Checked = False
+            AudioListMenuLoopSelectedItem.Checked = False
             AudioPlayerLoopClip = False
         End If
     End Sub
@@ -83,7 +85,7 @@ Partial Public Class frmMain
 
         If SwapTo > 1 Then
             For I = 0 To SwapTo - 1
-                SwapIndex = Random.Next(0, SwapTo - 1)
+                SwapIndex = Random.Next(0, SwapTo)
                 'put the item we'll be overwriting in a temp variable
                 SwapWith = AudioPlayList.Item(SwapIndex).ToString
                 'make a new clipitem
