@@ -105,6 +105,7 @@ Partial Public Class frmMain
                     Me.Cursor = Cursors.Default
                 End If
             End If
+            .Dispose()
         End With
     End Sub
     Private Sub cmdClearToBlackTransitions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
@@ -120,6 +121,7 @@ Partial Public Class frmMain
             If .ShowDialog = DialogResult.OK Then
                 My.Settings.FadeToBlackTransitions = TransitionListToString(ClearToBlackTransitions)
             End If
+            .Dispose()
         End With
     End Sub
     Private Sub cmdShowLogoTransitions_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
@@ -133,6 +135,7 @@ Partial Public Class frmMain
             If .ShowDialog = DialogResult.OK Then
                 My.Settings.ShowLogoTransitions = TransitionListToString(ShowLogoTransitions)
             End If
+            .Dispose()
         End With
 
     End Sub
@@ -147,6 +150,7 @@ Partial Public Class frmMain
             If .ShowDialog = DialogResult.OK Then
                 My.Settings.FadeToBackgroundTransitions = TransitionListToString(ClearToBackgroundTransitions)
             End If
+            .Dispose()
         End With
 
     End Sub
@@ -169,6 +173,7 @@ Partial Public Class frmMain
 
                 CueControllers(ActiveCueListIndex).RefreshTransitionsAfterSelectedNewForAnnouncement(ThisAnnouncement)
             End If
+            .Dispose()
         End With
 
     End Sub
@@ -240,6 +245,7 @@ Partial Public Class frmMain
                     CueController.RefreshTransitionsAfterSelectedNewForCurrentSong(Nothing)
                 Next
             End If
+            .Dispose()
         End With
 
     End Sub
@@ -337,7 +343,7 @@ Partial Public Class frmMain
         If CueControllers(ActiveCueListIndex).Dirty Then
             SaveBackgroundText = MsgBox("There are unsaved changes in cue list: " & Trim(CueControllers(ActiveCueListIndex).MyTabPage.Text) & ". Would you like to save the changes first?", MsgBoxStyle.YesNoCancel, "Save changes?")
             If SaveBackgroundText = MsgBoxResult.Yes Then
-                CueControllers(ActiveCueListIndex).SaveCue(False)
+                If Not CueControllers(ActiveCueListIndex).SaveCue(False) Then SaveBackgroundText = MsgBoxResult.Cancel
             End If
         End If
         If SaveBackgroundText <> MsgBoxResult.Cancel Then
@@ -383,7 +389,7 @@ Partial Public Class frmMain
             Dim SongIndex As Integer = -1
             If CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems.Count = 1 Then
                 ' only one song selected, set its transitions for editing
-                Dim FoundSong As ListViewItem = lvwSongs.FindItemWithText(CueControllers(ActiveCueListIndex).CueList(CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems(0).Index).Title)
+                Dim FoundSong As ListViewItem = lvwSongs.FindItemWithText(CueControllers(ActiveCueListIndex).CueList(CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems(0).Index).Title, True, 0, False)
                 If FoundSong IsNot Nothing Then
                     SongIndex = FoundSong.Index
                 End If
@@ -419,7 +425,7 @@ Partial Public Class frmMain
                 If .ShowDialog = DialogResult.OK Then
                     For S As Integer = 0 To CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems.Count - 1
                         SongIndex = -1
-                        Dim FoundSong As ListViewItem = lvwSongs.FindItemWithText(CueControllers(ActiveCueListIndex).CueList(CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems(S).Index).Title)
+                        Dim FoundSong As ListViewItem = lvwSongs.FindItemWithText(CueControllers(ActiveCueListIndex).CueList(CueControllers(ActiveCueListIndex).MyListView.MyListView.SelectedItems(S).Index).Title, True, 0, False)
                         If FoundSong IsNot Nothing Then
                             SongIndex = FoundSong.Index
                         End If
@@ -450,6 +456,7 @@ Partial Public Class frmMain
                     Next S
                 End If
             End If
+            .Dispose()
         End With
     End Sub
     Private Sub mnuAutorunCueList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles mnuAutorunCueList.Click
