@@ -104,10 +104,16 @@ Partial Public Class frmMain
             .ShowDialog(Me)
 
         End With
-        If frmAutorunAndMacroPromptLocal.DialogResult <> Windows.Forms.DialogResult.OK Then Exit Sub
+        If frmAutorunAndMacroPromptLocal.DialogResult <> Windows.Forms.DialogResult.OK Then
+            frmAutorunAndMacroPromptLocal.Dispose()
+            Exit Sub
+        End If
         MacroController = CueControllers(ActiveCueListIndex).MyMacroController
         ' A load failure exits before any mode or feed state is changed.
-        If MacroController.LoadMacro(Filename) = False Then Exit Sub
+        If MacroController.LoadMacro(Filename) = False Then
+            frmAutorunAndMacroPromptLocal.Dispose()
+            Exit Sub
+        End If
         If frmAutorunAndMacroPromptLocal.chkPrimMon.Checked Then
             ' This holds the demonstration mode value while it is switched off for the primary
             ' monitor run.
@@ -139,6 +145,7 @@ Partial Public Class frmMain
 
         CueControllers(ActiveCueListIndex).MacroPlaying = True
         CueControllers(ActiveCueListIndex).MyMacroController.LoopContinuously = frmAutorunAndMacroPromptLocal.chkLoop.Checked
+        frmAutorunAndMacroPromptLocal.Dispose()
         ' The menus are locked before Play starts, so another macro or autorun cannot be started
         ' from the menu as the macro begins.
         EnableDisableMacroAutorunAndWirelessUIElements()
@@ -450,6 +457,7 @@ Partial Public Class frmMain
     Handles mnuNetworkRemoteControlStartSlaveMode.Click
         Dim frmNetworkRemoteSlavePromptLocal As New frmNetworkRemoteSlavePrompt
         frmNetworkRemoteSlavePromptLocal.ShowDialog(Me)
+        frmNetworkRemoteSlavePromptLocal.Dispose()
     End Sub
 
     Private Sub mnuTutorials_Click(sender As Object, e As EventArgs) Handles mnuTutorials.Click
@@ -520,11 +528,13 @@ Partial Public Class frmMain
 
     Private Sub mnuMacroHelp_Click(sender As Object, e As EventArgs) Handles mnuMacroHelp.Click
         frmHelp.GototHelpPage("Tutorials\Macros\Macros1.html")
+        If frmHelp.Visible = False Then frmHelp.Show(Me)
     End Sub
 
     Private Sub mnuNetworkRemoteControlHelp_Click(sender As Object, e As EventArgs) _
     Handles mnuNetworkRemoteControlHelp.Click
         frmHelp.GototHelpPage("Tutorials\NetworkRemoteControl\NetworkRemoteControl1.html")
+        If frmHelp.Visible = False Then frmHelp.Show(Me)
     End Sub
 
     Private Sub mnuWirelessPresenterModeHelp_Click(sender As Object, e As EventArgs) _
