@@ -403,7 +403,7 @@ Partial Public Class frmMain
                 ' A checked box means do not show again, so the setting stores the opposite of the
                 ' checkbox.
                 My.Settings.ShowAeroMessage = Not Msg.CheckBox1.Checked
-                My.Forms.frmMessage.Dispose()
+                Msg.Dispose()
             ElseIf Not IsCompositing And My.Settings.ShowAeroMessage Then  'If not compositing do not show this again is NOT checked
                 'Don't attempt fade transitions if not compositing- it won't work
                 NoFadeTransitions = True
@@ -413,7 +413,7 @@ Partial Public Class frmMain
                 Msg.Initialize("Aero recommended for projection", "Windows Desktop Manager Composition (Aero) is currently disabled. PridaTia's text over video and fade transitions require Windows Desktop Manager Composition to work properly." & vbNewLine & vbNewLine & "To correct this, select an 'Aero' desktop theme by right-clicking an empty part of your Windows desktop and select 'Personalize'. Then chose a theme other than a 'Basic' or 'High contrast' theme. If you are running a 'Starter' or 'Basic' version of Windows you will have to upgrade to a version of Windows that supports Aero.", True, "Exclamation")
                 Msg.ShowDialog(Me)
                 My.Settings.ShowAeroMessage = Not Msg.CheckBox1.Checked
-                My.Forms.frmMessage.Dispose()
+                Msg.Dispose()
             End If
         Catch ex As Exception
             'If not compositing 
@@ -428,7 +428,7 @@ Partial Public Class frmMain
                 Msg.Initialize("Windows Vista or higher with Aero recommended for projection", "PridaTia's text over video with fade transitions require Windows Vista Home Premium or Windows 7 Home Premium (or higher) with Aero enabled to work properly. Windows XP and basic/starter versions of Vista and Seven will work fine for song editing and other administrative functions but are not recommended for projection.", True, "Exclamation")
                 Msg.ShowDialog(Me)
                 My.Settings.ShowAeroMessage = Not Msg.CheckBox1.Checked
-                My.Forms.frmMessage.Dispose()
+                Msg.Dispose()
 
             End If
 
