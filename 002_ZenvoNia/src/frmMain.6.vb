@@ -221,14 +221,15 @@ Partial Public Class frmMain
                 Vlc.DotNet.Core.VlcContext.StartupOptions.LogOptions.ShowLoggerConsole = False
                 Vlc.DotNet.Core.VlcContext.StartupOptions.LogOptions.Verbosity = Vlc.DotNet.Core.VlcLogVerbosities.None
                 Vlc.DotNet.Core.VlcContext.Initialize()
+                lblNoDVDNavButtons.Visible = True
+                Log.WriteEntry(Me.Name & " VLC control initialized")
             Catch
                 MsgBox("The VLC Media Player folder was found, but the files required could not be found. To correct this, reinstall the VLC Media Player or set DVD playback method to 'Use compatible codec'.", MsgBoxStyle.Exclamation, "DVD playback initialization error")
                 Log.WriteEntry(Me.Name & " VLC initialization failed. VLC folder found but required files missing.")
                 UsingVLCForDVD = False
                 My.Settings.DVDMethod = "AutoDetect"
+                lblNoDVDNavButtons.Visible = False
             End Try
-            lblNoDVDNavButtons.Visible = True
-            Log.WriteEntry(Me.Name & " VLC control initialized")
         Else
             lblNoDVDNavButtons.Visible = False
         End If
