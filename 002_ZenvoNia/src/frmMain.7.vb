@@ -108,7 +108,7 @@ Partial Public Class frmMain
                 FadeFormOut(MySongView, 2, False)
             End If
 
-            lvwSongs.ContextMenuStrip.Show(New Point(e.X, e.Y))
+            lvwSongs.ContextMenuStrip.Show(lvwSongs, New Point(e.X, e.Y))
         End If
 
     End Sub
