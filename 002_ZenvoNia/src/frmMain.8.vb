@@ -131,7 +131,7 @@ Partial Public Class frmMain
         ' on monitor 0.
         If feed5.Monitors.TotalMonitors > 5 Then
             'Feed 5 is on an actual monitor hook it up there 
-            feed5.InitializeFeed(feed5.Monitors.Monitor(Feed1Settings.MonitorOutputNumber), picMiniProjView5, 5)
+            feed5.InitializeFeed(feed5.Monitors.Monitor(Feed5Settings.MonitorOutputNumber), picMiniProjView5, 5)
         Else
             'Feed 5 is using handoffs just put it on the primary screen for processing and add it to the feedlist
             feed5.InitializeFeed(feed5.Monitors.Monitor(0), picMiniProjView5, 5)
@@ -498,6 +498,7 @@ Partial Public Class frmMain
         Catch
         End Try
         ResizeListViewColumns()
+        lvwSongs.ResumeLayout()
         Try
             ' Tab pages are 6 px smaller than the tab control, and the mini views are 6 px smaller
             ' than their pages. For example, a control 400 px tall gives pages 394 px tall and
@@ -570,9 +571,13 @@ Partial Public Class frmMain
         picMiniProjView5.Height = TabProjView.TabPages(0).Height - 6
         ' Below a form width of 1440 px the DVD notes use 10 pt Arial instead of 12 pt.
         If Me.Width < 1440 Then
-            lblDVDPlayerNotes.Font = New Font("Arial", 10)
+            If lblDVDPlayerNotes.Font.Name <> "Arial" OrElse lblDVDPlayerNotes.Font.Size <> 10 Then
+                lblDVDPlayerNotes.Font = New Font("Arial", 10)
+            End If
         Else
-            lblDVDPlayerNotes.Font = New Font("Arial", 12)
+            If lblDVDPlayerNotes.Font.Name <> "Arial" OrElse lblDVDPlayerNotes.Font.Size <> 12 Then
+                lblDVDPlayerNotes.Font = New Font("Arial", 12)
+            End If
         End If
 
     End Sub
