@@ -199,7 +199,7 @@ Partial Public Class frmMain
         End If
         ' The tab header is capped so the new cue button still fits beside it.
         If tabCueList.ItemSize.Width > tabCueList.Width - cmdNewCue.Width Then
-            tabCueList.ItemSize = New System.Drawing.Size(tabCueList.Width - cmdNewCue.Width, tabCueList.Height)
+            tabCueList.ItemSize = New System.Drawing.Size(tabCueList.Width - cmdNewCue.Width, tabCueList.ItemSize.Height)
         End If
 
         ' A blank item keeps CurrentSelectedItems at the same length as the controller lists.
