@@ -51,7 +51,7 @@ Public Class frmMessageSelect
             gbMessageBannerLocation.Visible = False
             gbMessageBoxLocation.Visible = True
             chkMessageScroll.Visible = False
-
+            My.Settings.MessageStyle = "Box"
         End If
     End Sub
 
