@@ -89,6 +89,7 @@ Partial Public Class frmOptions
                     .Dispose() 'don't display the form if it found nothing to report
                 Else
                     .ShowDialog()
+                    .Dispose()
                 End If
             End With
         Else
