@@ -237,13 +237,18 @@ Partial Public Class frmOptions
             Dim SaveSettings As clsLiveVideoSettings = TargetFeed.Settings.LiveVideoSettingsToClass()
             Dim SavePreviewSettings As clsLiveVideoSettings = LiveVideoControlsToClass()
             TargetFeed.Settings.ApplyLiveVideoSettingsFromClass(SavePreviewSettings)
-            FeedControllerAux.ClearAll(Color.Black, TargetFeedist, False, -1)
-            FeedControllerAux.VideoStop(TargetFeedist, False)
-            ' The "Live" source is played on this feed only, because the target list holds just
-            ' the one projector.
-            FeedControllerAux.VideoPlay("Live", TargetFeedist, False, Nothing, False, False, "", False, False, -1.0, -1.0)
-            TargetFeed.Settings.ApplyLiveVideoSettingsFromClass(SaveSettings)
-        Catch
+            Try
+                FeedControllerAux.ClearAll(Color.Black, TargetFeedist, False, -1)
+                FeedControllerAux.VideoStop(TargetFeedist, False)
+                ' The "Live" source is played on this feed only, because the target list holds just
+                ' the one projector.
+                FeedControllerAux.VideoPlay("Live", TargetFeedist, False, Nothing, False, False, "", False, False, -1.0, -1.0)
+            Finally
+                TargetFeed.Settings.ApplyLiveVideoSettingsFromClass(SaveSettings)
+            End Try
+        Catch ex As Exception
+            Me.Cursor = Cursors.Default
+            MsgBox("Unable to preview live video: " & ex.Message)
         End Try
         Me.Cursor = Cursors.Default
         ' This is set even when the preview throws inside the Try. That makes OK and Cancel clear
@@ -386,6 +391,7 @@ Partial Public Class frmOptions
         ' The main form's Bible version selection is refreshed after the dialog closes, whatever
         ' the user did in it.
         frmMain.BibleVersionSelectionChanged(True, True, False)
+        Form.Dispose()
     End Sub
 
     Private Sub SetDirtyEventHandler(sender As Object, e As System.EventArgs) Handles _
