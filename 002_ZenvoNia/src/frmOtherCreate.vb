@@ -109,12 +109,13 @@ Public Class frmOtherCreate
                 If Not PreviewEverythingMode And frmMain.FeedList.Count > 1 Then
                     lblInstructions.Text = "Select the projector/feed you want to show this application or document on, or select 'Do not move to any feed'. When you are done click 'Next'."
                     gbSelectFeed.Visible = True
-                    cmdNext.Enabled = optFeed1.Checked Or optFeed2.Checked Or optFeed3.Checked Or optFeed4.Checked Or optFeed5.Checked
+                    cmdNext.Enabled = optFeed1.Checked Or optFeed2.Checked Or optFeed3.Checked Or optFeed4.Checked Or optFeed5.Checked Or optNoFeed.Checked
                 Else
                     If ForwardOrBackward = "Forward" Then
                         StepIndex += 1
                         lblInstructions.Text = "Now you can enter a title and click save to save this launch configuration for future use, or just click 'Launch now'."
                         gbTitleLaunchSave.Visible = True
+                        cmdNext.Text = "Done/Close"
                         cmdNext.Enabled = If(txtTitle.Text = "", False, True)
                     Else
                         StepIndex -= 1
