@@ -291,7 +291,7 @@ Partial Public Class frmPRJEdit
             ' the size adjustments go to the up-down controls.
             lblTitleFont.Font = FontSet(.TitleFontName, lblTitleFont.Font.Size, .TitleFontBold, .TitleFontItalic, .TitleFontUnderline)
             lblAuthorFont.Font = FontSet(.AuthorFontName, lblAuthorFont.Font.Size, .AuthorFontBold, .AuthorFontItalic, .AuthorFontUnderline)
-            lblCopyrightFont.Font = FontSet(.CopyrightFontName, CInt(lblCopyrightFont.Font.Size), .CopyrightFontBold, .CopyrightFontItalic, .CopyrightFontUnderline)
+            lblCopyrightFont.Font = FontSet(.CopyrightFontName, lblCopyrightFont.Font.Size, .CopyrightFontBold, .CopyrightFontItalic, .CopyrightFontUnderline)
             ' A NumericUpDown throws ArgumentOutOfRangeException when Value is set outside its
             ' Minimum to Maximum range, so stored adjustments must lie within each control's
             ' range.
