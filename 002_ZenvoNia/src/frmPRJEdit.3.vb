@@ -30,6 +30,7 @@ Partial Public Class frmPRJEdit
             sUnsupportedFileList = Mid(sUnsupportedFileList, 1, Len(sUnsupportedFileList) - 2) & " and will not be imported."
             If MsgBox(sUnsupportedFileList, vbOKCancel, "Unsupported files") = vbCancel Then
                 Me.Dispose()
+                Exit Sub
             End If
         End If
         ' Unsupported files are dropped whether or not the message was shown. Choosing OK
@@ -39,7 +40,11 @@ Partial Public Class frmPRJEdit
             ' Only the first file's path is tested. A selection that starts inside the graphics
             ' folder is never offered the copy, even if later files lie elsewhere.
             If InStr(Filenames(0), GetGraphicsFolder(False)) = 0 Then 'We are NOT selecting a background from the PridaTia backgrounds folder
-                If MsgBox("Copy these graphics files to the PridaTia graphics folder (Recommended)? Click 'Yes' to have these files automatically copied to the PridaTia graphics folder.", vbYesNoCancel, "Allow copy files?") = vbYes Then
+                Dim CopyAnswer As MsgBoxResult = MsgBox("Copy these graphics files to the PridaTia graphics folder (Recommended)? Click 'Yes' to have these files automatically copied to the PridaTia graphics folder.", vbYesNoCancel, "Allow copy files?")
+                If CopyAnswer = vbCancel Then
+                    Exit Sub
+                End If
+                If CopyAnswer = vbYes Then
                     Me.Cursor = Cursors.WaitCursor
                     Dim RandomCharacters As String
                     RandomCharacters = New String(Chr(0), Filenames.Count)
@@ -126,7 +131,9 @@ Partial Public Class frmPRJEdit
                     NewFilename = NextAvailableFilename(GetTemplateFolder() & NoPath(NoExt(SPT)) & ".prj")
                 End If
                 CreateTemplateForBackgroundAutomatic(SPT, BaseTemplate, NewFilename)
-                TemplatesCreated = TemplatesCreated & NoPath(NewFilename) & Space(LargestFilenameLength + 2 - NoPath(NewFilename).Length) & " for background: " & NoPath(SPT) & vbNewLine
+                If FileExists(NewFilename) Then
+                    TemplatesCreated = TemplatesCreated & NoPath(NewFilename) & Space(LargestFilenameLength + 2 - NoPath(NewFilename).Length) & " for background: " & NoPath(SPT) & vbNewLine
+                End If
             Next
             NewWaitForm = New frmPRJsCreated
             NewWaitForm.txtPDTs.Text = TemplatesCreated
@@ -170,7 +177,7 @@ Partial Public Class frmPRJEdit
 
     ''' <summary>
     ''' Builds one template from the base template with only the background replaced. Any exception
-    ''' while opening or saving is caught here. The caller still lists the file in its report.
+    ''' while opening or saving is caught here. The caller lists only files that exist.
     ''' </summary>
     Private Sub CreateTemplateForBackgroundAutomatic(ByVal PassedBackground As String, ByVal PassedBaseTemplate As String, ByVal PassedNewTemplateFilename As String)
         Dim NewPDT As clsPDT
