@@ -550,20 +550,25 @@ Partial Public Class frmPRJEdit
         MyPDT.DisplayRegion = RegionFromDescription("Whole screen")
         ' The region keeps whole screen bounds but carries the name Default.
         MyPDT.DisplayRegion.RegionName = "Default"
+        ApplySelectionsToPDT()
+        DoPreview(False)
 
     End Sub
 
     Private Sub cmdHelp_Click(sender As System.Object, e As System.EventArgs) Handles cmdHelp.Click
 
         frmHelp.GototHelpPage("Tutorials\ProjectorDisplayTemplates\ProjectorDisplayTemplates1.html")
+        If frmHelp.Visible = False Then frmHelp.Show(Me)
 
     End Sub
 
     Private Sub chkNoBackground_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkNoBackground.CheckedChanged
 
         If chkNoBackground.Checked = True Then
-            ' "None" is a marker, not a file. Unchecking restores PreviousBackGroundSelection.
+            ' "None" is a marker, not a file. Unchecking restores live video if checked, else PreviousBackGroundSelection.
             BackGroundSelection = "None"
+        ElseIf chkLiveVideo.Checked = True Then
+            BackGroundSelection = "Live"
         Else
             BackGroundSelection = PreviousBackGroundSelection
         End If
