@@ -368,24 +368,31 @@ Public Class frmPictureBrowser
                 ' CurrentSelectedIndex must already point at the slide whose file name was set.
                 If PicsOrPPT = "PPT" Then txtNotes.Text = PPTNotesList(CurrentSelectedIndex)
                 Dim ActualSize As Bitmap
-                Dim Picture As Bitmap
-                Dim GraphicObj As Graphics
+                Dim Picture As Bitmap = Nothing
+                Dim GraphicObj As Graphics = Nothing
                 ActualSize = New Bitmap(picSelected.Width, picSelected.Height, Imaging.PixelFormat.Format24bppRgb)
-                Picture = CType(LoadImageFromFile(txtFilename.Text, False, -1, -1), Bitmap)
-                GraphicObj = Graphics.FromImage(ActualSize)
-                GraphicObj.Clear(System.Drawing.ColorTranslator.FromOle(My.Settings.ShowPictureBorderColor))
-                If My.Settings.ShowPictureStretchToFit Then
-                    DrawImageUnscaled(ActualSize, Picture, System.Drawing.ColorTranslator.FromOle(My.Settings.ShowPictureBorderColor))
-                Else
-                    DrawImageToScaleFromBMPToPictureBox(ActualSize, Picture, System.Drawing.ColorTranslator.FromOle(My.Settings.ShowPictureBorderColor))
-                End If
+                Try
+                    Picture = CType(LoadImageFromFile(txtFilename.Text, False, -1, -1), Bitmap)
+                    GraphicObj = Graphics.FromImage(ActualSize)
+                    GraphicObj.Clear(System.Drawing.ColorTranslator.FromOle(My.Settings.ShowPictureBorderColor))
+                    If My.Settings.ShowPictureStretchToFit Then
+                        DrawImageUnscaled(ActualSize, Picture, System.Drawing.ColorTranslator.FromOle(My.Settings.ShowPictureBorderColor))
+                    Else
+                        DrawImageToScaleFromBMPToPictureBox(ActualSize, Picture, System.Drawing.ColorTranslator.FromOle(My.Settings.ShowPictureBorderColor))
+                    End If
+                Catch
+                    ActualSize.Dispose()
+                    Throw
+                Finally
+                    If GraphicObj IsNot Nothing Then GraphicObj.Dispose()
+                    If Picture IsNot Nothing Then Picture.Dispose()
+                End Try
 
                 ' ActualSize is kept as the preview's background image, so only the Graphics and
-                ' the loaded picture are disposed below.
+                ' the loaded picture are disposed above. The previous preview image is disposed.
+                Dim OldImage As Image = picSelected.BackgroundImage
                 picSelected.BackgroundImage = ActualSize
-
-                GraphicObj.Dispose()
-                Picture.Dispose()
+                If OldImage IsNot Nothing Then OldImage.Dispose()
 
                 ' DontShow suppresses auto-show while another action selects a picture from code.
                 If chkAutoShow.Checked And Not DontShow Then
@@ -652,32 +659,40 @@ Public Class frmPictureBrowser
 
     Private Sub cmdRotateSeletedPictureRight90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRotateSeletedPictureRight90.Click
         Me.Cursor = Cursors.WaitCursor
-        ' Failures are swallowed without a message, and the cursor is restored either way.
+        ' Failures are reported with a message, and the cursor is restored either way.
+        Dim PicToRotate As Bitmap = Nothing
         Try
-            Dim PicToRotate As Bitmap
             PicToRotate = CType(LoadImageFromFile(SelectedPRJFilename, False, -1, -1), Bitmap)
             PicToRotate.RotateFlip(RotateFlipType.Rotate90FlipNone)
             ' This overwrites the selected file on disk with the rotated image, then reloads its
             ' thumbnail from it. It uses SelectedPRJFilename, not txtFilename.
             PicToRotate.Save(SelectedPRJFilename)
             PicToRotate.Dispose()
+            PicToRotate = Nothing
             PRJSelectors(CurrentSelectedIndex).PopulateFromPictureFile(SelectedPRJFilename)
-        Catch
+        Catch ex As Exception
+            DisplayErrorMessage(ex, "Rotate picture error")
+        Finally
+            If PicToRotate IsNot Nothing Then PicToRotate.Dispose()
         End Try
         Me.Cursor = Cursors.Default
     End Sub
 
     Private Sub cmdRotateSelectedPictureLeft90_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdRotateSelectedPictureLeft90.Click
         Me.Cursor = Cursors.WaitCursor
+        Dim PicToRotate As Bitmap = Nothing
         Try
-            Dim PicToRotate As Bitmap
             PicToRotate = CType(LoadImageFromFile(SelectedPRJFilename, False, -1, -1), Bitmap)
             ' Rotate270FlipNone turns the image 90 degrees anticlockwise.
             PicToRotate.RotateFlip(RotateFlipType.Rotate270FlipNone)
             PicToRotate.Save(SelectedPRJFilename)
             PicToRotate.Dispose()
+            PicToRotate = Nothing
             PRJSelectors(CurrentSelectedIndex).PopulateFromPictureFile(SelectedPRJFilename)
-        Catch
+        Catch ex As Exception
+            DisplayErrorMessage(ex, "Rotate picture error")
+        Finally
+            If PicToRotate IsNot Nothing Then PicToRotate.Dispose()
         End Try
         Me.Cursor = Cursors.Default
     End Sub
