@@ -80,13 +80,16 @@ Public Class frmRelocatePrompt
                         Progress.Show(Me)
                         Progress.Refresh()
 
-                        Me.Cursor = Cursors.WaitCursor
-                        Me.Refresh()
-                        ' Overwrite is True, so files with the same name at the target are
-                        ' replaced, including the song database.
-                        My.Computer.FileSystem.CopyDirectory(GetDataFolder(False), RootFolderLocation & "\data\", True)
-                        Me.Cursor = Cursors.Default
-                        Progress.Dispose()
+                        Try
+                            Me.Cursor = Cursors.WaitCursor
+                            Me.Refresh()
+                            ' Overwrite is True, so files with the same name at the target are
+                            ' replaced, including the song database.
+                            My.Computer.FileSystem.CopyDirectory(GetDataFolder(False), RootFolderLocation & "\data\", True)
+                        Finally
+                            Me.Cursor = Cursors.Default
+                            Progress.Dispose()
+                        End Try
 
                     End If
                     ' Set even when nothing is copied, so "Do not create" still switches the path
@@ -114,11 +117,14 @@ Public Class frmRelocatePrompt
                         Progress.Show(Me)
                         Progress.Refresh()
 
-                        Me.Cursor = Cursors.WaitCursor
-                        Me.Refresh()
-                        My.Computer.FileSystem.CopyDirectory(GetGraphicsFolder(False), RootFolderLocation & "\graphics\", True)
-                        Me.Cursor = Cursors.Default
-                        Progress.Dispose()
+                        Try
+                            Me.Cursor = Cursors.WaitCursor
+                            Me.Refresh()
+                            My.Computer.FileSystem.CopyDirectory(GetGraphicsFolder(False), RootFolderLocation & "\graphics\", True)
+                        Finally
+                            Me.Cursor = Cursors.Default
+                            Progress.Dispose()
+                        End Try
 
                     End If
                     GraphicsSucceeded = True
@@ -193,6 +199,8 @@ Public Class frmRelocatePrompt
 
                 lblInstructions.Text = "If this is the first computer to use the shared location select 'Create folder(s) and copy files' to create " & Action
                 gbCreateFolders.BringToFront()
+                RootFolderLocation = ""
+                lblFolderLocation.Text = "Selected location: "
 
                 cmdNext.Text = "Next"
 
