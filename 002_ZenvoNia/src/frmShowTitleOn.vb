@@ -72,9 +72,9 @@ Public Class frmShowTitleOn
             ' Selected pieces are stored joined by "|". For example, choosing "Verse 1" and
             ' "Chorus" gives "Verse 1|Chorus".
             Songs(CurrentSongIndex).ShowTitleAuthorCopyrightOn = ""
-            For Each SelectedItem In lstPieces.SelectedItems
-                Songs(CurrentSongIndex).ShowTitleAuthorCopyrightOn &= SelectedItem.ToString
-                If SelectedItem.ToString <> lstPieces.SelectedItems.Item(lstPieces.SelectedItems.Count - 1) Then
+            For SelectedIndex As Integer = 0 To lstPieces.SelectedItems.Count - 1
+                Songs(CurrentSongIndex).ShowTitleAuthorCopyrightOn &= lstPieces.SelectedItems(SelectedIndex).ToString
+                If SelectedIndex < lstPieces.SelectedItems.Count - 1 Then
                     Songs(CurrentSongIndex).ShowTitleAuthorCopyrightOn &= "|"
                 End If
             Next
@@ -198,6 +198,7 @@ Public Class frmShowTitleOn
     End Sub
 
     Private Sub lstPieces_MouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles lstPieces.MouseClick
+        If lstPieces.SelectedItems.Count = 0 Then Exit Sub
         'Only show the preview if we aren't showing this one's preview yet.
         If MySongView.CurrentItemTitle <> CStr(lstPieces.SelectedItems(0).ToString) Or MySongView.IsVisible = False Then
             With MySongView
