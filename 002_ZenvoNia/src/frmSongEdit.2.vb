@@ -84,11 +84,13 @@ Partial Public Class frmSongEdit
     End Sub
     Friend Function TitleAlreadyExists(ByVal PassedTitle As String, Optional IgnoreIndex As Boolean = False) As Boolean
         Dim IsDup As Boolean = False
+        Dim SongIndex As Integer = -1
         For Each Song In SongList
+            SongIndex += 1
             If UCase(Song.Title) = UCase(PassedTitle) Then
                 ' A matching title is not a duplicate when the index found for it is the song
                 ' being edited. IgnoreIndex makes any match a duplicate.
-                If Not (SongTools.GetSongIndexFromTitle(PassedTitle, SongList) = CurrentWorkingSongIndex) Or IgnoreIndex Then
+                If Not (SongIndex = CurrentWorkingSongIndex) Or IgnoreIndex Then
                     IsDup = True
                     Exit For
                 End If
