@@ -639,11 +639,11 @@ Partial Public Class frmSongEdit
             Else
                 Pixels = GetLineLengthRatio(txtChords, lblMeasure, "Song")
             End If
-            ' Results below 1 show 0, and results above 100 move the panel to -100.
+            ' Results below 1 show 0, and results above 100 hold the panel at 100.
             If Pixels < 1 Then
                 pnlLineLengthIndicator.Left = 0
             ElseIf Pixels > 100 Then
-                pnlLineLengthIndicator.Left = -100
+                pnlLineLengthIndicator.Left = 100
             Else
                 pnlLineLengthIndicator.Left = Pixels
             End If
