@@ -304,6 +304,7 @@ Partial Public Class frmSongEdit
             .ShowDialog(Me)
             ' Runs after the dialog closes.
             UnhighlightAllTextBoxes()
+            .Dispose()
         End With
 
     End Sub
@@ -333,6 +334,7 @@ Partial Public Class frmSongEdit
             .Initialize("Print", CurrentSong)
             .ShowDialog(Me)
             UnhighlightAllTextBoxes()
+            .Dispose()
         End With
     End Sub
 
@@ -381,6 +383,7 @@ Partial Public Class frmSongEdit
         Dim frmNewSongFile As New frmNewSongFile
         With frmNewSongFile
             .ShowDialog(Me)
+            .Dispose()
         End With
     End Sub
     Private Sub mnuSelectDatabase_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSelectDatabase.Click
