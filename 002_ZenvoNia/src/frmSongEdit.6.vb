@@ -147,8 +147,8 @@ Partial Public Class frmSongEdit
         OldPos = txtPrimaryLanguageLyrics.SelectionStart
         Dim testsong As New clsSong
 
-        ' This is the 1-based position, found before the new label is inserted. The replace in the
-        ' loop subtracts 1 to get a 0-based start.
+        ' This is the 1-based position, found again after the new label is inserted. The replace in
+        ' the loop subtracts 1 to get a 0-based start.
         RenameCounter2 = InStr(txtPrimaryLanguageLyrics.Text, NextPiece)
         Dim RenamingIndex As Integer
         Dim SBRenamingChoruses As System.Text.StringBuilder
@@ -191,6 +191,7 @@ Partial Public Class frmSongEdit
                     txtPrimaryLanguageLyrics.SelectionStart = OldPos
                 End If
             End If
+            RenameCounter2 = Me.NextPiecePosition
             txtPrimaryLanguageLyrics.SelectionLength = 0
             txtPrimaryLanguageLyrics.SelectionStart = RenameCounter2
             RenameCounter = CInt(GetSubPieceNumber(NewPieceName)) + 1
@@ -415,6 +416,7 @@ Partial Public Class frmSongEdit
                 BackupFileName = NextAvailableFilename(BackupFileName)
                 Try
                     FileCopy(GetSongDatabasePathAndFilename, BackupFileName)
+                    My.Settings.LastBackedUp = Now
                     Try
                         Me.Focus()
                     Catch
@@ -427,7 +429,6 @@ Partial Public Class frmSongEdit
             End If
             .Dispose()
         End With
-        My.Settings.LastBackedUp = Now
     End Sub
 
     Private Sub cmdRestoreSongDatabase_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdRestoreSongDatabase.Click
@@ -435,7 +436,7 @@ Partial Public Class frmSongEdit
 
             Dim OFD As New OpenFileDialog
             OFD.Title = "Select folder location for the backup"
-            OFD.InitialDirectory = DesktopFolderNumber
+            OFD.InitialDirectory = GetDesktopFolder
             OFD.Multiselect = False
             OFD.CheckFileExists = True
             OFD.DefaultExt = "WHPEB"
