@@ -31,7 +31,7 @@ Partial Public Class frmSongEdit
             If SongTools.IsPieceLabel(Trim(tmpString)) Then
                 If Trim(tmpString).Length <> tmpString.Length Then
                     'there is whitespace that needs to be removed
-                    If LineStartIndex < NewPrimaryStart Then
+                    If LineStartIndex <= NewPrimaryStart Then
                         ' Only lines ending before the caret move it. For example, "  Chorus " is
                         ' 9 characters and trims to 6, so a caret at 40 after it moves to 37.
                         NewPrimaryStart = NewPrimaryStart - (tmpString.Length - Trim(tmpString).Length)
@@ -65,7 +65,7 @@ Partial Public Class frmSongEdit
                 If Trim(tmpString).Length <> tmpString.Length Then
                     'there is whitespace that needs to be removed
 
-                    If LineStartIndex < NewAlternateStart Then
+                    If LineStartIndex <= NewAlternateStart Then
                         NewAlternateStart = NewAlternateStart - (tmpString.Length - Trim(tmpString).Length)
                         LineStartIndex = LineStartIndex - (tmpString.Length - Trim(tmpString).Length)
                     End If
