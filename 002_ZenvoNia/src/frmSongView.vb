@@ -122,6 +122,9 @@ Public Class frmSongView
         Me.Left = Passedx
         Me.Top = Passedy - (Me.Height / 2)
 
+        If Me.Left > Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width - Me.Width Then
+            Me.Left = (Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width) - Me.Width
+        End If
 
         If Me.Left < Screen.PrimaryScreen.WorkingArea.Left Then
             Me.Left = Screen.PrimaryScreen.WorkingArea.Left
@@ -181,6 +184,10 @@ Public Class frmSongView
 
         Me.Left = Passedx
         Me.Top = Passedy - (Me.Height / 2)
+
+        If Me.Left > Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width - Me.Width Then
+            Me.Left = (Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width) - Me.Width
+        End If
 
         If Me.Left < Screen.PrimaryScreen.WorkingArea.Left Then
             Me.Left = Screen.PrimaryScreen.WorkingArea.Left
@@ -284,6 +291,10 @@ Public Class frmSongView
         Me.Left = Passedx
         Me.Top = Passedy - (Me.Height / 2)
 
+        If Me.Left > Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width - Me.Width Then
+            Me.Left = (Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width) - Me.Width
+        End If
+
         If Me.Left < Screen.PrimaryScreen.WorkingArea.Left Then
             Me.Left = Screen.PrimaryScreen.WorkingArea.Left
         End If
@@ -326,9 +337,14 @@ Public Class frmSongView
             Else
                 DrawImageToScaleFromBMPToPictureBox(resizedbmp, PassedBMP, Color.FromArgb(My.Settings.ShowPictureBorderColor))
             End If
+            Dim oldbmp As Image = picPreview.BackgroundImage
             picPreview.BackgroundImage = resizedbmp
+            If oldbmp IsNot Nothing Then oldbmp.Dispose()
         Catch
             'Just don't show a preview if there's a problem with the image
+            Dim oldbmp As Image = picPreview.BackgroundImage
+            picPreview.BackgroundImage = Nothing
+            If oldbmp IsNot Nothing Then oldbmp.Dispose()
         End Try
         picPreview.Visible = True
 
@@ -359,9 +375,14 @@ Public Class frmSongView
             Dim resizedbmp As Bitmap
             resizedbmp = New Bitmap(picPreview.Width, picPreview.Height, Imaging.PixelFormat.Format24bppRgb)
             DrawImageUnscaled(resizedbmp, PassedBMP, Color.FromArgb(My.Settings.ShowPictureBorderColor))
+            Dim oldbmp As Image = picPreview.BackgroundImage
             picPreview.BackgroundImage = resizedbmp
+            If oldbmp IsNot Nothing Then oldbmp.Dispose()
         Catch
             'Just don't show a preview if there's a problem with the image
+            Dim oldbmp As Image = picPreview.BackgroundImage
+            picPreview.BackgroundImage = Nothing
+            If oldbmp IsNot Nothing Then oldbmp.Dispose()
         End Try
         picPreview.Visible = True
 
@@ -402,6 +423,10 @@ Public Class frmSongView
 
         Me.Left = Passedx
         Me.Top = Passedy - (Me.Height / 2)
+
+        If Me.Left > Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width - Me.Width Then
+            Me.Left = (Screen.PrimaryScreen.WorkingArea.Left + Screen.PrimaryScreen.WorkingArea.Width) - Me.Width
+        End If
 
         If Me.Left < Screen.PrimaryScreen.WorkingArea.Left Then
             Me.Left = Screen.PrimaryScreen.WorkingArea.Left
