@@ -195,14 +195,14 @@ Public Class frmTextExport
         Dim RetVal As String = ""
 
         '//Build the file name 
-        PassedSong.Title = RemoveIllegalFileChars(PassedSong.Title)
+        Dim CleanTitle As String = RemoveIllegalFileChars(PassedSong.Title)
 
-        ' The title was cleaned of illegal file characters above, so the file name and the title
-        ' inside the exported text are both built from the cleaned text.
+        ' The title was cleaned of illegal file characters above for the file name only. The
+        ' title inside the exported text is the song's own title.
         If ExportType = "Text" Then
-            FileName = txtExportFolder.Text & "\" & PassedSong.Title & ".txt"
+            FileName = txtExportFolder.Text & "\" & CleanTitle & ".txt"
         Else
-            FileName = txtExportFolder.Text & "\" & PassedSong.Title & ".xml"
+            FileName = txtExportFolder.Text & "\" & CleanTitle & ".xml"
         End If
 
         '//If the file exists then prompt before overwriting
@@ -240,11 +240,11 @@ Public Class frmTextExport
         ' ErrorMessage before returning it.
         If RetVal <> "" Then
             '//Write the export file
-            Dim objWriter As New System.IO.StreamWriter(FileName)
             ' StreamWriter(path) replaces an existing file and writes UTF-8, matching the encoding
             ' declared in the Open Song header.
-            objWriter.Write(RetVal)
-            objWriter.Dispose()
+            Using objWriter As New System.IO.StreamWriter(FileName)
+                objWriter.Write(RetVal)
+            End Using
 
             '//Increment the number of files created by one
             QtyExported = QtyExported + 1
@@ -283,23 +283,23 @@ Public Class frmTextExport
             RetVal = RetVal + vbCrLf & "  <properties>"
 
             '//Title
-            RetVal = RetVal + vbCrLf & "    <titles>" + vbCrLf & "      <title>" & PassedSong.Title & "</title>" & vbCrLf & "    </titles>"
+            RetVal = RetVal + vbCrLf & "    <titles>" + vbCrLf & "      <title>" & System.Security.SecurityElement.Escape("" & PassedSong.Title) & "</title>" & vbCrLf & "    </titles>"
 
             '//Author
             '//Add the author information tag only if there is at least a name or lyrics
             If ("" & PassedSong.Author).Trim.Length > 0 Then
-                RetVal = RetVal + vbCrLf & "    <authors>" + vbCrLf & "      <author>" & PassedSong.Author & "</author>" & vbCrLf & "    </authors>"
+                RetVal = RetVal + vbCrLf & "    <authors>" + vbCrLf & "      <author>" & System.Security.SecurityElement.Escape("" & PassedSong.Author) & "</author>" & vbCrLf & "    </authors>"
             End If
 
             ' Prefixing "" turns a Nothing property into an empty string, so Trim cannot fail.
             ' Tags for empty fields are left out.
-            If ("" & PassedSong.Copyright).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <copyright>" & PassedSong.Copyright & "</copyright>"
+            If ("" & PassedSong.Copyright).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <copyright>" & System.Security.SecurityElement.Escape(PassedSong.Copyright) & "</copyright>"
 
             '//Publisher
-            If ("" & PassedSong.Publisher).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <publisher>" & PassedSong.Publisher & "</publisher>"
+            If ("" & PassedSong.Publisher).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <publisher>" & System.Security.SecurityElement.Escape(PassedSong.Publisher) & "</publisher>"
 
             '//Song key
-            If ("" & PassedSong.Key).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <key>" & PassedSong.Key & "</key>"
+            If ("" & PassedSong.Key).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <key>" & System.Security.SecurityElement.Escape(PassedSong.Key) & "</key>"
 
             '//CCLI Number
             If ("" & PassedSong.CCLINumber).Trim.Length > 0 Then RetVal = RetVal + vbCrLf + "    <cclino>" & PassedSong.CCLINumber & "</cclino>"
@@ -307,7 +307,7 @@ Public Class frmTextExport
             '//Category
             If ("" & PassedSong.Category).Trim.Length > 0 Then
                 RetVal = RetVal + vbCrLf & "    <themes>"
-                RetVal = RetVal + vbCrLf & "      <theme>" & PassedSong.Category & "</theme>"
+                RetVal = RetVal + vbCrLf & "      <theme>" & System.Security.SecurityElement.Escape("" & PassedSong.Category) & "</theme>"
                 RetVal = RetVal + vbCrLf & "    </themes>"
             End If
 
@@ -391,7 +391,7 @@ Public Class frmTextExport
                     If ChordLines.Count > PistIndex And PassedIncludeChords Then
                         RetVal = RetVal + "        " & OLCreateLyricsLineWithChords(Line, ChordLines.Item(PistIndex)) & "<br/>" & vbCrLf
                     Else
-                        RetVal = RetVal + "        " & Line & "<br/>" & vbCrLf
+                        RetVal = RetVal + "        " & System.Security.SecurityElement.Escape("" & Line) & "<br/>" & vbCrLf
                     End If
 
                     PistIndex = PistIndex + 1
@@ -430,7 +430,7 @@ Public Class frmTextExport
         If ("" & PassedLyricsLine).Trim.Length = 0 Then Return ""
 
         '//If no chords then return the lyrics line with no chords
-        If ("" & PassedChordLine).Trim.Length = 0 Then Return PassedLyricsLine
+        If ("" & PassedChordLine).Trim.Length = 0 Then Return System.Security.SecurityElement.Escape(PassedLyricsLine)
 
         ' A blank lyric line has already returned "", so any chord written over it is lost.
         Dim OneChar As Char
@@ -463,7 +463,7 @@ Public Class frmTextExport
             End If
 
             '//Add the lyrics text
-            Addition = Addition & OneChar
+            Addition = Addition & System.Security.SecurityElement.Escape(OneChar.ToString)
 
             LyriUpperBound = LyriUpperBound + 1
         Next
@@ -538,13 +538,13 @@ Public Class frmTextExport
             RetVal = RetVal + "<song>" + vbCrLf + "  "
 
             '//Title
-            RetVal = RetVal + "<title>" & PassedSong.Title & "</title>" + vbCrLf + "  "
+            RetVal = RetVal + "<title>" & System.Security.SecurityElement.Escape("" & PassedSong.Title) & "</title>" + vbCrLf + "  "
 
             '//Author
-            RetVal = RetVal + "<author>" & PassedSong.Author & "</author>" + vbCrLf + "  "
+            RetVal = RetVal + "<author>" & System.Security.SecurityElement.Escape("" & PassedSong.Author) & "</author>" + vbCrLf + "  "
 
             '//Copyright and Publisher
-            RetVal = RetVal + "<copyright>" & (("" & PassedSong.Copyright).Trim & " " & ("" & PassedSong.Publisher).Trim).Trim & "</copyright>" + vbCrLf + "  "
+            RetVal = RetVal + "<copyright>" & System.Security.SecurityElement.Escape((("" & PassedSong.Copyright).Trim & " " & ("" & PassedSong.Publisher).Trim).Trim) & "</copyright>" + vbCrLf + "  "
 
             '//Presentation order
             RetVal = RetVal + "<presentation></presentation>" + vbCrLf + "  "
@@ -556,7 +556,7 @@ Public Class frmTextExport
             RetVal = RetVal + "<capo print=""false""></capo>" + vbCrLf + "  "
 
             '//Key
-            RetVal = RetVal + "<key>" + ("" & PassedSong.Key).Trim & "</key>" + vbCrLf + "  "
+            RetVal = RetVal + "<key>" + System.Security.SecurityElement.Escape(("" & PassedSong.Key).Trim) & "</key>" + vbCrLf + "  "
 
             '//AKA
             RetVal = RetVal + "<aka></aka>" + vbCrLf + "  "
@@ -570,7 +570,7 @@ Public Class frmTextExport
             RetVal = RetVal + "<user3></user3>" + vbCrLf + "  "
 
             '//Category
-            RetVal = RetVal + "<theme>" & PassedSong.Category & "</theme>" + vbCrLf + "  "
+            RetVal = RetVal + "<theme>" & System.Security.SecurityElement.Escape("" & PassedSong.Category) & "</theme>" + vbCrLf + "  "
 
             '//Tempo and time sign is not available in Worsip Him Power Edition
             RetVal = RetVal + "<tempo></tempo>" + vbCrLf + "  "
@@ -623,7 +623,7 @@ Public Class frmTextExport
                     If Not ChordLines Is Nothing Then
                         If ChordLines.Count > PistIndex Then RetVal = RetVal + vbCrLf + " " & ChordLines.Item(PistIndex)
                     End If
-                    RetVal = RetVal + vbCrLf + " " + Line
+                    RetVal = RetVal + vbCrLf + " " + System.Security.SecurityElement.Escape("" & Line)
                     PistIndex = PistIndex + 1
                 Next
 
