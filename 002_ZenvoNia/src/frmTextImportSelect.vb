@@ -882,9 +882,9 @@ Public Class frmTextImportSelect
         ' Everything after AltTextMarker is kept apart as alternate-language text and parsed after
         ' the main lyrics.
         If InStr(PassedString, AltTextMarker, CompareMethod.Text) > 0 Then
-            AlternateLanguagetext = PassedString.Substring(InStr(PassedString, AltTextMarker, CompareMethod.Text))
+            AlternateLanguagetext = PassedString.Substring(InStr(PassedString, AltTextMarker, CompareMethod.Text) - 1)
             AlternateLanguagetext = Replace(AlternateLanguagetext, AltTextMarker, "", , , CompareMethod.Text)
-            PassedString = PassedString.Substring(0, InStr(PassedString, AltTextMarker, CompareMethod.Text))
+            PassedString = PassedString.Substring(0, InStr(PassedString, AltTextMarker, CompareMethod.Text) - 1)
         End If
 
         ' Lines are split on CR LF only, so a file using bare LF becomes one long line.
@@ -966,8 +966,8 @@ Public Class frmTextImportSelect
                 NewSong.Publisher = Replace(NewSong.Publisher, "Copyright :", "", , , CompareMethod.Text)
                 NewSong.Publisher = Replace(NewSong.Publisher, "Copyright:", "", , , CompareMethod.Text)
                 NewSong.Publisher = Replace(NewSong.Publisher, "Copyright", "", , , CompareMethod.Text)
-                NewSong.Publisher = Replace(NewSong.Publisher.ToUpper, "WORDS:", "", , , CompareMethod.Text)
-                NewSong.Publisher = Replace(NewSong.Publisher.ToUpper, "MUSIC:", "", , , CompareMethod.Text)
+                NewSong.Publisher = Replace(NewSong.Publisher, "WORDS:", "", , , CompareMethod.Text)
+                NewSong.Publisher = Replace(NewSong.Publisher, "MUSIC:", "", , , CompareMethod.Text)
                 NewSong.Publisher = Replace(NewSong.Publisher, NewSong.Copyright, "", , , CompareMethod.Text)
                 NewSong.Publisher = Trim(NewSong.Publisher)
                 SA.RemoveAt(i)
@@ -1190,6 +1190,9 @@ Public Class frmTextImportSelect
                 End If
 
             Next
+            If NewSongPiece.AltLangPieceText <> "" OrElse NewSongPiece.PieceText <> "" Then
+                NewSong.Lyrics.Add(NewSongPiece)
+            End If
         End If
 
         'Now look for the alternate-language tag and add alternate language here if it is present
