@@ -566,6 +566,8 @@ Public Class frmTransitionSelect
         Select Case PassedTransition.OutTransitionType & "-" & PassedTransition.InTransitionType
             Case "Default-Default"
                 SetTransListBoxByText("Default")
+            Case "None-None"
+                SetTransListBoxByText("None")
             Case "None-FadeIn"
                 SetTransListBoxByText("Fade simultaneous/blend")
             Case "FadeOut-FadeIn"
@@ -1158,13 +1160,13 @@ Public Class frmTransitionSelect
         End Select
     End Sub
     ''' <summary>
-    ''' Speed is shared across feeds, so a speed from any one feed is copied to all five. Needs five
-    ''' entries in ReturnTransitionList.
+    ''' Speed is shared across feeds, so a speed from any one feed is copied to every entry in
+    ''' ReturnTransitionList.
     ''' </summary>
     Private Sub ApplySpeedToAllFeeds(ByVal PassedTransition As clsTransition)
         Dim feedNumber As Integer
         ' Zero-based list index; SetFeedIndicator takes feedNumber + 1.
-        For feedNumber = 0 To 4
+        For feedNumber = 0 To ReturnTransitionList.Count - 1
             ReturnTransitionList(feedNumber).InTransitionSpeed = PassedTransition.InTransitionSpeed
             ReturnTransitionList(feedNumber).OutTransitionSpeed = PassedTransition.OutTransitionSpeed
             SetFeedIndicator(ReturnTransitionList(feedNumber), feedNumber + 1)
