@@ -361,7 +361,7 @@ Public Class frmVideo
         If e.KeyCode = Keys.Escape And MyFeed = "Feed 0" Then
             'Removing the preview, as we do when we use the Escape key.
             If PreviewEverythingMode And frmMain.cmdStopAutorun.Visible Then frmMain.cmdStopAutorun.PerformClick()
-            FeedControllerAux.SetFeedVisibility(False, frmMain.Feed0, False, True)
+            If Not frmMain.Feed0.Locked And Not frmMain.Feed0.Busy Then FeedControllerAux.SetFeedVisibility(False, frmMain.Feed0, False, True)
         End If
     End Sub
 
