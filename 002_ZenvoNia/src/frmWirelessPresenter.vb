@@ -93,11 +93,18 @@ Public Class frmWirelessPresenter
     End Sub
     Friend Sub MyMouseDown(ByVal e As System.Windows.Forms.MouseEventArgs)
 
+        'Prevent double clicking
+        If DoingKeyClick Then Exit Sub
+        DoingKeyClick = True
+
         'Translate over mouse buttons
         If e.Button = Windows.Forms.MouseButtons.Left Then Forward()
         ' Any button other than left or right moves nothing, but still refocuses the form and
         ' clears the guard.
         If e.Button = Windows.Forms.MouseButtons.Right Then Backward()
+
+        'Wait for controllers to finish
+        frmMain.CueControllers(frmMain.ActiveCueListIndex).MyFeedController.WaitForFeedsBusy(Nothing, True)
 
         'Re-focus ourself
         Me.Focus()
