@@ -12,7 +12,7 @@ Imports Microsoft.VisualBasic.FileIO
 Partial Module modPublicFunctionsAndSubs
 
     ''' <summary>
-    ''' Fills the combo for the chosen source, 0 to 3, and always selects index 0.
+    ''' Fills the combo for the chosen source, 0 to 3, and selects index 0 when any item was added.
     ''' </summary>
     Friend Sub PopulateBibleVersions(PassedComboBox As ComboBox, PassedCBOVersionsSourceSelectedIndex As Integer, Optional IncludeNone As Boolean = False)
         'This function populates either the WH Bible comboBox or the WH Comment Bible comboBox
@@ -148,7 +148,7 @@ Partial Module modPublicFunctionsAndSubs
         ' Index 0 exists only if something was added. IncludeNone guarantees "None", case 1
         ' without IncludeNone guarantees the trailing entry, and case 2 always has items. Case 0
         ' with no matching files and case 3 add nothing.
-        PassedComboBox.SelectedIndex = 0
+        If PassedComboBox.Items.Count > 0 Then PassedComboBox.SelectedIndex = 0
         frmMain.SettingOptions = Settings_Renamed
     End Sub
 
