@@ -240,9 +240,9 @@ Partial Module modPublicFunctionsAndSubs
             Else
                 DoesVerseTextContainReference = 1
             End If
-            ' This is integer-style rounding up done with floating division and CInt. Example: 6
-            ' lines and a maximum of 4 gives 9 / 4 = 2.25, which CInt turns into 2.
-            Dim Slides As Integer = CInt((VerseTextCombined.Split(vbCrLf).Count + My.Settings.BibleMaxLinesPerSlide - 1) / My.Settings.BibleMaxLinesPerSlide)
+            ' This is integer-style rounding up done with integer division. Example: 6
+            ' lines and a maximum of 4 gives 9 \ 4 = 2.
+            Dim Slides As Integer = CInt((VerseTextCombined.Split(vbCrLf).Count + My.Settings.BibleMaxLinesPerSlide - 1) \ My.Settings.BibleMaxLinesPerSlide)
             If ListPri.Count + DoesVerseTextContainReference > My.Settings.BibleMaxLinesPerSlide Then
                 For Each VPriIn As String In ListPri
                     ' Because String.Split cuts on CR only, every piece after the first starts
@@ -316,7 +316,7 @@ Partial Module modPublicFunctionsAndSubs
                         PartVerse.BookTitle = PassedVerse.BookTitle
                         PartVerse.BookNumber = PassedVerse.BookNumber
                         PartVerse.AltLangVersion = PassedVerse.AltLangVersion
-                        PartVerse.AltLangReference = PassedVerse.AltLangReference
+                        PartVerse.AltLangReference = PassedVerse.AltLangReference & "-" & (SLCom + 1).ToString
                         PartVerse.AltLangBookTitle = PassedVerse.AltLangBookTitle
                         PartVerse.AltLangVerseText = SplitVerseAltLang
                         NewVerseList.Add(PartVerse)
@@ -473,6 +473,7 @@ Partial Module modPublicFunctionsAndSubs
                 .AltLangVerseText = VerseReferenceAltLang & RemoveExtraLines(PassedVerse1.AltLangVerseText) & vbCrLf & RemoveExtraLines(PassedVerse2.AltLangVerseText)
                 .AltLangBookTitle = PassedVerse2.AltLangBookTitle
                 .AltLangReference = Replace(VerseReferenceAltLang, vbCrLf, "")
+                .AltLangVersion = PassedVerse1.AltLangVersion
             End If
             .BookTitle = PassedVerse1.BookTitle
             .Version = PassedVerse1.Version
