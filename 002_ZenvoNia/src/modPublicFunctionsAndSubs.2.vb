@@ -148,10 +148,10 @@ Partial Module modPublicFunctionsAndSubs
         ' Get filename for Songs database
         ' If we're using a custom record database name then return that, otherwise use the default
         If InStr(UCase(Command()), "SONG FILE:") > 0 Then
-            ' The 10 characters skipped are the length of "SONG FILE:", so the marker must start
-            ' the command line, although InStr finds it anywhere. For example, "Song File:
+            ' The text after "SONG FILE:" is taken, wherever InStr finds the marker on the command
+            ' line. For example, "Song File:
             ' Hymns.mdb" gives "Hymns.mdb".
-            GetSongDatabaseFilename = Trim(Command.Substring(10, Len(Command()) - 10))
+            GetSongDatabaseFilename = Trim(Command.Substring(InStr(UCase(Command()), "SONG FILE:") + 9))
         Else
             GetSongDatabaseFilename = My.Settings.SongDatabaseFilename
         End If
@@ -302,9 +302,9 @@ Partial Module modPublicFunctionsAndSubs
         If PassedFilename = "" Or PassedFilename = "Default" Then ConvertFullTemplateDataPathToSymbol = PassedFilename : Exit Function
         If UseOldVersionDefaultDataPath = True Then
             ' Using original old data folder
-            If Len(PassedFilename) <= Len(GetSharedDocFolder & "PridaTia\data") Then ConvertFullTemplateDataPathToSymbol = PassedFilename : Exit Function
-            If Left(PassedFilename, Len(GetSharedDocFolder & "PridaTia\data")) = GetSharedDocFolder & "PridaTia\data" Then
-                ConvertFullTemplateDataPathToSymbol = "DefaultTemplateFolder\" & Right(PassedFilename, Len(PassedFilename) - Len(GetSharedDocFolder & "PridaTia\data"))
+            If Len(PassedFilename) <= Len(GetOldDataFolder() & "Display templates\") Then ConvertFullTemplateDataPathToSymbol = PassedFilename : Exit Function
+            If Left(PassedFilename, Len(GetOldDataFolder() & "Display templates\")) = GetOldDataFolder() & "Display templates\" Then
+                ConvertFullTemplateDataPathToSymbol = "DefaultTemplateFolder\" & Right(PassedFilename, Len(PassedFilename) - Len(GetOldDataFolder() & "Display templates\"))
             Else : ConvertFullTemplateDataPathToSymbol = PassedFilename : End If
         Else
             ' Using current data folder
@@ -451,6 +451,7 @@ Partial Module modPublicFunctionsAndSubs
                         .Connected = False
                         .Preview = False
                     Catch
+                        Try : .Connected = False : .Preview = False : Catch : End Try
                         ' If the video capture fails to capture a picture then display the default
                         ' picture instead (which is what is displayed if the capture works but no video signal).
                         If PassedOutputPathAndFilename = "" Then
@@ -522,11 +523,9 @@ Partial Module modPublicFunctionsAndSubs
         ' Nothing is the result for any failure, so callers must test for it.
         LoadImageFromFile = Nothing
         Try
-            ' The stream is disposed once the image is created, so DeleteWhenLoaded can remove the
-            ' file straight afterwards.
-            Dim fs As New FileStream(PassedPictureFile, FileMode.Open)
-            LoadImageFromFile = Image.FromStream(fs)
-            fs.Dispose()
+            ' The file is read whole and closed at once, so DeleteWhenLoaded can remove it straight
+            ' afterwards. The image keeps the copy in memory as its stream, and its own format.
+            LoadImageFromFile = Image.FromStream(New MemoryStream(IO.File.ReadAllBytes(PassedPictureFile)))
             ' The file is only deleted after a successful load, because a failed load jumps to the
             ' catch block first.
             If DeleteWhenLoaded = True Then FileDelete(PassedPictureFile)  ' Delete image file
