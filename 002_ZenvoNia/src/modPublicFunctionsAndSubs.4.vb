@@ -219,7 +219,7 @@ Partial Module modPublicFunctionsAndSubs
                 End If
             End If
             With TempPassage
-                .FromBook = PartialBookNameToFullBookName(TempFromBook, UseStandardBookNames)
+                .FromBook = If(TempFromBook = "", "", PartialBookNameToFullBookName(TempFromBook, UseStandardBookNames))
                 .FromChapter = TempFromChapter
                 .FromVerse = TempFromVerse
                 If TempToBook <> "" Then .ToBook = PartialBookNameToFullBookName(TempToBook, UseStandardBookNames)
@@ -405,6 +405,7 @@ Partial Module modPublicFunctionsAndSubs
                     End If
                     ReturnFittedText = ReturnFittedText & TestLine & vbNewLine
                 Loop
+                tmpFont.Dispose()
                 ' Removes the final vbNewLine (CR and LF, two characters).
                 If Len(ReturnFittedText) > 2 Then ReturnFittedText = Left(ReturnFittedText, Len(ReturnFittedText) - 2)
             Else
