@@ -94,11 +94,11 @@ Partial Module modPublicFunctionsAndSubs
                         ' line.
                         lngEnd1 = InStr(PassedTextBox.SelectionStart + 1, PassedTextBox.Text, vbCr) - 1
                     Else
-                        lngEnd1 = Len(PassedTextBox.Text) - 1
+                        lngEnd1 = Len(PassedTextBox.Text)
                     End If
 
-                    If lngEnd1 >= Len(PassedTextBox.Text) Then
-                        lngEnd1 = Len(PassedTextBox.Text) - 1
+                    If lngEnd1 > Len(PassedTextBox.Text) Then
+                        lngEnd1 = Len(PassedTextBox.Text)
                     End If
 
 
