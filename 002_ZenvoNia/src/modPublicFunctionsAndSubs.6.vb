@@ -158,7 +158,7 @@ Partial Module modPublicFunctionsAndSubs
         NewFrmProgress.Dispose()
         GoTo VERYSAFEEXIT
 JPEGAALERT:
-        If NewFrmProgress.Visible = True Then NewFrmProgress.Dispose()
+        NewFrmProgress.Dispose()
         MsgBox("An error occurred running Powerpoint." + vbNewLine + "PridaTia was unable to import your slideshow. If PowerPoint is already running, try closing it first and try again. This feature requires the full version of PowerPoint and will not work with the PowerPoint viewer. Error description: " + Err.Description, MsgBoxStyle.Exclamation, "Powerpoint error!")
 
         'Change return due to error
