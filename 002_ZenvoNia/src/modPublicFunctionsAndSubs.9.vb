@@ -111,21 +111,21 @@ Partial Module modPublicFunctionsAndSubs
 
 			If InStr(1, UCase(SingleLineOfText), "#COPYRIGHT:", CompareMethod.Text) <> 0 Then
 				Versemax = InStr(1, UCase(SingleLineOfText), "#COPYRIGHT:", CompareMethod.Text)
-				If Mid(SingleLineOfText, Versemax + 12, 1) = """" And Mid(SingleLineOfText, Versemax + 13, 1) <> """" Then
+				If Mid(SingleLineOfText, Versemax + 11, 1) = """" And Mid(SingleLineOfText, Versemax + 12, 1) <> """" Then
+					ChorusMax = InStr(Versemax + 12, SingleLineOfText, """", CompareMethod.Text)
+					If ChorusMax = 0 Then
+						ChorusMax = Len(SingleLineOfText)
+					End If
+					If ChorusMax > Versemax + 12 Then
+						CopyrightInfo = Mid(SingleLineOfText, Versemax + 12, ChorusMax - (Versemax + 12))
+					End If
+				ElseIf Mid(SingleLineOfText, Versemax + 12, 1) = """" And Mid(SingleLineOfText, Versemax + 13, 1) <> """" AndAlso (Not (Mid(SingleLineOfText, Versemax + 11, 1) = """" And Mid(SingleLineOfText, Versemax + 12, 1) = """") And Not (Mid(SingleLineOfText, Versemax + 12, 1) = """" And Mid(SingleLineOfText, Versemax + 13, 1) = """")) Then
 					ChorusMax = InStr(Versemax + 13, SingleLineOfText, """", CompareMethod.Text)
 					If ChorusMax = 0 Then
 						ChorusMax = Len(SingleLineOfText)
 					End If
 					If ChorusMax > Versemax + 13 Then
 						CopyrightInfo = Mid(SingleLineOfText, Versemax + 13, ChorusMax - (Versemax + 13))
-					End If
-				ElseIf Mid(SingleLineOfText, Versemax + 13, 1) = """" And Mid(SingleLineOfText, Versemax + 14, 1) <> """" AndAlso (Not (Mid(SingleLineOfText, Versemax + 12, 1) = """" And Mid(SingleLineOfText, Versemax + 13, 1) = """") And Not (Mid(SingleLineOfText, Versemax + 13, 1) = """" And Mid(SingleLineOfText, Versemax + 14, 1) = """")) Then
-					ChorusMax = InStr(Versemax + 14, SingleLineOfText, """", CompareMethod.Text)
-					If ChorusMax = 0 Then
-						ChorusMax = Len(SingleLineOfText)
-					End If
-					If ChorusMax > Versemax + 14 Then
-						CopyrightInfo = Mid(SingleLineOfText, Versemax + 14, ChorusMax - (Versemax + 14))
 					End If
 				End If
 
@@ -182,8 +182,9 @@ Partial Module modPublicFunctionsAndSubs
 
 		'Input VERSES
 		OpenDoc = New StreamReader(GetTempFolder() + "TempCCLI.txt")
+		Try
 		SingleLineOfText = OpenDoc.ReadLine()
-		Do Until OpenDoc.EndOfStream
+		Do Until SingleLineOfText Is Nothing
 			' Any line containing VERSE, "VS., CHORUS, BRIDGE or MISC, in any case, is a heading
 			' and is never stored as lyrics. That includes a lyric line that happens to contain
 			' one of these words.
@@ -208,11 +209,14 @@ Partial Module modPublicFunctionsAndSubs
 			End If
 			SingleLineOfText = OpenDoc.ReadLine()
 		Loop
-		OpenDoc.Close()
+		Finally
+			OpenDoc.Close()
+		End Try
 
 		' Output starts at slot 1, so text collected before the first heading is put directly in
-		' front of verse 1 with no line break between them.
+		' front of verse 1, with a line break between them.
 		If VerseArray(0) <> "" Then
+			If VerseArray(1) <> "" Then VerseArray(0) += vbCrLf
 			VerseArray(1) = VerseArray(0) + VerseArray(1)
 			If VerseCount = 0 Then VerseCount = 1
 		End If
@@ -222,8 +226,9 @@ Partial Module modPublicFunctionsAndSubs
 		' CurrentPart is left as "Verse" or "" by the verse pass, so this pass stores nothing
 		' until it reaches a chorus heading.
 		OpenDoc = New StreamReader(GetTempFolder() + "TempCCLI.txt")
+		Try
 		SingleLineOfText = OpenDoc.ReadLine()
-		Do Until OpenDoc.EndOfStream
+		Do Until SingleLineOfText Is Nothing
 			If InStr(1, UCase(SingleLineOfText), "VERSE", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), Chr(34) + "VS.", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "CHORUS", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "BRIDGE", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "MISC", CompareMethod.Text) > 0 Then
 				If InStr(1, UCase(SingleLineOfText), "CHORUS", CompareMethod.Text) > 0 Then
 					CurrentPart = "Chorus"
@@ -243,14 +248,17 @@ Partial Module modPublicFunctionsAndSubs
 			End If
 			SingleLineOfText = OpenDoc.ReadLine()
 		Loop
-		OpenDoc.Close()
+		Finally
+			OpenDoc.Close()
+		End Try
 
 		'Input BRIDGE
 		FreeFileNum = FreeFile()
 		OpenDoc = New StreamReader(GetTempFolder() + "TempCCLI.txt")
+		Try
 		SingleLineOfText = OpenDoc.ReadLine()
 
-		Do Until OpenDoc.EndOfStream
+		Do Until SingleLineOfText Is Nothing
 			If InStr(1, UCase(SingleLineOfText), "VERSE", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), Chr(34) + "VS.", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "CHORUS", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "BRIDGE", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "MISC", CompareMethod.Text) > 0 Then
 				' MISC sections are numbered together with bridges.
 				If InStr(1, UCase(SingleLineOfText), "BRIDGE", CompareMethod.Text) > 0 Or InStr(1, UCase(SingleLineOfText), "MISC", CompareMethod.Text) > 0 Then
@@ -271,8 +279,9 @@ Partial Module modPublicFunctionsAndSubs
 			End If
 			SingleLineOfText = OpenDoc.ReadLine()
 		Loop
-
-		OpenDoc.Dispose()
+		Finally
+			OpenDoc.Dispose()
+		End Try
 
 		'add the text to the final version
 		FileInfo = TempString + vbCrLf
@@ -469,10 +478,10 @@ Partial Module modPublicFunctionsAndSubs
 	End Sub
 
 	''' <summary>
-	''' Given absolute screen coordinates, return the tab page containing that point or nothing.
+	''' Given coordinates in the tab control's client area, as its MouseMove handlers get them, return the tab page containing that point or nothing.
 	''' </summary>
-	''' <param name="x">Absolute location x coordinate</param>
-	''' <param name="y">Absolute location y coordinate</param>
+	''' <param name="x">Client area x coordinate</param>
+	''' <param name="y">Client area y coordinate</param>
 	''' <param name="PassedTabControl">Tab control to check for mouse location on</param>
 	''' <returns>Null if the mouse is not located on a tab header, otherwise the tab where the mouse is located.</returns>
 	Friend Function GetTabPageFromXY(ByVal x As Integer, ByVal y As Integer, ByVal PassedTabControl As TabControl) As TabPage
@@ -493,6 +502,7 @@ Partial Module modPublicFunctionsAndSubs
 			'show the no feeds selected prompt
 			ShowingNoFeedsSelectedPrompt = True
 			frmNFSSelected.ShowDialog(frmMain)
+			frmNFSSelected.Dispose()
 		End If
 	End Sub
 
