@@ -83,6 +83,35 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
+    Public Sub TransitionChosenForACueSongMissingFromTheSongListLeavesALongerTitleAlone()
+        Dim Main = MainForm()
+        Dim Before = Ui(Function() StoredFixtureSong().Transitions(0).ToString)
+        Dim Cue = Ui(Function() Main.CueControllers(Main.ActiveCueListIndex))
+        Try
+            Answers("frmTransitionSelect") = Sub(f)
+                                                 Dim List = CType(Member(f, "lbTransitions"), ListBox)
+                                                 List.SelectedIndex = List.Items.Count - 1
+                                                 Click(f, "cmdFeed1")
+                                                 Click(f, "cmdOK")
+                                             End Sub
+            ' The cue's song is not in the library; the fixture song's title only begins with it.
+            Ui(Sub()
+                   Cue.AddCueItem(New clsCueItem With {.ItemType = "Song", .Title = "Fixture", .ItemData = SongTools.WholeSongToString(NewSong("Fixture"))})
+                   Cue.MyListView.MyListView.SelectedItems.Clear()
+                   Cue.MyListView.MyListView.Items(Cue.CueList.Count - 1).Selected = True
+                   Handler(Main, "mnuCueListSelectTransitions_Click")
+               End Sub)
+            Assert.Equal(Before, Ui(Function() StoredFixtureSong().Transitions(0).ToString))
+        Finally
+            Answers.Remove("frmTransitionSelect")
+            Ui(Sub()
+                   Cue.Dirty = False
+                   Click(Main, "mnuNewCue")
+               End Sub)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TitleAuthorCopyrightDisplayChoiceIsStoredWithTheSong()
         Dim Main = MainForm()
         Dim Song = SelectFixtureSong(Main)
