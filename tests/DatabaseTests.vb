@@ -16,9 +16,11 @@ Public Class DatabaseTests
     Public Sub SongIsAddedReadChangedAndDeletedAndADuplicateTitleIsRefused()
         Ui(Sub()
                Dim Song = NewSong("Database hymn", "first words")
+               Song.ShowTitleAuthorCopyrightOn = "Never"
                Assert.True(SongData.AddSongToDatabase(Song))
                Dim Read = Stored("Database hymn")
                Assert.Equal(Song.RecordId, Read.RecordId)
+               Assert.Equal("Never", Read.ShowTitleAuthorCopyrightOn)
                Assert.Equal("first words", Read.Lyrics(0).PieceText.Trim)
 
                Read.Author = "J. Newton"
