@@ -393,6 +393,16 @@ Public Class SongTests
     End Sub
 
     <Fact>
+    Public Sub TextSongWithoutLabelsKeepsItsLastVerse()
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)).FullName
+        Dim Title = "Unlabelled song " & Now.Ticks
+        File.WriteAllText(Path.Combine(Dir, "plain.txt"), Title & vbCrLf & vbCrLf & "first verse" & vbCrLf & vbCrLf & "last verse")
+        EditSong("Fixture song")
+        ImportThroughEditor("cmdImportText", Path.Combine(Dir, "plain.txt"))
+        Assert.Equal("first verse|last verse", LyricsOf(Title))
+    End Sub
+
+    <Fact>
     Public Sub SongsImportFromAnotherSongFile()
         Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)).FullName
         Dim Id = Now.Ticks
