@@ -371,6 +371,24 @@ Public Class SongTests
     End Sub
 
     <Fact>
+    Public Sub ExportKeepsTheSongsTitleAndWritesWellFormedXml()
+        Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songexport" & Now.Ticks)).FullName
+        Dim Song = NewSong("Rock & roll?", "you & me")
+        Ui(Sub()
+               Using Export As New frmTextExport
+                   Export.Initialize(New List(Of clsSong) From {Song}, Song.Title, "Open Lyrics")
+                   Export.txtExportFolder.Text = Dir
+                   Export.Show(Main)
+                   Click(Export, "cmdExport")
+               End Using
+           End Sub)
+        Assert.Equal("Rock & roll?", Song.Title)
+        Dim Doc As New System.Xml.XmlDocument
+        Doc.Load(Path.Combine(Dir, "Rock & roll.xml"))
+        Assert.Contains("you & me", Doc.DocumentElement.InnerText)
+    End Sub
+
+    <Fact>
     Public Sub SongsImportFromCcliTextPastedTextAndPtf()
         Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songimport" & Now.Ticks)).FullName
         Dim Id = Now.Ticks
