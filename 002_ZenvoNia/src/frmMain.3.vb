@@ -151,7 +151,8 @@ Partial Public Class frmMain
                     If CueName = "" Then CueName = CC.MyTabPage.Text
                     Result = MsgBox("There are unsaved changes in cue list: " & Trim(CueName) & ". Would you like to save the changes first?", MsgBoxStyle.YesNoCancel, "Save changes?")
                     ' Answering No skips saving this list and moves on to the next dirty one.
-                    If Result = MsgBoxResult.Yes Then CC.SaveCue(False)
+                    ' A save that does not complete cancels the closing.
+                    If Result = MsgBoxResult.Yes AndAlso Not CC.SaveCue(False) Then Result = MsgBoxResult.Cancel
                 End If
             End If
         Next
