@@ -749,7 +749,7 @@ Public Class clsSuitcase
                                     Dim SS As clsSong
                                     SS = SongTools.WholeSongFromString(.ItemData)
 
-                                    If IsNothing(frmMain.lvwSongs.FindItemWithText(SS.Title)) = True Then
+                                    If IsNothing(frmMain.lvwSongs.FindItemWithText(SS.Title, True, 0, False)) = True Then
                                         'add the song to the main song list and database
                                         frmMain.SongList.Add(SS)
                                         SongData.AddSongToDatabase(SS)
@@ -760,8 +760,8 @@ Public Class clsSuitcase
                                         End If
                                         If PromptReply = "Yes" Or PromptReply = "Yes to all" Then
                                             'replace existing song with the one from the suitcase
-                                            SS.RecordId = frmMain.SongList(frmMain.lvwSongs.FindItemWithText(SS.Title).Index).RecordId
-                                            frmMain.SongList(frmMain.lvwSongs.FindItemWithText(SS.Title).Index) = SS
+                                            SS.RecordId = frmMain.SongList(frmMain.lvwSongs.FindItemWithText(SS.Title, True, 0, False).Index).RecordId
+                                            frmMain.SongList(frmMain.lvwSongs.FindItemWithText(SS.Title, True, 0, False).Index) = SS
                                             ImportSongs = True
                                             If SongData.UpdateSongInDatabase(SS) = False Then
                                                 MsgBox(SongData.ErrorDescription, MsgBoxStyle.ApplicationModal + MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Song update error")
