@@ -353,6 +353,37 @@ Public Class TemplateTests
     End Sub
 
     <Fact>
+    Public Sub CancelOnTheUnsupportedFilesMessageEndsTheImport()
+        Dim Main = MainForm()
+        Dim Folder = Path.Combine(Path.GetTempPath(), "imp" & Guid.NewGuid.ToString("N"))
+        Directory.CreateDirectory(Folder)
+        Using B As New Drawing.Bitmap(8, 6)
+            B.Save(Folder & "/Picture.png")
+        End Using
+        File.WriteAllText(Folder & "/Notes.txt", "")
+        Dim Asked As New List(Of String)
+        Answers("MessageBoxForm") = Sub(f)
+                                        Asked.Add(f.Text)
+                                        f.Controls.OfType(Of Button).First(Function(b) b.Text.Contains("Cancel")).PerformClick()
+                                    End Sub
+        Try
+            Ui(Sub() Handler(Main, "mnuImportGraphics_Click"))
+            Ui(Sub()
+                   Dim Importer = Application.OpenForms.OfType(Of frmPRJEdit).Single
+                   Dim Drop As New DataObject(DataFormats.FileDrop, {Folder & "/Notes.txt", Folder & "/Picture.png"})
+                   Importer.GetType().GetMethod("lblDragDrop_DragDrop", Flags).Invoke(Importer, {Importer, New DragEventArgs(Drop, 0, 0, 0, DragDropEffects.Move, DragDropEffects.Move)})
+               End Sub)
+            ' Nothing more is asked once the import is cancelled.
+            Assert.Equal({"Unsupported files"}, Asked)
+            Assert.True(Ui(Function() Main.Enabled And Not Main.ShowingPRJEditForm And Not Application.OpenForms.OfType(Of frmPRJEdit).Any))
+        Finally
+            Answers.Remove("MessageBoxForm")
+            Ui(Sub() Application.OpenForms.OfType(Of frmPRJEdit).ToList.ForEach(Sub(f) f.Dispose()))
+            Directory.Delete(Folder, True)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub TemplatesRoundTripThroughThePrjFormatAndFallBackWhenMissingOrInvalid()
         MainForm()
         Dim Folder = Path.Combine(Path.GetTempPath(), "prj" & Guid.NewGuid.ToString("N"))
