@@ -43,6 +43,7 @@ Public Class frmCustomMessageBox
         Select Case HelpTopic
             Case "codecpack"
                 frmHelp.GototHelpPage("Tutorials\CodecPack\CodecPack1.html")
+                If frmHelp.Visible = False Then frmHelp.Show(Me)
             Case Else
                 ' Opened only when hidden; either way it then goes to its home page.
                 If frmHelp.Visible = False Then

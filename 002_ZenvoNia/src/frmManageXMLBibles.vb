@@ -69,6 +69,7 @@ Public Class frmManageXMLBibles
 
     Private Sub cndHelp_Click(sender As System.Object, e As System.EventArgs) Handles cndHelp.Click
         frmHelp.GototHelpPage("Tutorials\XMLBibles\xmlbible1.html")
+        If frmHelp.Visible = False Then frmHelp.Show(Me)
     End Sub
 
     Private Sub cmdRemoveSelected_Click(sender As System.Object, e As System.EventArgs) Handles cmdRemoveSelected.Click
