@@ -70,6 +70,21 @@ Public Class FeedTests
     End Sub
 
     <Fact>
+    Public Sub TextCancelledByAStoppedAutorunLeavesThePrimaryFeedFree()
+        Dim Main = MainForm()
+        Dim Ticking = Ui(Function() Main.Timer1.Enabled)
+        ' A timer or alarm that stops the looping autorun leaves this cancel for the next text.
+        Ui(Sub()
+               Main.CueControllers(Main.ActiveCueListIndex).MyFeedController.CancelCurrentOperation = True
+               Main.TabMedia.SelectedTab = Main.SpontTextPage
+               Main.txtSpontTextPrimary.Text = "Cancelled"
+               Click(Main, "cmdSpontShowNow")
+           End Sub)
+        Assert.False(Ui(Function() Main.Feed0.Locked))
+        Assert.Equal(Ticking, Ui(Function() Main.Timer1.Enabled))
+    End Sub
+
+    <Fact>
     Public Sub AnnouncementShowsItsSlidesAddsToTheCueAndNeedsATitle()
         Dim Main = MainForm()
         Dim Count = CueCount(Main)
