@@ -73,6 +73,14 @@ Public Class TemplateTests
             Dim Chosen = Ui(Function() Song.Transitions(0))
             Assert.NotEqual(Before, Chosen.ToString)
             Assert.Equal(Chosen.ToString, Ui(Function() StoredFixtureSong().Transitions(0).ToString))
+            ' Opened for this song alone, the dialog lists the stored choice, so OK keeps it.
+            Dim Listed = ""
+            Answers("frmTransitionSelect") = Sub(f)
+                                                 Listed = CType(Member(f, "lbTransitions"), ListBox).Text
+                                                 Click(f, "cmdCancel")
+                                             End Sub
+            Ui(Sub() Handler(Main, "mnuSongListSelectTransitions_Click"))
+            Assert.Equal("None", Listed)
         Finally
             Answers.Remove("frmTransitionSelect")
             Ui(Sub()
