@@ -60,4 +60,22 @@ Public Class LogViewerTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub OpensWithAnEmptyListBeforeAnyLogIsWritten()
+        Ui(AddressOf OpensWithoutLogs)
+    End Sub
+
+    Private Sub OpensWithoutLogs()
+        Dim Away = LogFolder.TrimEnd("/"c) & " away"
+        If Directory.Exists(LogFolder) Then Directory.Move(LogFolder, Away)
+        Dim frm As New frmLogView
+        Try
+            frm.Show()
+            Assert.Empty(frm.lstLogFiles.Items)
+        Finally
+            frm.Close()
+            If Directory.Exists(Away) Then Directory.Move(Away, LogFolder)
+        End Try
+    End Sub
+
 End Class
