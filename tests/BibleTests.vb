@@ -207,6 +207,33 @@ Public Class BibleTests
     End Sub
 
     <Fact>
+    Public Sub AnUnreachableWebApiIsReportedWithoutWaitingOutTheTimeout()
+        Dim Main = BibleTab()
+        Dim OldProxy = WebRequest.DefaultWebProxy
+        Dim Closed As String
+        Using Server As New BibleWebApiServer("")
+            Closed = Server.Address
+        End Using
+        Try
+            WebRequest.DefaultWebProxy = New WebProxy(Closed)
+            Answers("frmBibleWebPassageShort") = Sub(f) Click(f, "cmdOK")
+            Ui(Sub()
+                   Main.cboBibleVersionsSource.SelectedIndex = 2
+                   Main.cboBibleVersions.SelectedItem = "English: King James Version|kjv"
+               End Sub)
+            Messages.Clear()
+            Dim Took = Stopwatch.StartNew()
+            Ui(Sub() TypeReference(Main, "John 3:1-3"))
+            Assert.Contains(Messages, Function(m) m.Contains("Web service error"))
+            Assert.InRange(Took.Elapsed.TotalSeconds, 0, 30)
+        Finally
+            Answers.Remove("frmBibleWebPassageShort")
+            WebRequest.DefaultWebProxy = OldProxy
+            Ui(Sub() Main.cboBibleVersionsSource.SelectedIndex = 0)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PastedBibleTextIsShownAndAddedToTheCue()
         Dim Main = BibleTab()
         Ui(Sub()
