@@ -18,7 +18,7 @@ Public Class FormsTests
 
     <Fact>
     Public Sub FormsWithResourcesOpenAndTheMainImageListGivesPictures()
-        Dim Src = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../002_ZenvoNia/src")
+        Dim Src = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "../../../../ZenvoNia/src")
         Dim Names = Directory.GetFiles(Src, "frm*.resx").Select(Function(f) Path.GetFileNameWithoutExtension(f)).Where(Function(n) n <> "frmMain").ToList()
         Assert.NotEmpty(Names)
         Dim Failed As New List(Of String)
