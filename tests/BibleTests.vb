@@ -1,7 +1,7 @@
 Imports System.Net
 Imports ZenvoNia
 
-' Bible passages (issue 14): installed Bible, phrase search, XML Bibles, the web API through a
+' Bible passages: installed Bible, phrase search, XML Bibles, the web API through a
 ' local stand-in server, pasted text; then the reference and passage rules they rest on. The
 ' shipped King James file holds every book, chapters 1-3, verses 1-5.
 Public Class BibleTests

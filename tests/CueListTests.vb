@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports ZenvoNia
 
-' Cue lists (issue 11): files, tabs, editing, show-control items, running, stepping, printing,
+' Cue lists: files, tabs, editing, show-control items, running, stepping, printing,
 ' auto-run, operator notes and importing songs found only in a cue list.
 Public Class CueListTests
 

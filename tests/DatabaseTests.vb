@@ -1,6 +1,6 @@
 Imports ZenvoNia
 
-' The song database (issue 8) through the program's SongData: songs, duplicates, usage and the
+' The song database through the program's SongData: songs, duplicates, usage and the
 ' compact/repair of the file.
 Public Class DatabaseTests
 

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Threading
 Imports ZenvoNia
 
-' Text and pictures on the feeds, feed control, clock, alarm and timer (issue 15). What a feed
+' Text and pictures on the feeds, feed control, clock, alarm and timer. What a feed
 ' shows is read back from its own buffer (frmStill.bmBuffer) or mini view.
 Public Class FeedTests
 

@@ -1,6 +1,6 @@
 Imports ZenvoNia
 
-' The forms (issues 5, 6 and 9): the forms with resources open, and the new forms through the
+' The forms: the forms with resources open, and the new forms through the
 ' program's callers.
 Public Class FormsTests
 

@@ -1,7 +1,7 @@
 Imports ZenvoNia
 
 ' Macros, network remote control, wireless presenter, serial-port projector control, suitcases,
-' folder backups and shared folders (issue 17).
+' folder backups and shared folders.
 Public Class MacroNetworkSuitcaseTests
 
     Private Shared ReadOnly Scratch As String = Path.Combine(Path.GetTempPath(), "macrotests") & "/"

@@ -3,7 +3,7 @@ Imports System.IO
 Imports System.Threading
 Imports ZenvoNia
 
-' Media and other programs (issue 16): each job runs from the main window to the stand-in of the
+' Media and other programs: each job runs from the main window to the stand-in of the
 ' device or host program, which shows what the program handed it.
 Public Class MediaTests
 

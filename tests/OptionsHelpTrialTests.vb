@@ -2,7 +2,7 @@ Imports System.Threading
 Imports System.Xml.Linq
 Imports ZenvoNia
 
-' Options, resets, spell check, help, tutorials, about, trial and exit (issue 18).
+' Options, resets, spell check, help, tutorials, about, trial and exit.
 Public Class OptionsHelpTrialTests
 
     ''' <summary>Runs xdotool on the tests' display and returns what it prints.</summary>

@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports ZenvoNia
 
-' The program's own classes (issue 4): announcements and audio clips in a saved cue list, the
+' The program's own classes: announcements and audio clips in a saved cue list, the
 ' alarm action read from its setting, and the projector's text drawing.
 Public Class OwnClassesTests
 

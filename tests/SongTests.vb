@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports ZenvoNia
 
-' Songs and the song database (issue 12), as a user runs them from the main window.
+' Songs and the song database, as a user runs them from the main window.
 Public Class SongTests
 
     Private ReadOnly Main As frmMain = MainForm()

@@ -1,7 +1,7 @@
 Imports System.Drawing
 Imports ZenvoNia
 
-' The stand-ins through the program's own callers (issue 7): the stopwatch, the CD drive list and
+' The stand-ins through the program's own callers: the stopwatch, the CD drive list and
 ' the video player's in and out markers.
 Public Class StandInTests
 

@@ -1,7 +1,7 @@
 Imports System.Threading
 Imports ZenvoNia
 
-' The start (issue: ZenvoNia starts to an idle main window as a first-time user starts it).
+' The start: ZenvoNia starts to an idle main window as a first-time user starts it.
 Public Class StartTests
 
     <Fact>

@@ -1,6 +1,6 @@
 Imports ZenvoNia
 
-' Display templates, transitions, title display and Video Jockey (issue 13); then the .prj
+' Display templates, transitions, title display and Video Jockey; then the .prj
 ' format, transition strings and regions they rest on.
 Public Class TemplateTests
 
