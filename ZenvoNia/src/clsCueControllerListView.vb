@@ -182,11 +182,11 @@ Public Class clsCueControllerListView
         Else
             'DO NON FILE DROP EVENT
             If MyListView.SelectedItems.Count = 0 And DoingDragFromOtherListView = False Then Exit Sub
-            Dim SelectedListViewItemsCollectionToWorkslike As ListView.SelectedListViewItemCollection
+            Dim DraggedItems As ListView.SelectedListViewItemCollection
             If DoingDragFromOtherListView = True Then
-                SelectedListViewItemsCollectionToWorkslike = SongListSelectedItems
+                DraggedItems = SongListSelectedItems
             Else
-                SelectedListViewItemsCollectionToWorkslike = MyListView.SelectedItems
+                DraggedItems = MyListView.SelectedItems
             End If
             Dim ms As System.Drawing.Point = MyListView.PointToClient(New Point(e.X, e.Y))
 
@@ -216,22 +216,22 @@ Public Class clsCueControllerListView
 
 
             'first make a new copy of the selected items to add
-            Dim SongsToAdd(SelectedListViewItemsCollectionToWorkslike.Count) As ListViewItem
+            Dim SongsToAdd(DraggedItems.Count) As ListViewItem
 
             ' the items are copied into an array first because removing a row from the ListView
             ' also drops it from SelectedItems, which would shift the live collection while this
             ' loop walks it.
-            For x = 0 To SelectedListViewItemsCollectionToWorkslike.Count - 1
-                SongsToAdd(x) = SelectedListViewItemsCollectionToWorkslike.Item(x)
+            For x = 0 To DraggedItems.Count - 1
+                SongsToAdd(x) = DraggedItems.Item(x)
             Next
 
-            For x = 0 To SelectedListViewItemsCollectionToWorkslike.Count - 1
+            For x = 0 To DraggedItems.Count - 1
                 If DoingDragFromOtherListView = True Then
                     'coming from the  song list
                     Dim FromSongList = New clsSong()
                     ' the song is found by the dragged row's Index in lvwSongs, so SongList must
                     ' be in the same order as the rows of the song list view.
-                    FromSongList = SongList(SelectedListViewItemsCollectionToWorkslike.Item(x).Index)
+                    FromSongList = SongList(DraggedItems.Item(x).Index)
                     ' adding x keeps several dragged songs in their selection order, starting at
                     ' the drop row.
                     MyCueController.AddToCueListSong(FromSongList, DropCueListItemIndex + x)
@@ -823,7 +823,7 @@ Public Class clsCueControllerListView
         Dim CurrentCueItem As clsCueItem
         Dim Index As Integer
         Dim i As Integer
-        Dim oldOppieValue As Boolean = MyCueController.MyOpNotes.Enabled
+        Dim OldOpNotesEnabled As Boolean = MyCueController.MyOpNotes.Enabled
         Dim TimerWasEnabled As Boolean = MyCueController.AutorunController.MyTimer.Enabled
         Dim Filename As String
         If MyListView.SelectedItems.Count > 0 Then
@@ -872,7 +872,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -884,7 +884,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -925,7 +925,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -967,7 +967,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -993,7 +993,7 @@ Public Class clsCueControllerListView
                             MyCueController.MyOpNotes.Enabled = False
                             MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                             MyCueController.MyOpNotes.PopulateTextBox()
-                            MyCueController.MyOpNotes.Enabled = oldOppieValue
+                            MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                             If MyListView.Visible = True Then
                                 .lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                             End If
@@ -1070,7 +1070,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1097,7 +1097,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1177,7 +1177,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1233,7 +1233,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1246,7 +1246,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1321,7 +1321,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1337,7 +1337,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1364,7 +1364,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1380,7 +1380,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1399,7 +1399,7 @@ Public Class clsCueControllerListView
                             MyCueController.MyOpNotes.Enabled = False
                             MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                             MyCueController.MyOpNotes.PopulateTextBox()
-                            MyCueController.MyOpNotes.Enabled = oldOppieValue
+                            MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                             If MyListView.Visible = True Then
                                 frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                             End If
@@ -1437,7 +1437,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1457,7 +1457,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1490,7 +1490,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1502,7 +1502,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1514,7 +1514,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If
@@ -1526,7 +1526,7 @@ Public Class clsCueControllerListView
                         MyCueController.MyOpNotes.Enabled = False
                         MyCueController.MyOpNotes.CurrentCueItem = MyCueController.CueList(MyListView.SelectedIndices(0))
                         MyCueController.MyOpNotes.PopulateTextBox()
-                        MyCueController.MyOpNotes.Enabled = oldOppieValue
+                        MyCueController.MyOpNotes.Enabled = OldOpNotesEnabled
                         If MyListView.Visible = True Then
                             frmMain.lblNotes.Text = "Notes for: " & MyCueController.MyOpNotes.CurrentCueItem.Title
                         End If

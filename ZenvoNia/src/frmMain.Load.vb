@@ -353,9 +353,9 @@ Partial Public Class frmMain
             ' Index 0 stays selected when no item's text matches AnnouncementDisplayRegion. An
             ' empty list makes this assignment throw, and the empty Catch absorbs it.
             cboAnnouncementRegion.SelectedIndex = 0
-            For Each lanlsln In cboAnnouncementRegion.Items
-                If lanlsln.ToString = AnnouncementDisplayRegion Then
-                    cboAnnouncementRegion.SelectedIndex = cboAnnouncementRegion.Items.IndexOf(lanlsln)
+            For Each RegionItem In cboAnnouncementRegion.Items
+                If RegionItem.ToString = AnnouncementDisplayRegion Then
+                    cboAnnouncementRegion.SelectedIndex = cboAnnouncementRegion.Items.IndexOf(RegionItem)
                 End If
             Next
         Catch

@@ -314,10 +314,10 @@ Partial Public Class frmMain
     Friend Sub SelectSongByRecordID(ByVal PassedRecordID As Long)
         Dim idx As Integer = 0
         Dim bFound As Boolean = False
-        For Each knowncntlr As clsSong In SongList
-            If knowncntlr.RecordId = PassedRecordID Then
+        For Each Song As clsSong In SongList
+            If Song.RecordId = PassedRecordID Then
                 bFound = True
-                CueControllers.Item(ActiveCueListIndex).PopulateMyElementsFromSong(knowncntlr,
+                CueControllers.Item(ActiveCueListIndex).PopulateMyElementsFromSong(Song,
                                                 modPublicFunctionsAndSubs.CreateVJPDTList(),
                                                 modPublicFunctionsAndSubs.CreateVJTransitionsList())
                 Exit For

@@ -578,8 +578,8 @@ Partial Public Class frmMain
                 ' The wallpaper is applied only if the copy produced the file. Any error from
                 ' setting it is shown to the user rather than raised.
                 If FileExists(tmpFN) Then
-                    Dim WallpapeForm As New clsWallpaper
-                    WallpapeForm.SetWallpaper(tmpFN)
+                    Dim Wallpaper As New clsWallpaper
+                    Wallpaper.SetWallpaper(tmpFN)
                 End If
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Error setting wallpaper")

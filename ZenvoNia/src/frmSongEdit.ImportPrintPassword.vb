@@ -429,10 +429,10 @@ Partial Public Class frmSongEdit
     Private Sub mnuAddSelectedPiecesToPlayOrder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuAddSelectedPiecesToPlayOrder.Click
         'In lstPieces add the piece to the play order list
         If lstPieces.SelectedItems.Count > 0 Then
-            For Each onenum In lstPieces.SelectedItems
+            For Each Piece In lstPieces.SelectedItems
                 ' A ListViewItem can belong to only one ListView, so a clone is added. The same
                 ' piece may be added more than once, giving repeats in the play order.
-                lstPlayOrder.Items.Add(onenum.clone)
+                lstPlayOrder.Items.Add(Piece.clone)
                 ' Dirty is set only when at least one item was added.
                 Dirty = True
             Next

@@ -504,7 +504,7 @@ Public Class frmTextImportSelect
 
             ''Need to remove the default name space
             Dim StartPosition As Integer = 0
-            Dim EePosition As Integer = 0
+            Dim EndPosition As Integer = 0
             Dim XPosition As Integer = 0
 
             Dim NewXMLString As String
@@ -512,10 +512,10 @@ Public Class frmTextImportSelect
             NewXMLString = PassedXMLString
             XPosition = InStr(PassedXMLString, "<?xml version=", CompareMethod.Text)
             StartPosition = InStr(PassedXMLString, "<song", CompareMethod.Text)
-            ' EePosition is the first ">" after the song tag, found before StartPosition may be
+            ' EndPosition is the first ">" after the song tag, found before StartPosition may be
             ' moved back to the XML declaration. A file with no "<song" text leaves StartPosition
             ' at 0, and InStr then throws; the outer Catch reports it.
-            EePosition = InStr(StartPosition, PassedXMLString, ">", CompareMethod.Text)
+            EndPosition = InStr(StartPosition, PassedXMLString, ">", CompareMethod.Text)
 
             ' When a declaration comes before the song tag, the cut starts at the declaration, so
             ' both are removed together.
@@ -523,12 +523,12 @@ Public Class frmTextImportSelect
 
             PassedXMLString = ""
             For StripPosition = 0 To NewXMLString.Length - 1
-                ' StartPosition and EePosition come from InStr and are 1-based, while
-                ' StripPosition is a 0-based index. So indexes StartPosition-1 through EePosition
+                ' StartPosition and EndPosition come from InStr and are 1-based, while
+                ' StripPosition is a 0-based index. So indexes StartPosition-1 through EndPosition
                 ' are dropped: the declaration or song tag up to its ">", plus the one character
                 ' after it. For example, a tag at 1-based position 1 whose ">" is at 1-based
                 ' position 40 drops indexes 0 to 40.
-                If StripPosition < StartPosition - 1 Or StripPosition > EePosition Then
+                If StripPosition < StartPosition - 1 Or StripPosition > EndPosition Then
                     PassedXMLString &= NewXMLString(StripPosition)
                 End If
             Next

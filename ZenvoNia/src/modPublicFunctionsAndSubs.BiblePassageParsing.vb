@@ -123,16 +123,16 @@ Partial Module modPublicFunctionsAndSubs
     End Function
 
     Friend Function LocateFirstNumeric(ByVal PassedString As String, Optional ByVal PassedStartingPoint As Integer = 1) As Long
-        Dim LastZZ As Long = 0
+        Dim FirstDigitPosition As Long = 0
         Dim ZZ As Long
         For ZZ = PassedStartingPoint To Len(PassedString)
             ' Only the first digit position is kept, even though the loop runs to the end. The
             ' result is 1-based, with 0 for no digit. "1 John 3:16" from position 2 gives 8.
-            If LastZZ = 0 And IsNumeric(Mid(PassedString, ZZ, 1)) Then
-                LastZZ = ZZ
+            If FirstDigitPosition = 0 And IsNumeric(Mid(PassedString, ZZ, 1)) Then
+                FirstDigitPosition = ZZ
             End If
         Next ZZ
-        LocateFirstNumeric = LastZZ
+        LocateFirstNumeric = FirstDigitPosition
     End Function
     Function CountNumerics(ByVal PassedString As String) As Integer
         ' Starts at 1, so "12" returns 3.
