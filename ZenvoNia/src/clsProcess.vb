@@ -77,7 +77,7 @@ Public Class clsProcess
     Try
 
       Dim Temp() As String
-      Temp = Split(PassedString, "|")
+      Temp = Split(PassedString, Delimiter)
       InternalTitle = Temp(0)
       InternalFileName = Temp(1)
       ' A non-numeric value throws. Any integer is accepted, including ones outside 1-3.

@@ -481,10 +481,10 @@ Partial Public Class clsProjector
 		' Pixels of TransparantBackgroundColor become see-through. Text drawn on that colour
 		' therefore leaves only the glyphs and outline visible.
 		If My.Settings.MessageTransparantBackground Then
-			CType(frmMessage, Form).BackColor = TransparantBackgroundColor
+			frmMessage.BackColor = TransparantBackgroundColor
 			frmMessage.TransparencyKey = TransparantBackgroundColor
 		Else
-			CType(frmMessage, Form).BackColor = ColorTranslator.FromOle(My.Settings.MessageBackColor)
+			frmMessage.BackColor = ColorTranslator.FromOle(My.Settings.MessageBackColor)
 		End If
 
 		FlashMessage = Message.Flash

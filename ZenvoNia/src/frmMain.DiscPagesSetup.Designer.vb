@@ -157,7 +157,7 @@ Partial Class frmMain
         picCDVolume.TabIndex = 41
         picCDVolume.TabStop = False
         vscCDVolume.Anchor = System.Windows.Forms.AnchorStyles.Top
-        vscCDVolume.Location = New System.Drawing.Point(57, WAVE_FORMAT_MPEGLAYER3)
+        vscCDVolume.Location = New System.Drawing.Point(57, 85)
         vscCDVolume.Name = "vscCDVolume"
         vscCDVolume.Size = New System.Drawing.Size(17, 92)
         vscCDVolume.TabIndex = 18

@@ -371,7 +371,7 @@ Partial Public Class frmMain
         Dim BlockAlign As Integer
 
         ' Format tag 1 is uncompressed PCM for WAV. Anything other than "WAV" records as MP3.
-        If My.Settings.SoundRecorderFormat = "WAV" Then FormatTag = 1 Else FormatTag = WAVE_FORMAT_MPEGLAYER3
+        If My.Settings.SoundRecorderFormat = "WAV" Then FormatTag = WAVE_FORMAT_PCM Else FormatTag = WAVE_FORMAT_MPEGLAYER3
 
         'reset WAV/MP3 to default
         AxVideoCapX1Recorder.CapFilename = GetNextAudioRecordFilename()

@@ -366,7 +366,7 @@ Partial Class frmMain
         '
         Me.lblLength.Anchor = System.Windows.Forms.AnchorStyles.Left
         Me.lblLength.AutoSize = True
-        Me.lblLength.Location = New System.Drawing.Point(2, WAVE_FORMAT_MPEGLAYER3)
+        Me.lblLength.Location = New System.Drawing.Point(2, 85)
         Me.lblLength.Name = "lblLength"
         Me.lblLength.Size = New System.Drawing.Size(28, 13)
         Me.lblLength.TabIndex = 30
