@@ -52,9 +52,7 @@ Public Class clsCueItem
     Friend Function ToolTipText() As String
         Select Case InternalItemType
             Case "Song"
-                Dim TempSongone As clsSong
-                TempSongone = SongTools.WholeSongFromString(InternalItemData)
-                Return TempSongone.TooltipText
+                Return SongTools.WholeSongFromString(InternalItemData).TooltipText
             Case Else
                 Return InternalTitle + " " + InternalItemType
         End Select

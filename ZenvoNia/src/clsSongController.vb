@@ -749,8 +749,7 @@ Public Class clsSongController
         Return Rtn
     End Function
     Private Function IsOtherPiece(ByVal PassedSongPieceTitle As String) As Boolean
-        Dim Rtn As Boolean = Not IsVersePiece(PassedSongPieceTitle)
-        Return Rtn
+        Return Not IsVersePiece(PassedSongPieceTitle)
     End Function
     ''' <summary>
     ''' Needs Initialize to have filled both lists with MaxSongPieces entries. Each slot becomes a

@@ -309,15 +309,11 @@ Module modPublicFunctionsAndSubs
     ''' 7-8, and frame as the last two characters.
     ''' </summary>
     Private Function GetHour(ByVal PassedTime As String) As String
-        Dim ReturnString As String
-        ReturnString = Left(PassedTime, 2)
-        Return ReturnString
+        Return Left(PassedTime, 2)
     End Function
 
     Private Function GetMinute(ByVal PassedTime As String) As String
-        Dim ReturnString As String
-        ReturnString = Mid(PassedTime, 4, 2)
-        Return ReturnString
+        Return Mid(PassedTime, 4, 2)
     End Function
 
     Private Function GetSecond(ByVal PassedTime As String) As String
@@ -328,9 +324,7 @@ Module modPublicFunctionsAndSubs
     End Function
 
     Private Function GetFrame(ByVal PassedTime As String) As String
-        Dim ReturnString As String
-        ReturnString = Right(PassedTime, 2)
-        Return ReturnString
+        Return Right(PassedTime, 2)
     End Function
 
     Friend Function CueListToCopyPrintString(ByVal PassedCueList As List(Of clsCueItem), ByVal SongsFullText As Boolean, ByVal AnnouncementsFullText As Boolean, ByVal BibleFullText As Boolean, Optional ByVal RecordUsage As String = "", Optional ByVal Formatted As Boolean = False, Optional ByVal PassedIncludeChords As Boolean = False, Optional ByVal PassedAltLanguage As Boolean = False) As String

@@ -426,13 +426,11 @@ Partial Module modPublicFunctionsAndSubs
 	End Function
 
 	Friend Function GetHelpFolder() As String
-		Dim ReturnString As String = AppPath() + "Help\"
-		Return ReturnString
+		Return AppPath() + "Help\"
 	End Function
 
 	Friend Function GetTutorialFolder() As String
-		Dim ReturnString As String = GetHelpFolder() + "Tutorials\"
-		Return ReturnString
+		Return GetHelpFolder() + "Tutorials\"
 	End Function
 
 	''' <summary>

@@ -314,8 +314,7 @@ Partial Module modPublicFunctionsAndSubs
 
     Friend Function BibleDataPath(Optional ForceNonRelocatedPath As Boolean = False) As String
         ' The path ends with a backslash, so callers can append file names directly.
-        Dim tempString As String = GetDataFolder(ForceNonRelocatedPath) + "Bible versions\"
-        Return tempString
+        Return GetDataFolder(ForceNonRelocatedPath) + "Bible versions\"
     End Function
 
     Friend Sub FirstRunInit()
@@ -387,18 +386,15 @@ Partial Module modPublicFunctionsAndSubs
 
 #Region "GetXXXXColor"
     Friend Function GetDarkColor() As Color
-        Dim tempColor As Color = DarkBlue
-        Return tempColor
+        Return DarkBlue
     End Function
 
     Friend Function GetDarkDarkColor() As Color
-        Dim tempColor As Color = DarkDarkBlue
-        Return tempColor
+        Return DarkDarkBlue
     End Function
 
     Friend Function GetMediumColor() As Color
-        Dim TempColor As Color = MediumBlue
-        Return TempColor
+        Return MediumBlue
     End Function
 
     Friend Function GetMediumDarkColor(Optional ByVal PassedSongSpecial As Boolean = False) As Color
@@ -410,13 +406,11 @@ Partial Module modPublicFunctionsAndSubs
     End Function
 
     Friend Function GetLightColor() As Color
-        Dim TempColor As Color = LightBlue
-        Return TempColor
+        Return LightBlue
     End Function
 
     Friend Function GetLightLightColor() As Color
-        Dim TempColor As Color = LightLightBlue
-        Return TempColor
+        Return LightLightBlue
     End Function
 
 #End Region
