@@ -219,8 +219,27 @@ Public Class MacroNetworkSuitcaseTests
                                            Click(f, "cmdCancel")
                                        End Sub
         Ui(Sub() Click(Main, "mnuRelocate"))
-        Answers.Remove("frmRelocatePrompt")
         Assert.Equal("Create new data folder and copy files?", Shown)
+        ' Only the graphics folder is shared from a location made on another computer, which has
+        ' no data folder.
+        Directory.CreateDirectory(Folder & "graphics")
+        Dim Accepted As Boolean
+        Answers("frmRelocatePrompt") = Sub(f)
+                                           DirectCast(Member(f, "optRelocateGraphics"), RadioButton).Checked = True
+                                           Click(f, "cmdNext")
+                                           DirectCast(Member(f, "OptDontCreateAndCopy"), RadioButton).Checked = True
+                                           Click(f, "cmdNext")
+                                           AnswerFileDialog(Scratch & "shared data")
+                                           Later(Sub()
+                                                     Click(f, "cmdSelectFolder")
+                                                     Accepted = DirectCast(Member(f, "cmdNext"), Button).Enabled
+                                                     Click(f, "cmdCancel")
+                                                 End Sub)
+                                       End Sub
+        Ui(Sub() Click(Main, "mnuRelocate"))
+        Answers.Remove("frmRelocatePrompt")
+        Answers.Remove("DialogForm")
+        Assert.True(Accepted)
         Assert.Equal(Before, Ui(Function() ZenvoNia.My.MySettings.Default.DataPath))
     End Sub
 

@@ -205,6 +205,9 @@ Public Class OptionsHelpTrialTests
                Click(Tutorial, "cmdNext")
                Assert.Equal(1, Tutorial.TutorialPageIndex)
                Assert.False(Tutorial.cmdNext.Enabled)
+               ' A tutorial opened from its text file starts at its first step.
+               Tutorial.ShowTutorial(AppPath() & "Help/Tutorials/Macros/Macros.txt")
+               Assert.Equal(0, Tutorial.TutorialPageIndex)
                Click(Tutorial, "cmdClose")
                Help.Close()
                Click(Main, "mnuTutorials")

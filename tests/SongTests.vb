@@ -155,6 +155,10 @@ Public Class SongTests
         Assert.Equal("alt a", Pieces(0).AltLangPieceText)
         ParseTypedLyrics("no label", "", LyricsError)
         Assert.True(LyricsError)
+        ' A label right after another ends an empty piece, in the middle and at the end.
+        Dim WithEmpty = ParseTypedLyrics("<Verse 1>" & vbCrLf & "<Verse 2>" & vbCrLf & "b" & vbCrLf & "<Chorus 1>" & vbCrLf & "<Bridge>", "", LyricsError)
+        Assert.Equal({"Verse 1", "Verse 2", "Chorus 1", "Bridge"}, WithEmpty.Select(Function(p) p.PieceTitle))
+        Assert.Equal("b", WithEmpty(1).PieceText)
 
         ' Stored form: four fields a piece; the delimiter is dropped from a piece's text.
         Pieces(0).PieceText = "a" & ChrW(1) & "c"
@@ -265,6 +269,8 @@ Public Class SongTests
     <Fact>
     Public Sub SongBrowserFiltersAddsToCueAndExportsResults()
         AddSongThroughEditor("Browser song", "<Verse 1>" & vbCrLf & "uniquebrowserword here")
+        ' A field the database holds as NULL is read as Nothing.
+        Ui(Sub() Main.SongList.Find(Function(s) s.Title = "Browser song").Publisher = Nothing)
         Dim Dir = IO.Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "songbrowser" & Now.Ticks)).FullName
         Messages.Clear()
         Ui(Sub()

@@ -137,11 +137,11 @@ Partial Public Class frmMain
                 End If
                 Dim Psi As New ProcessStartInfo(PassedProcess.FileName)
                 Psi.WindowStyle = ProcessWindowStyle.Normal 'end all cases with the window starting in normal mode, we can change to maximised later which will then still work after, and we want to do the resize stuff before showing the form in minimised or maximised mode otherwise weird things happen.
-                ' Process.Start returns Nothing when no new process is started. The window
-                ' placement is then skipped, but the item is still added to the running list
-                ' below.
-                PassedProcess.MyProcess = Process.Start(Psi)
                 Try
+                    ' Process.Start returns Nothing when no new process is started. The window
+                    ' placement is then skipped, but the item is still added to the running list
+                    ' below.
+                    PassedProcess.MyProcess = Process.Start(Psi)
 
 
                     If Not PassedProcess.MyProcess Is Nothing Then

@@ -401,8 +401,10 @@ Public Class frmRelocatePrompt
                     End If
                 End If
             Else
-                ' folders not being created and copied, - check to see if they exist
-                If FolderExists(RootFolderLocation & "\data\") = True Then
+                ' folders not being created and copied, - check to see if the ones being relocated exist
+                If optRelocateGraphics.Checked = True Then
+                    ' a graphics-only relocation leaves the data folder where it is
+                ElseIf FolderExists(RootFolderLocation & "\data\") = True Then
                     'Check for important sub-folders
                     If (FolderExists(RootFolderLocation & "\data\Bible versions") = False) Or (FolderExists(RootFolderLocation & "\data\Display Templates") = False) Then
                         ' A data folder without "Bible versions" or "Display Templates" is treated
@@ -415,9 +417,7 @@ Public Class frmRelocatePrompt
                     Problem = True
                 End If
 
-                ' Checked whatever the relocate choice, so even a data-only relocation needs an
-                ' existing graphics folder at the location.
-                If FolderExists(RootFolderLocation & "\graphics\") = False Then
+                If optRelocateData.Checked = False And FolderExists(RootFolderLocation & "\graphics\") = False Then
                     MsgBox("The location you selected does not have a graphics folder. If you've already performed this operation on another computer and selected 'Create and copy', there should be a graphics folder present.", MsgBoxStyle.Exclamation, "'Graphics' folder not found")
                     Problem = True
                 End If

@@ -603,7 +603,7 @@ Public Class frmSongBrowser
             For Each r As DataGridViewRow In dgvSongs.Rows
                 ls = New List(Of String)
                 For Each c As DataGridViewCell In r.Cells
-                    If ("" & c.Value.ToString).Length > 0 Then
+                    If ("" & c.Value).Length > 0 Then
                         ' Line breaks are removed so one grid row stays one output row.
                         ls.Add(c.Value.ToString.Replace(vbCrLf, ""))
                     Else
@@ -702,10 +702,10 @@ Public Class frmSongBrowser
             For Each r As DataGridViewRow In dgvSongs.Rows
                 c = 0
                 For Each col As DataGridViewCell In r.Cells
-                    If ("" & col.Value.ToString).Length > 0 Then
+                    If ("" & col.Value).Length > 0 Then
                         GridToDelimString &= col.Value.ToString.Replace(vbCrLf, "")
                     Else
-                        GridToDelimString &= col.Value.ToString
+                        GridToDelimString &= "" & col.Value
                     End If
                     If c < r.Cells.Count - 1 Then
                         GridToDelimString &= PassedDelimiter

@@ -86,15 +86,15 @@ Public Class frmTutorial
     End Sub
 
     ''' <summary>
-    ''' Does nothing if the file does not exist. Otherwise it starts at step index 1.
+    ''' Does nothing if the file does not exist. Otherwise it starts at the first step, index 0.
     ''' </summary>
     Friend Sub ShowTutorial(PassedTutorialTextFile As String)
         'Load the passed tutorial file and show page #1
         If FileIO.FileSystem.FileExists(PassedTutorialTextFile) Then
             CurrentTutorial.LoadFromTextFiles(PassedTutorialTextFile)
-            TutorialPageIndex = 1
+            TutorialPageIndex = 0
             TutorialTotalPages = CurrentTutorial.StepTitles.Count
-            ShowTutorialFile(CurrentTutorial.StepFilenames(1), True)
+            ShowTutorialFile(CurrentTutorial.StepFilenames(0), True)
         End If
     End Sub
 

@@ -126,7 +126,7 @@ Partial Module modPublicFunctionsAndSubs
                         TilReturnList.Add(NewPiece)
                         Exit Do
                     Else
-                        ' IsLastPiece just returned False, so a label exists after i and this
+                        ' IsLastPiece just returned False, so a label exists at or after i and this
                         ' index is never -1 here; the loop also moves i onto that next label.
                         Dim IndexOfNextPieceLabel = IndexOfNextPiece(LineArray, CInt(i)) - 1 'stop 1 early to pick up final end of line
                         For j = i To IndexOfNextPieceLabel 'add the part of the piece
@@ -240,13 +240,13 @@ Partial Module modPublicFunctionsAndSubs
     End Function
 
     ''' <summary>
-    ''' Searching starts at PassedIndex + 1, so the line at PassedIndex itself is never checked; an
-    ''' index at or past the last element returns True.
+    ''' Searching starts at PassedIndex, so a label there (after an empty piece) is found; an index
+    ''' at or past the last element returns True.
     ''' </summary>
     Private Function IsLastPiece(ByVal PassedStringArray() As String, PassedIndex As Integer) As Boolean
         Dim TilReturn As Boolean = True
         If PassedIndex < PassedStringArray.Count - 1 Then 'see if this is the last piece (next instance of a piece label
-            For i = PassedIndex + 1 To PassedStringArray.Count - 1
+            For i = PassedIndex To PassedStringArray.Count - 1
                 If SongTools.IsPieceLabel(PassedStringArray(i)) Then
                     'We found another piece label
                     TilReturn = False
@@ -258,10 +258,10 @@ Partial Module modPublicFunctionsAndSubs
     End Function
 
     Private Function IndexOfNextPiece(ByVal PassedStringArray() As String, PassedIndex As Integer) As Integer
-        ' Stays -1 when no label follows PassedIndex.
+        ' Stays -1 when no label stands at or after PassedIndex.
         Dim TilReturn As Integer = -1
         If PassedIndex < PassedStringArray.Count - 1 Then 'see if this is the last piece (next instance of a piece label
-            For i = PassedIndex + 1 To PassedStringArray.Count - 1
+            For i = PassedIndex To PassedStringArray.Count - 1
                 If SongTools.IsPieceLabel(PassedStringArray(i)) Then
                     'We found another piece label
                     TilReturn = i
